@@ -229,7 +229,7 @@ Partial Public Class 專案項目BOM表
         Next i
         ' The No column is numbered from 1 and every quantity is reset to 0. As a result, every
         ' row leaves this loop with quantity "0" and Pilih unticked.
-        For aa = 0 To 物料規格_dgv.Rows.Count - 1
+        For aa As Integer = 0 To 物料規格_dgv.Rows.Count - 1
             物料規格_dgv.Rows(aa).Cells("No").Value = aa + 1
             物料規格_dgv.Rows(aa).Cells("申請數 Terapkan").Value = 0
             If IsNumeric(物料規格_dgv.Rows(aa).Cells("申請數 Terapkan").Value) = False Then
@@ -335,7 +335,7 @@ Partial Public Class 專案項目BOM表
     ''' and a value such as "-2" becomes "0" with Pilih unticked.
     ''' </summary>
     Private Sub 物料規格_dgv_CellContentCl(sender As Object, e As DataGridViewCellEventArgs) Handles 物料規格_dgv.CellEnter
-        For aa = 0 To 物料規格_dgv.Rows.Count - 1
+        For aa As Integer = 0 To 物料規格_dgv.Rows.Count - 1
             If IsNumeric(物料規格_dgv.Rows(aa).Cells("申請數 Terapkan").Value) = False Then
                 MsgBox("欄位輸入必須為數值!!")
                 物料規格_dgv.Rows(aa).Cells("申請數 Terapkan").Value = "0"
