@@ -537,5 +537,45 @@ Partial Public Class 專案項目BOM表
         End If
     End Sub
 
+    ''' <summary>
+    ''' Picks the BOM file; each of its lines becomes a blank BOM line whose 項1-項6 come from
+    ''' ParseDataToTextBoxes, added like 新增資料1_bt does (B99, then renumbered and saved).
+    ''' </summary>
+    Private Sub 選路徑1_bt_Click(sender As Object, e As EventArgs) Handles 選路徑1_bt.Click
+        If 開啟檔案.ShowDialog() <> DialogResult.OK Then Exit Sub
+        路徑1_tb.Text = 開啟檔案.FileName
+        If 項目流水_tb.Text = "" Then MsgBox("沒有選擇項目!!") : Exit Sub
+
+        明細表存檔()
+
+        For Each 行 As String In File.ReadAllLines(路徑1_tb.Text)
+            ParseDataToTextBoxes(行)
+            PA = 項目流水_tb.Text
+            PA2 = ""
+            PA3 = ""
+            PA4 = "0"
+            PA5 = ""
+            PA6 = "B99"
+            Call 明細流水()
+            PA8 = 項1_tb.Text
+            PA9 = 項2_tb.Text
+            PA10 = 項3_tb.Text
+            PA11 = 項4_tb.Text
+            PA12 = 項5_tb.Text
+            PA13 = 項6_tb.Text
+            SQL_BOM表明細_新增()
+        Next
+        PA = 項目流水_tb.Text
+        Set_BOM表明細()
+
+        For I = 0 To BOM表明細_dgv.Rows.Count - 1
+            If I < 10 Then
+                BOM表明細_dgv.Rows(I).Cells("排序").Value = "B0" & I
+            ElseIf I > 9 And I < 100 Then
+                BOM表明細_dgv.Rows(I).Cells("排序").Value = "B" & I
+            End If
+        Next
+        明細表存檔()
+    End Sub
 
 End Class

@@ -130,12 +130,12 @@ Public Class LoginForm1
     End Sub
     Private Sub IP比對()
 
-        If ConnectTest1("192.168.0.187,1433", 1.5D) = True Then
+        If ConnectTest1(My.Settings.公司伺服器, 1.5D) = True Then
             公司線路_rb.Checked = True
             測試線路_rb.Checked = False
             內網不通 = False
         Else
-            If ConnectTest2("203.0.113.10,2433", 1D) = True Then
+            If ConnectTest2(My.Settings.測試伺服器, 1D) = True Then
                 公司線路_rb.Checked = False
                 測試線路_rb.Checked = True
                 內網不通 = True
@@ -148,11 +148,11 @@ Public Class LoginForm1
     End Sub
     Private Sub 連線字串()
         If 公司線路_rb.Checked = True Then
-            登入人IP = "192.168.0.187,1433"
+            登入人IP = My.Settings.公司伺服器
             g_conn_type = "公司伺服器"
             PA = "公司"
         Else
-            登入人IP = "203.0.113.10,2433"
+            登入人IP = My.Settings.測試伺服器
             g_conn_type = "測試伺服器"
             PA = "測試"
         End If
@@ -219,7 +219,7 @@ Public Class LoginForm1
             版本號 = dr("系統認證版本號")
         End If
         conn.Close()
-        Target = "https://updates.example/ERP/FENRADEX-ERP/"
+        Target = My.Settings.更新網址
     End Sub
     Private Sub 自動更新2()
         Dim AR = Application.StartupPath

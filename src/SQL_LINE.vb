@@ -20,7 +20,7 @@ Module SQL_LINE
                                        使用者權限管理表.電話號碼2, 使用者權限管理表.電話號碼3, 使用者權限管理表.Line, 使用者權限管理表.WhatsApp, 使用者權限管理表.Message," & LINE_系統權限
 
     Friend Sub SQL_連線字串_測試_LINE_SQL()
-        ConStringLINE = "Data Source=sqlserver.example,12711;Initial Catalog=TORRIDOR-SCADA;Persist Security Info=True;User ID=<USER_ID>;Password=<PASSWORD>;Max pool size = 200; Connection Timeout=0"
+        ConStringLINE = "Data Source=" & My.Settings.SCADA伺服器 & ";Initial Catalog=TORRIDOR-SCADA;Persist Security Info=True;User ID=<USER_ID>;Password=<PASSWORD>;Max pool size = 200; Connection Timeout=0"
     End Sub
 
     Friend Sub ConnOpen_LINE_SQL()

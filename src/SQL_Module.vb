@@ -6,7 +6,7 @@ Imports System.IO
 Module SQL_Module
     Public AccesCmd As OleDbCommand
     Public Acdr As OleDbDataReader
-    Public Access1 As New OleDbConnection
+    Public Access1 As OleDbConnection
     Public conn As New SqlConnection    '創建一個新LINKS.連結資料庫的物件
     Public cmd As New SqlCommand    '創建一個新命令SQL
     Public da As New SqlDataAdapter  '創建一個新的數據橋，可用來顯示資料，查詢資料功能

@@ -872,6 +872,14 @@ Module SQL_請採購系統管理
                 WHERE (採購單號 LIKE N'" & 採購單一級核准.採購單號_tb.Text & "')"
         CmdSet_For_dr()
     End Sub
+    Friend Sub SQL_採購單控制表_手動號碼(ByVal 採購單號 As String)
+        ConnOpen()
+        SQL1 = "SELECT 手動號碼 FROM 採購單控制表 WHERE (採購單號 = @採購單號)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@採購單號", 採購單號)
+        CmdSet_For_dr()
+        cmd.Parameters.Clear()
+    End Sub
     Friend Sub SQL_供應商商品_採購清單_查詢()
         ConnOpen()
         SQL1 = "SELECT 料號 FROM  供應商產品清單 WHERE 供應商編碼 LIKE N'" & PA1 & "' AND 料號 LIKE N'" & PA2 & "'"

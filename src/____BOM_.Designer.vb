@@ -223,6 +223,7 @@ Partial Class 專案項目BOM表
         ' 
         主項目_cb.DropDownStyle = ComboBoxStyle.DropDownList
         主項目_cb.FormattingEnabled = True
+        主項目_cb.Items.AddRange(FH_ERP_SYS.主項清單())
         主項目_cb.Location = New Point(67, 3)
         主項目_cb.Name = "主項目_cb"
         主項目_cb.Size = New Size(236, 24)

@@ -439,16 +439,16 @@ Partial Public Class 採購單驗收
         最終數 = 0
     End Sub
     '******************--******************--******************--******************--******************--******************'
-    Private Sub 確定收貨_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 確定收貨_bt_MouseEnter(sender As Object, e As EventArgs) Handles 確定收貨_bt.MouseEnter
         ToolTip1.SetToolTip(確定收貨_bt, "確定收貨-物料入倉 (入庫)")
     End Sub
     Private Sub 直送工地_bt_MouseEnter(sender As Object, e As EventArgs) Handles 直送工地_bt.MouseEnter
         ToolTip1.SetToolTip(確定收貨_bt, "確定收貨-直接使用 (無入庫)")
     End Sub
-    Private Sub 開立指定入庫單_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 開立指定入庫單_bt_MouseEnter(sender As Object, e As EventArgs) Handles 開立指定入庫單_bt.MouseEnter
         ToolTip1.SetToolTip(開立指定入庫單_bt, "開立指定入庫單")
     End Sub
-    Private Sub 選定內容加入指定入庫申請單_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 選定內容加入指定入庫申請單_bt_MouseEnter(sender As Object, e As EventArgs) Handles 選定內容加入指定入庫申請單_bt.MouseEnter
         ToolTip1.SetToolTip(選定內容加入指定入庫申請單_bt, "選定內容加入指定入庫申請單")
     End Sub
     Private Sub 指定入庫申請單建立完成_bt_MouseEnter(sender As Object, e As EventArgs) Handles 指定入庫申請單建立完成_bt.MouseEnter
@@ -574,7 +574,7 @@ Partial Public Class 採購單驗收
     ''' Fills the order header fields from the clicked row. Columns are read by position, so the
     ''' approved-order query must keep its column order.
     ''' </summary>
-    Private Sub 已核准_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 已核准_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 已核准_dgv.CellContentClick
 
         ' A click on the header row gives index -1 and is ignored.
         If e.RowIndex = -1 Then Exit Sub

@@ -2,7 +2,7 @@ Imports System.IO
 Partial Public Class 採購單驗收
     Inherits System.Windows.Forms.Form
 #Region "尚未入庫資料表"
-    Private Sub 明細_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 明細_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 明細_dgv.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         End If
@@ -32,7 +32,7 @@ Partial Public Class 採購單驗收
             明細_dgv.Rows(e.RowIndex).DefaultCellStyle.BackColor = Color.White
         End If
     End Sub
-    Private Sub 未入庫_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 未入庫_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 未入庫_dgv.CellClick
         If e.RowIndex = -1 Then
             Exit Sub
         End If
@@ -74,7 +74,7 @@ Partial Public Class 採購單驗收
         conn.Close()
         物料圖檔1_pb.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
-    Private Sub 未入庫_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs)
+    Private Sub 未入庫_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 未入庫_dgv.RowPostPaint
         Dim pen As New Pen(Color.Blue, 2)
         ' The last row has no next row to compare with, so it is skipped to keep e.RowIndex + 1 in
         ' range.
@@ -273,12 +273,12 @@ Partial Public Class 採購單驗收
     End Sub
     '----------------------------------------------------------
     '供應商下拉選單事件觸發
-    Private Sub 廠商_cb_Click(sender As Object, e As EventArgs)
+    Private Sub 廠商_cb_Click(sender As Object, e As EventArgs) Handles 廠商_cb.Click
         CB選擇清單(廠商_cb, 廠商_cb.Text)
     End Sub
     '----------------------------------------------------------
     '公司名稱下拉選單事件觸發
-    Private Sub 選擇公司_cb_Click(sender As Object, e As EventArgs)
+    Private Sub 選擇公司_cb_Click(sender As Object, e As EventArgs) Handles 選擇公司_cb.Click
         CB選擇清單(選擇公司_cb, 選擇公司_cb.Text)
     End Sub
     '----------------------------------------------------------
@@ -303,7 +303,7 @@ Partial Public Class 採購單驗收
     End Sub
     '----------------------------------------------------------
     '供應商下拉選單顯示選定值觸發事件及顯示選定值同時自傳其餘資料
-    Private Sub 廠商_cb_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub 廠商_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 廠商_cb.SelectedIndexChanged
         全域變數.PA1 = 廠商_cb.Text
         SQL_建築物料採購單生成_供應商資料二()
         If dr.Read() Then
@@ -316,7 +316,7 @@ Partial Public Class 採購單驗收
         conn.Close()
     End Sub
     '----------------------------------------------------------
-    Private Sub 圖片編碼_tb_TextChanged(sender As Object, e As EventArgs)
+    Private Sub 圖片編碼_tb_TextChanged(sender As Object, e As EventArgs) Handles 圖片編碼_tb.TextChanged
         '主管審核用簽名檔
         '圖片編碼_TB事件觸發------------------------------------------------------------
         全域變數.PA1 = 圖片編碼_tb.Text
@@ -388,7 +388,7 @@ Partial Public Class 採購單驗收
             開立指定入庫單_tsm.Enabled = False
         End If
     End Sub
-    Private Sub 開立指定入庫單_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 開立指定入庫單_bt_Click(sender As Object, e As EventArgs) Handles 開立指定入庫單_bt.Click
         開立指定入庫單()
     End Sub
     ''' <summary>
@@ -506,7 +506,7 @@ Partial Public Class 採購單驗收
         My.Forms.FH_ERP_SYS.ToolStripProgressBar1.Value = 0
         最終數 = 0
     End Sub
-    Private Sub 選定內容加入指定入庫申請單_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 選定內容加入指定入庫申請單_bt_Click(sender As Object, e As EventArgs) Handles 選定內容加入指定入庫申請單_bt.Click
         選定內容加入指定入庫申請單()
     End Sub
 End Class

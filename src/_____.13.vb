@@ -391,28 +391,28 @@ Partial Public Class 請購單核准
         conn.Close()
     End Sub
 
-    Private Sub 請購單核准_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 請購單核准_bt_MouseEnter(sender As Object, e As EventArgs) Handles 請購單核准_bt.MouseEnter
         ToolTip1.SetToolTip(請購單核准_bt, "請購單核准")
     End Sub
 
-    Private Sub 請購單作廢_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 請購單作廢_bt_MouseEnter(sender As Object, e As EventArgs) Handles 請購單作廢_bt.MouseEnter
         ToolTip1.SetToolTip(請購單作廢_bt, "請購單作廢")
     End Sub
 
-    Private Sub 存檔_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 存檔_bt_MouseEnter(sender As Object, e As EventArgs) Handles 存檔_bt.MouseEnter
         ToolTip1.SetToolTip(存檔_bt, "存檔")
     End Sub
 
-    Private Sub 確認列印_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 確認列印_bt_MouseEnter(sender As Object, e As EventArgs) Handles 確認列印_bt.MouseEnter
         ToolTip1.SetToolTip(確認列印_bt, "確認列印")
     End Sub
 
-    Private Sub 加急件_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 加急件_bt_MouseEnter(sender As Object, e As EventArgs) Handles 加急件_bt.MouseEnter
         ToolTip1.SetToolTip(加急件_bt, "加急件")
 
     End Sub
 
-    Private Sub 請購單核准_Load(sender As Object, e As EventArgs)
+    Private Sub 請購單核准_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' The form opens maximized inside the main MDI window.
         MdiParent = FH_ERP_SYS
         WindowState = FormWindowState.Maximized
@@ -438,7 +438,7 @@ Partial Public Class 請購單核准
 
     End Sub
 
-    Private Sub 請購單核准_Shown(sender As Object, e As EventArgs)
+    Private Sub 請購單核准_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Call ComboBox1下拉表單資料載入()
 
         ' The warehouse list is loaded before the pending, approved and voided lists.
@@ -448,7 +448,7 @@ Partial Public Class 請購單核准
 
     End Sub
 
-    Private Sub 登入閒置控制_MouseMove(sender As Object, e As EventArgs)
+    Private Sub 登入閒置控制_MouseMove(sender As Object, e As EventArgs) Handles Me.MouseMove
         ' Switching the timer off and on restarts its interval, so the idle countdown begins again
         ' from zero.
         timeNow = 0
@@ -456,13 +456,13 @@ Partial Public Class 請購單核准
         FH_ERP_SYS.Timer1.Enabled = True
     End Sub
 
-    Private Sub 登入閒置控制_KeyPress(sender As Object, e As EventArgs)
+    Private Sub 登入閒置控制_KeyPress(sender As Object, e As EventArgs) Handles Me.KeyPress
         timeNow = 0
         FH_ERP_SYS.Timer1.Enabled = False
         FH_ERP_SYS.Timer1.Enabled = True
     End Sub
 
-    Private Sub 未核准_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 未核准_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 未核准_dgv.CellClick
         ' A header click gives RowIndex -1 and loads nothing, but the delete button is still
         ' enabled.
         If e.RowIndex <> -1 Then
@@ -538,7 +538,7 @@ Partial Public Class 請購單核准
     ''' Approved rows are read directly by e.RowIndex. Approve and delete are disabled afterwards
     ''' even when the header row was clicked.
     ''' </summary>
-    Private Sub 已核准_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 已核准_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 已核准_dgv.CellClick
         If e.RowIndex <> -1 Then
 
 

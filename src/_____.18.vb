@@ -280,7 +280,7 @@ Partial Public Class 請購單申請
 
     End Sub
 
-    Private Sub 複製_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 複製_bt_Click(sender As Object, e As EventArgs) Handles 複製_bt.Click
 
         If 合約號_tb.Text = "" Then
 

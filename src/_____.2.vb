@@ -101,16 +101,16 @@ Partial Public Class 採購單編輯
         料號_dgv.Columns(3).DefaultCellStyle.Format = "#,##0.00"
         料號_dgv.Columns(3).FillWeight = 50
     End Sub
-    Private Sub 清空供應商_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 清空供應商_bt_MouseEnter(sender As Object, e As EventArgs) Handles 清空供應商_bt.MouseEnter
         ToolTip1.SetToolTip(清空供應商_bt, "清空供應商")
     End Sub
-    Private Sub 生成採購單_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 生成採購單_bt_MouseEnter(sender As Object, e As EventArgs) Handles 生成採購單_bt.MouseEnter
         ToolTip1.SetToolTip(生成採購單_bt, "單據存檔")
     End Sub
-    Private Sub 列印成詢價單_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 列印成詢價單_bt_MouseEnter(sender As Object, e As EventArgs) Handles 列印成詢價單_bt.MouseEnter
         ToolTip1.SetToolTip(列印成詢價單_bt, "列印成詢價單")
     End Sub
-    Private Sub 料號_bt_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub 料號_bt_MouseEnter(sender As Object, e As EventArgs) Handles 分析工具_bt.MouseEnter
         ToolTip1.SetToolTip(分析工具_bt, "價格分析")
     End Sub
     Private Sub 類別管理_cb_下拉表單資料載入()
@@ -148,7 +148,7 @@ Partial Public Class 採購單編輯
         Call 類別管理_cb_下拉表單資料載入()
         Call 廠商_cb_下拉表單資料載入()
     End Sub
-    Private Sub 採購單編輯_Load(sender As Object, e As EventArgs)
+    Private Sub 採購單編輯_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = FH_ERP_SYS
 
         Me.WindowState = FormWindowState.Maximized
@@ -171,7 +171,7 @@ Partial Public Class 採購單編輯
         料號_dgv.RowsDefaultCellStyle.Font = New System.Drawing.Font("微軟正黑體", CType(FH_ERP_SYS.字體_NUD.Value, Single))
     End Sub
 
-    Private Sub 採購單編輯_Shown(sender As Object, e As EventArgs)
+    Private Sub 採購單編輯_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         '先計算 用戶讀取設定後, 波及之後內容. 按照時間次序, 錯開處理時間
         計算分流01.Enabled = True
     End Sub
@@ -193,12 +193,12 @@ Partial Public Class 採購單編輯
     ''' Any activity zeroes the idle counter. Turning Timer1 off and on again restarts its interval
     ''' from now.
     ''' </summary>
-    Private Sub 登入閒置控制_MouseMove(sender As Object, e As EventArgs)
+    Private Sub 登入閒置控制_MouseMove(sender As Object, e As EventArgs) Handles Me.MouseMove
         全域變數.timeNow = 0
         FH_ERP_SYS.Timer1.Enabled = False
         FH_ERP_SYS.Timer1.Enabled = True
     End Sub
-    Private Sub 登入閒置控制_KeyPress(sender As Object, e As EventArgs)
+    Private Sub 登入閒置控制_KeyPress(sender As Object, e As EventArgs) Handles Me.KeyPress
         全域變數.timeNow = 0
         FH_ERP_SYS.Timer1.Enabled = False
         FH_ERP_SYS.Timer1.Enabled = True
@@ -249,14 +249,14 @@ Partial Public Class 採購單編輯
     End Sub
     '單價_rb  Checked
     '--------------------------------------------------------------------------------------------
-    Private Sub 單價_rb_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 單價_rb_CheckedChanged(sender As Object, e As EventArgs) Handles 單價_rb.CheckedChanged
         ' This skips the reload while the form is still starting up, when 單價_rb is set in Load.
         If 首次開啟 = False Then
             Call Set_明細清單()
         End If
     End Sub
 
-    Private Sub 日期_rb_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 日期_rb_CheckedChanged(sender As Object, e As EventArgs) Handles 日期_rb.CheckedChanged
         Call Set_明細清單()
     End Sub
 
@@ -265,7 +265,7 @@ Partial Public Class 採購單編輯
     ''' outside that column and is reset only by a single-cell selection. Only the first selected
     ''' cell's column is checked.
     ''' </summary>
-    Private Sub 明細_dgv_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub 明細_dgv_MouseUp(sender As Object, e As MouseEventArgs) Handles 明細_dgv.MouseUp
         If 明細_dgv.SelectedCells.Count = 1 Then
             已超出 = False
         End If
@@ -308,7 +308,7 @@ Partial Public Class 採購單編輯
     ''' <summary>
     ''' A header click (row -1) skips the lookups, but the row colours below are still refreshed.
     ''' </summary>
-    Private Sub 明細_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 明細_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 明細_dgv.CellClick
         If e.RowIndex = -1 Then
 
         Else
@@ -346,7 +346,7 @@ Partial Public Class 採購單編輯
 
         Call 價格()
     End Sub
-    Private Sub 明細_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 明細_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 明細_dgv.CellContentClick
         Call 總金額計算()
         Call 價格()
     End Sub
@@ -355,7 +355,7 @@ Partial Public Class 採購單編輯
     ''' Mode "A" means saving creates a new order from this requisition. Discount resets to 0 and
     ''' tax to 10%, and the order number is cleared.
     ''' </summary>
-    Private Sub 請購單_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub 請購單_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 請購單_dgv.CellContentClick
         選擇公司_cb.Enabled = True
         採購選擇 = "A"
         If e.RowIndex = -1 Then
@@ -452,7 +452,7 @@ Partial Public Class 採購單編輯
         End If
     End Sub
 
-    Private Sub 廠商_cb_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub 廠商_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 廠商_cb.SelectedIndexChanged
         PA1 = 廠商_cb.Text
 
         Call SQL_請採購系統管理.SQL_建築物料採購單生成_供應商資料二()
@@ -477,7 +477,7 @@ Partial Public Class 採購單編輯
         DTP2 = Format(需求日期_dtp.Value, "yyyy/MM/dd")
     End Sub
 
-    Private Sub 類別管理_cb_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub 類別管理_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 類別管理_cb.SelectedIndexChanged
         ' The category's 編碼 is put into PA before the supplier list is reloaded.
         PA20 = 類別管理_cb.Text
 
@@ -493,10 +493,10 @@ Partial Public Class 採購單編輯
 
         Call 廠商_cb_下拉表單資料載入()
     End Sub
-    Private Sub 供應商編碼_tb_TextChanged(sender As Object, e As EventArgs)
+    Private Sub 供應商編碼_tb_TextChanged(sender As Object, e As EventArgs) Handles 供應商編碼_tb.TextChanged
         Call Set_清單3()
     End Sub
-    Private Sub 清空供應商_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 清空供應商_bt_Click(sender As Object, e As EventArgs) Handles 清空供應商_bt.Click
         ' With no order number there is no saved order to clear a supplier from.
         If 採購單號_tb.Text = "" Then
 
@@ -514,31 +514,31 @@ Partial Public Class 採購單編輯
         MsgBox("清除完成!!")
     End Sub
 
-    Private Sub 折扣比_tb_TextChanged(sender As Object, e As EventArgs)
+    Private Sub 折扣比_tb_TextChanged(sender As Object, e As EventArgs) Handles 折扣比_tb.TextChanged
         Call 總金額計算()
     End Sub
 
-    Private Sub 稅金計算_ch_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub 稅金計算_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 稅金計算_ch.CheckedChanged
         Call 總金額計算()
     End Sub
 
-    Private Sub 稅金比_tb_TextChanged(sender As Object, e As EventArgs)
+    Private Sub 稅金比_tb_TextChanged(sender As Object, e As EventArgs) Handles 稅金比_tb.TextChanged
         Call 總金額計算()
     End Sub
 
-    Private Sub 全部選擇_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 全部選擇_bt_Click(sender As Object, e As EventArgs) Handles 全部選擇_bt.Click
         For i = 0 To 明細_dgv.Rows.Count - 1
             明細_dgv.Rows(i).Cells("已採購").Value = True
         Next
     End Sub
 
-    Private Sub 全部取消_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 全部取消_bt_Click(sender As Object, e As EventArgs) Handles 全部取消_bt.Click
         For i = 0 To 明細_dgv.Rows.Count - 1
             明細_dgv.Rows(i).Cells("已採購").Value = False
         Next
     End Sub
 
-    Private Sub 生成採購單_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 生成採購單_bt_Click(sender As Object, e As EventArgs) Handles 生成採購單_bt.Click
         ' 採購選擇 is set by whichever grid was clicked last. If neither grid was clicked, only the
         ' order list is refreshed.
         If 採購選擇 = "A" Then
@@ -621,5 +621,125 @@ Partial Public Class 採購單編輯
             Call 確定新增()
 
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Stores the new order under the number 生成新的採購訂單 just found: the header from the form (核對員
+    ''' and 核對日期 = the picked requisition's approver and approval date, QQQ2/QQQ3), the requisition
+    ''' marked as bought into this order, then each ticked (已採購) requisition line as an order line
+    ''' with the same 請購單號 and 項次, that requisition line marked as bought.
+    ''' </summary>
+    Private Sub 確定新增()
+        PA1 = 採購單號_tb.Text
+        PA2 = 供應商編碼_tb.Text
+        PA3 = 使用地點_tb.Text
+        PA4 = QQQ2
+        PA5 = QQQ3
+        PA6 = QQQ1
+        PA7 = 折扣比_tb.Text
+        BL1 = 稅金計算_ch.Checked
+        PA8 = 稅金比_tb.Text
+        Call SQL_請採購系統管理.SQL_採購單控制表_新增()
+        conn.Close()
+        Call SQL_請採購系統管理.SQL_請購單控制表_轉採修改()
+        conn.Close()
+
+        PA9 = "1"
+        PA15 = 請購單_dgv.CurrentRow.Cells("申請人").Value.ToString
+        For i = 0 To 明細_dgv.Rows.Count - 1
+            If 明細_dgv.Rows(i).Cells("已採購").Value = True Then
+                PA2 = 明細_dgv.Rows(i).Cells("KEY").Value.ToString
+                PA3 = 明細_dgv.Rows(i).Cells("項次").Value.ToString
+                PA4 = 明細_dgv.Rows(i).Cells("品名").Value.ToString
+                PA5 = 明細_dgv.Rows(i).Cells("規格").Value.ToString
+                PA6 = 明細_dgv.Rows(i).Cells("備註").Value.ToString
+                NU1 = 明細_dgv.Rows(i).Cells("數量").Value
+                PA8 = 明細_dgv.Rows(i).Cells("單位").Value.ToString
+                PA10 = 明細_dgv.Rows(i).Cells("單價").Value.ToString
+                PA11 = 明細_dgv.Rows(i).Cells("群組碼").Value.ToString
+                PA12 = 明細_dgv.Rows(i).Cells("料號原則").Value.ToString
+                PA13 = 明細_dgv.Rows(i).Cells("料號").Value.ToString
+                PA14 = 明細_dgv.Rows(i).Cells("合約號").Value.ToString
+                Call SQL_請採購系統管理.SQL_採購單明細表_新增()
+                conn.Close()
+                Call SQL_請採購系統管理.SQL_請購單明細表_轉採修改()
+                conn.Close()
+            End If
+        Next
+        MsgBox("存檔完成!!")
+    End Sub
+
+    ''' <summary>
+    ''' Saves the edits of the picked order: the header (supplier, need date, place, discount, tax,
+    ''' manual number), then 備註, 單價, 數量 and 單位 of every line, keyed by order number, 請購單號 (KEY)
+    ''' and 項次.
+    ''' </summary>
+    Private Sub 修改的採購單存檔()
+        Call Set_日期格式轉換()
+        PA1 = 供應商編碼_tb.Text
+        PA2 = 使用地點_tb.Text
+        PA3 = 折扣比_tb.Text
+        BL1 = 稅金計算_ch.Checked
+        PA4 = 稅金比_tb.Text
+        PA5 = 採購單號_tb.Text
+        PA39 = 手動號碼_tb.Text
+        Call SQL_請採購系統管理.SQL_採購單控制表_編輯()
+        conn.Close()
+
+        For i = 0 To 明細_dgv.Rows.Count - 1
+            PA4 = 明細_dgv.Rows(i).Cells("KEY").Value.ToString
+            PA6 = 明細_dgv.Rows(i).Cells("備註").Value.ToString
+            PA7 = 明細_dgv.Rows(i).Cells("單價").Value.ToString
+            PA8 = 明細_dgv.Rows(i).Cells("數量").Value.ToString
+            PA9 = 明細_dgv.Rows(i).Cells("單位").Value.ToString
+            PA10 = 明細_dgv.Rows(i).Cells("項次").Value.ToString
+            Call SQL_請採購系統管理.SQL_採購單明細表_修改()
+            conn.Close()
+        Next
+        MsgBox("存檔完成!!")
+    End Sub
+
+    ''' <summary>
+    ''' Draws the picked part's past unit prices (料號_dgv, just filled by Set_料號比價) on this form's
+    ''' Chart1, one point per order. The chart area is added on first use, not in the designer,
+    ''' because Mono's Chart throws NotImplementedException there and the form would not open.
+    ''' </summary>
+    Private Sub 繪圖()
+        If Chart1.ChartAreas.Count = 0 Then Chart1.ChartAreas.Add("ChartArea1")
+        Chart1.Series.Clear()
+        Chart1.Series.Add("單價")
+        Chart1.Series("單價").ChartType = DataVisualization.Charting.SeriesChartType.Line
+        For i As Integer = 0 To 料號_dgv.Rows.Count - 1
+            Chart1.Series("單價").Points.AddXY(料號_dgv.Rows(i).Cells("採購單號").Value.ToString, 料號_dgv.Rows(i).Cells("單價").Value)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 價格分析: shows or hides the price-history panel that 明細_dgv_CellClick fills while it is visible.
+    ''' </summary>
+    Private Sub 分析工具_bt_Click(sender As Object, e As EventArgs) Handles 分析工具_bt.Click
+        歷史單價_P.Visible = Not 歷史單價_P.Visible
+    End Sub
+
+    ''' <summary>
+    ''' The two boxes act as one choice for the order list: orders with or without a supplier.
+    ''' </summary>
+    Private Sub 已指定_ch_Click(sender As Object, e As EventArgs) Handles 已指定_ch.Click
+        已指定_ch.Checked = True
+        未指定_ch.Checked = False
+        Call Set_清單2()
+    End Sub
+
+    Private Sub 未指定_ch_Click(sender As Object, e As EventArgs) Handles 未指定_ch.Click
+        已指定_ch.Checked = False
+        未指定_ch.Checked = True
+        Call Set_清單2()
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the lines so 規格 switches between "A=值" and plain values.
+    ''' </summary>
+    Private Sub 詳細資料2_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 詳細資料2_ch.Click
+        Call Set_明細清單()
     End Sub
 End Class

@@ -99,4 +99,55 @@ Partial Public Class 採購單編輯
 
     End Sub
 
+    '列印成詢價單
+    ''' <summary>
+    ''' The order as an inquiry sheet: rows 1-11 are the title block that FF repeats on every page
+    ''' (GG pastes the logo at A1 over rows 1-5, rows 6-10 hold the order header, row 11 the column
+    ''' titles), the lines of 明細_dgv follow from row 12.
+    ''' </summary>
+    Private Sub 列印成詢價單_bt_Click(sender As Object, e As EventArgs) Handles 列印成詢價單_bt.Click
+        Dim myExcel As Excel.Application = CreateObject("Excel.Application")
+        Dim xlBook As Excel.Workbook = myExcel.Workbooks.Add()
+        xlSheet = xlBook.Worksheets(1)
+
+        xlSheet.Range("A6").Value = "詢價單"
+        xlSheet.Range("E6").Value = 選擇公司_cb.Text
+        xlSheet.Range("A7").Value = "採購單號"
+        xlSheet.Range("B7").Value = 採購單號_tb.Text
+        xlSheet.Range("E7").Value = "日期"
+        xlSheet.Range("F7").Value = Format(Today, "yyyy/MM/dd")
+        xlSheet.Range("G7").Value = "詢價員"
+        xlSheet.Range("H7").Value = 詢價員_tb.Text
+        xlSheet.Range("A8").Value = "供應商"
+        xlSheet.Range("B8").Value = 廠商_cb.Text
+        xlSheet.Range("E8").Value = "電話"
+        xlSheet.Range("F8").Value = 電話_tb.Text
+        xlSheet.Range("G8").Value = "傳真"
+        xlSheet.Range("H8").Value = 傳真_tb.Text
+        xlSheet.Range("A9").Value = "地址"
+        xlSheet.Range("B9").Value = 地址_tb.Text
+        xlSheet.Range("E9").Value = "郵件"
+        xlSheet.Range("F9").Value = 郵件_tb.Text
+        xlSheet.Range("G9").Value = "付款條件"
+        xlSheet.Range("H9").Value = 付款條件_tb.Text
+        xlSheet.Range("A10").Value = "使用地點"
+        xlSheet.Range("B10").Value = 使用地點_tb.Text
+        xlSheet.Range("E10").Value = "需求日期"
+        xlSheet.Range("F10").Value = Format(需求日期_dtp.Value, "yyyy/MM/dd")
+
+        ' The column titles are the grid's own column names, so one array serves both.
+        Dim aryStr1() As String = {"No", "料號", "品名", "規格", "單位", "數量", "單價", "備註"}
+        For c As Integer = 0 To aryStr1.Length - 1
+            xlSheet.Cells(11, c + 1).Value = aryStr1(c)
+            For r As Integer = 0 To 明細_dgv.Rows.Count - 1
+                xlSheet.Cells(12 + r, c + 1).Value = 明細_dgv.Rows(r).Cells(aryStr1(c)).Value
+            Next r
+        Next c
+
+        Call GG(myExcel, xlSheet)
+        Call FF(myExcel, xlSheet)
+        xlSheet.PrintOut()
+        myExcel.Quit()
+    End Sub
+
 End Class

@@ -42,7 +42,7 @@ Partial Public Class 採購單驗收
     ''' Confirms receipt for every row in 明細_dgv. A warehouse must be chosen first. At least one 已收貨
     ''' box must be ticked, or nothing is written.
     ''' </summary>
-    Private Sub 確定收貨_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 確定收貨_bt_Click(sender As Object, e As EventArgs) Handles 確定收貨_bt.Click
         If 倉名_cb.Text = "" Then
 
             MsgBox("沒有選擇倉庫!!")
@@ -126,7 +126,7 @@ Partial Public Class 採購單驗收
 
             End If
 
-            If 切換_ts.Created = True Then
+            If 切換_ts.Checked = True Then
 
                 If 未入庫_dgv.Rows.Count > 0 Then
                     採購單號1_tb.Text = 未入庫_dgv.Rows(0).Cells("採購單號").Value.ToString
@@ -380,37 +380,37 @@ Partial Public Class 採購單驗收
 
 #Region "右键関数"
 
-    Private Sub AAAToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AAAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AAAToolStripMenuItem.Click
         TabControl1.SelectedTab = 建築物料來料驗收單_tp
     End Sub
 
-    Private Sub AAAToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub AAAToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AAAToolStripMenuItem1.Click
         TabControl1.SelectedTab = 建築物料來料驗收單_tp
     End Sub
 
-    Private Sub BBBToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BBBToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BBBToolStripMenuItem.Click
         TabControl1.SelectedTab = 物料驗收後指定入庫申請_tp
     End Sub
 
-    Private Sub BBBToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub BBBToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles BBBToolStripMenuItem1.Click
         TabControl1.SelectedTab = 物料驗收後指定入庫申請_tp
     End Sub
 
-    Private Sub DDDSegarkanToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DDDSegarkanToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DDDSegarkanToolStripMenuItem.Click
 
         Call Set_核准採購清單()
         Call Set_準備指定入庫清單()
 
     End Sub
 
-    Private Sub DDDToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub DDDToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles DDDToolStripMenuItem1.Click
 
         Call Set_核准採購清單()
         Call Set_準備指定入庫清單()
 
     End Sub
 
-    Private Sub 全部選擇PilihSemuaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 全部選擇PilihSemuaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 全部選擇PilihSemuaToolStripMenuItem.Click
         For i As Integer = 0 To 明細_dgv.Rows.Count - 1
 
             明細_dgv.Rows.Item(i).Cells("已收貨").Value = True
@@ -418,7 +418,7 @@ Partial Public Class 採購單驗收
         Next
     End Sub
 
-    Private Sub 全部取消BatalkanSemuaToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 全部取消BatalkanSemuaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 全部取消BatalkanSemuaToolStripMenuItem.Click
         For i As Integer = 0 To 明細_dgv.Rows.Count - 1
 
             明細_dgv.Rows.Item(i).Cells("已收貨").Value = False
@@ -426,14 +426,14 @@ Partial Public Class 採購單驗收
         Next
     End Sub
 
-    Private Sub 確定收貨BertekadUntukMenerimaBarangToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub 確定收貨BertekadUntukMenerimaBarangToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 確定收貨BertekadUntukMenerimaBarangToolStripMenuItem.Click
         確定收貨_bt.PerformClick()
     End Sub
 
 #End Region
 
 #Region "GGGToolStripMenuItem"
-    Private Sub GGGToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub GGGToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GGGToolStripMenuItem.Click
         For i As Integer = 0 To 未入庫_dgv.Rows.Count - 1
 
             未入庫_dgv.Rows.Item(i).Cells("選擇").Value = False
@@ -447,7 +447,7 @@ Partial Public Class 採購單驗收
     ''' Ticks only the rows whose order number matches 採購單號1_tb. Ticks already set on other rows are
     ''' left as they are.
     ''' </summary>
-    Private Sub FFFToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub FFFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FFFToolStripMenuItem.Click
         For i As Integer = 0 To 未入庫_dgv.Rows.Count - 1
             If 採購單號1_tb.Text = 未入庫_dgv.Rows(i).Cells("採購單號").Value.ToString Then
                 未入庫_dgv.Rows.Item(i).Cells("選擇").Value = True
@@ -458,7 +458,7 @@ Partial Public Class 採購單驗收
 
 #Region "EEEToolStripMenuItem"
 
-    Private Sub EEEToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EEEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EEEToolStripMenuItem.Click
         PA = InputBox("請輸入要查詢的採購單號。")
 
         ' Single quotes are doubled to keep the input inside the SQL literal. For example, O'N

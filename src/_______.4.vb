@@ -552,7 +552,7 @@ Partial Public Class 採購單歷史檔案
         Set_清單2()
     End Sub
 
-    Private Sub 語轉扭_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 語轉扭_bt_Click(sender As Object, e As EventArgs) Handles 語轉扭_bt.Click
         Set_供應商清單()
         Set_清單1()
         Set_清單2()

@@ -1,0 +1,21 @@
+#!/usr/bin/env bash
+# Builds the program, the stand-ins and the tests, then runs the tests under Mono inside Xvfb.
+# Prints "N passed, N failed" last; exits non-zero when the build or a test fails.
+set -uo pipefail
+cd "$(dirname "$0")"
+dotnet build tests/FHERPSYS.Tests.vbproj -nologo -v q -clp:ErrorsOnly || exit 1
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
+runner="$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+export MONO_IOMAP=all
+log=$(mktemp)
+xvfb-run -a -s "-screen 0 1920x1200x24" mono "$runner" tests/bin/Debug/net48/FH_ERP_SYS.Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$log"
+summary=$(grep -E "Total: [0-9]+" "$log" | tail -1)
+total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$summary")
+failed=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$summary")
+errors=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$summary")
+skipped=$(sed -E 's/.*Skipped: ([0-9]+).*/\1/' <<<"$summary")
+rm -f "$log"
+if [ -z "$summary" ]; then echo "0 passed, 1 failed"; exit 1; fi
+failed=$((failed + errors))
+echo "$((total - failed - skipped)) passed, $failed failed"
+[ "$failed" -eq 0 ]

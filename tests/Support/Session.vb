@@ -1,0 +1,48 @@
+''' <summary>
+''' Starts the program the way a user does: LoginForm1 probes the server, checks the version and
+''' the computer binding (registering this computer through the admin code and 系統綁定電腦資訊 the
+''' first time, as the program asks), then logs in through its OK button.
+''' </summary>
+Public Module Session
+    Public Const AdminCode As String = "<ADMIN_CODE>"
+
+    ''' <summary>Shows LoginForm1 and waits until its start-up checks have run.</summary>
+    Public Sub OpenLogin()
+        Db.Start()
+        Ui.Reset()
+        Ui.WhenShown(Of 輸入密碼)(Sub(f)
+                                   f.密碼_tb.Text = AdminCode
+                                   f.確定_bt.PerformClick()
+                               End Sub)
+        Ui.WhenShown(Of 系統綁定電腦資訊)(Sub(f)
+                                       f.電腦註冊_tb.PerformClick()
+                                       f.Close()
+                                   End Sub)
+        Ui.Run(Sub()
+                   If Ui.Forms.FH_ERP_SYS.Visible Then Ui.Forms.FH_ERP_SYS.登出()
+                   Ui.Forms.LoginForm1.Show()
+               End Sub)
+        If Not Ui.WaitFor(Function() Ui.Forms.LoginForm1.資料庫版本號_lb.Text.EndsWith(全域變數.版本) AndAlso Not Ui.Forms.LoginForm1.Timer1.Enabled, 20000) Then
+            Throw New Exception("LoginForm1 did not finish its start-up checks: " & String.Join(" | ", Ui.Messages))
+        End If
+        Ui.Reset()
+    End Sub
+
+    ''' <summary>Types account and password into LoginForm1 and presses OK.</summary>
+    Public Sub Login(account As String, password As String)
+        Ui.Run(Sub()
+                   Ui.Forms.LoginForm1.帳號_rtb.Text = account
+                   Ui.Forms.LoginForm1.密碼_rtb.Text = password
+                   Ui.Forms.LoginForm1.OK.PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>Opens the program and logs in as the seeded administrator; the main form is then shown.</summary>
+    Public Sub LoginAsAdmin()
+        OpenLogin()
+        Login("admin", "admin")
+        If Not Ui.Run(Function() Ui.Forms.FH_ERP_SYS.Visible) Then
+            Throw New Exception("the main form did not open: " & String.Join(" | ", Ui.Messages))
+        End If
+    End Sub
+End Module
