@@ -8,7 +8,7 @@ Imports System.Data.SqlClient
 ''' Starts the SQL Server stand-in (stubs/SqlServer) once per test run on a free loopback port with a
 ''' fresh data folder, and points the program's server settings at it.
 ''' </summary>
-Public Module Db
+Friend Module Db
     Private server As Process
     Public Port As Integer
     Public DataFolder As String
@@ -34,14 +34,18 @@ Public Module Db
                    Global.FH_ERP_SYS.My.MySettings.Default.公司伺服器 = address
                    Global.FH_ERP_SYS.My.MySettings.Default.測試伺服器 = address
                    Global.FH_ERP_SYS.My.MySettings.Default.SCADA伺服器 = address
-                   FH_ERP_SYS.全域變數.登入人IP = address
+                   全域變數.登入人IP = address
                    SQL_連線字串.SQL_連線字串_主機()
                    SQL_連線字串.SQL_連線字串_正式_工程SQL()
                End Sub)
     End Sub
 
     ''' <summary>Runs a statement against a catalog, outside the program, to set up or check data.</summary>
-    Public Function Query(sql As String, Optional catalog As String = "FENRADEX-ERP-SYS", Optional ParamArray args As Object()) As DataTable
+    Public Function Query(sql As String, ParamArray args As Object()) As DataTable
+        Return QueryIn("FENRADEX-ERP-SYS", sql, args)
+    End Function
+
+    Public Function QueryIn(catalog As String, sql As String, ParamArray args As Object()) As DataTable
         Start()
         Using c As New SqlConnection("Data Source=127.0.0.1," & Port & ";Initial Catalog=" & catalog & ";User ID=t;Password=t;Pooling=false")
             c.Open()
@@ -59,7 +63,7 @@ Public Module Db
     End Function
 
     Public Function Scalar(sql As String, ParamArray args As Object()) As Object
-        Dim t = Query(sql, "FENRADEX-ERP-SYS", args)
+        Dim t = Query(sql, args)
         Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
     End Function
 End Module

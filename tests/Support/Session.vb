@@ -3,7 +3,7 @@
 ''' the computer binding (registering this computer through the admin code and 系統綁定電腦資訊 the
 ''' first time, as the program asks), then logs in through its OK button.
 ''' </summary>
-Public Module Session
+Friend Module Session
     Public Const AdminCode As String = "<ADMIN_CODE>"
 
     ''' <summary>Shows LoginForm1 and waits until its start-up checks have run.</summary>

@@ -7,7 +7,7 @@ Imports System.Threading
 ''' Ui.Run. A timer on that thread answers the modal windows the code opens (MsgBox, InputBox, the
 ''' program's own dialogs) from the scripts a test gives, and records what they said.
 ''' </summary>
-Public Module Ui
+Friend Module Ui
     Private marshal As Control
     Private ReadOnly started As New ManualResetEvent(False)
     Private WithEvents driver As System.Windows.Forms.Timer
@@ -132,7 +132,8 @@ Public Module Ui
                 If i >= 0 Then handler = handlers(i).Value : handlers.RemoveAt(i)
             End SyncLock
             If handler IsNot Nothing Then
-                handler(f)
+                ' Posted, so this tick returns first and the timer can answer what the handler opens.
+                marshal.BeginInvoke(New MethodInvoker(Sub() handler(f)))
             ElseIf f.GetType().Assembly Is GetType(Form).Assembly AndAlso f.Controls.OfType(Of TextBox)().Any() Then
                 ' Microsoft.VisualBasic's InputBox: a plain Form with a TextBox and OK/Cancel.
                 Dim answer = If(Inputs.Count > 0, Inputs.Dequeue(), Nothing)
