@@ -45,4 +45,12 @@ Friend Module Session
             Throw New Exception("the main form did not open: " & String.Join(" | ", Ui.Messages))
         End If
     End Sub
+    ''' <summary>Clicks the main form's menu item that opens the named form (e.g. "物料資料庫").</summary>
+    Public Sub OpenMenu(formName As String)
+        Ui.Run(Sub()
+                   Dim item = CType(Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.Find(formName & "_tsm", True).Single(), ToolStripMenuItem)
+                   item.PerformClick()
+               End Sub)
+        Ui.Pump(300)
+    End Sub
 End Module

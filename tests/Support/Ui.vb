@@ -107,6 +107,20 @@ Friend Module Ui
         Answers.Clear()
     End Sub
 
+    ''' <summary>Raises a control's event the way Windows Forms does, through its protected On(Event) method.</summary>
+    Public Sub Raise(control As Object, onMethod As String, args As EventArgs)
+        control.GetType().GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
+    End Sub
+
+    ''' <summary>A user's click on a grid cell: selects it and raises CellClick and CellContentClick.</summary>
+    Public Sub ClickCell(grid As DataGridView, rowIndex As Integer, Optional column As Object = 0)
+        Dim col = If(TypeOf column Is String, grid.Columns(CStr(column)).Index, CInt(column))
+        If rowIndex >= 0 Then grid.CurrentCell = grid.Rows(rowIndex).Cells(col)
+        Dim args As New DataGridViewCellEventArgs(col, rowIndex)
+        Raise(grid, "OnCellClick", args)
+        Raise(grid, "OnCellContentClick", args)
+    End Sub
+
     Public Function LastMessage() As String
         Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
     End Function
