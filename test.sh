@@ -5,10 +5,13 @@ set -uo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/FHERPSYS.Tests.vbproj -nologo -v q -clp:ErrorsOnly || exit 1
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
-runner="$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
+# The runner runs from the tests' folder, so the program's Application.StartupPath is that folder.
+out=tests/bin/Debug/net48
+cp "$packages"/xunit.runner.console/2.9.3/tools/net472/* "$out"/
+runner="$out/xunit.console.exe"
 export MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf"
 log=$(mktemp)
-xvfb-run -a -s "-screen 0 1920x1200x24" mono "$runner" tests/bin/Debug/net48/FH_ERP_SYS.Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$log"
+xvfb-run -a -s "-screen 0 1920x1200x24" mono "$runner" "$out/FH_ERP_SYS.Tests.dll" -noshadow -noappdomain -parallel none "$@" 2>&1 | tee "$log"
 summary=$(grep -E "Total: [0-9]+" "$log" | tail -1)
 total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$summary")
 failed=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$summary")

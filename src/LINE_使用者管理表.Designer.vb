@@ -172,7 +172,7 @@ Partial Class LINE_使用者管理表
         '
         Me.LINE使用者清單_dgv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LINE使用者清單_dgv.AllowUserToAddRows = False
-        Me.LINE使用者清單_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.LINE使用者清單_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.LINE使用者清單_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.LINE使用者清單_dgv.ReadOnly = True
         Me.LINE使用者清單_dgv.Location = New System.Drawing.Point(400, 110)

@@ -54,7 +54,7 @@ Partial Public Class 專案項目BOM表
     ''' None of these fields has an initializer, so they start as Nothing, False or 0. Any code that
     ''' reads them before they are set gets those defaults.
     ''' </summary>
-    Private ds4 As DataSet
+    Private ds4 As New DataSet
     Private KKK2 As String
     Private 物料規格 As String
     Private ESTR As String

@@ -207,6 +207,8 @@ Partial Class 專案項目BOM表
         物料清單_dgv.RowTemplate.Height = 24
         物料清單_dgv.Size = New Size(463, 317)
         物料清單_dgv.TabIndex = 1338
+        ' Its query carries the picture field 圖檔: the image column is made under Mono too
+        Mono圖片欄.補圖片欄(物料清單_dgv)
         ' 
         ' 大間距_ch
         ' 

@@ -34,7 +34,10 @@ Public Class 專案項目BOM表_選擇群組
     Private Sub 群組碼中_cb_Click(sender As Object, e As EventArgs) Handles 群組碼中_cb.Click
         CB選擇清單(群組碼中_cb, 群組碼中_cb.Text)
     End Sub
-    Private Sub 群組碼中_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 群組碼中_cb.TextChanged
+    Private Sub 群組碼中_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 群組碼中_cb.TextChanged, 群組碼中_cb.SelectedIndexChanged
+        ' Load's reset (Text = "") of a reopened dialog is no pick. Mono raises only SelectedIndexChanged
+        ' when a pick puts back the text the list had before the reset.
+        If 群組碼中_cb.SelectedIndex = -1 Then Exit Sub
         ' Only the visible list acts here. Setting the other list's index below fires that list's
         ' TextChanged, and the language check stops its handler from also closing.
         If 系統語言 = "繁體中文" Then
@@ -49,7 +52,8 @@ Public Class 專案項目BOM表_選擇群組
     Private Sub 群組碼印_cb_Click(sender As Object, e As EventArgs) Handles 群組碼印_cb.Click
         CB選擇清單(群組碼印_cb, 群組碼印_cb.Text)
     End Sub
-    Private Sub 群組碼印_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 群組碼印_cb.TextChanged
+    Private Sub 群組碼印_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 群組碼印_cb.TextChanged, 群組碼印_cb.SelectedIndexChanged
+        If 群組碼印_cb.SelectedIndex = -1 Then Exit Sub
         If 系統語言 <> "繁體中文" Then
             群組碼中_cb.SelectedIndex = 群組碼印_cb.SelectedIndex
             群組碼_cb.SelectedIndex = 群組碼印_cb.SelectedIndex

@@ -443,7 +443,7 @@ Partial Public Class 採購單驗收
         ToolTip1.SetToolTip(確定收貨_bt, "確定收貨-物料入倉 (入庫)")
     End Sub
     Private Sub 直送工地_bt_MouseEnter(sender As Object, e As EventArgs) Handles 直送工地_bt.MouseEnter
-        ToolTip1.SetToolTip(確定收貨_bt, "確定收貨-直接使用 (無入庫)")
+        ToolTip1.SetToolTip(直送工地_bt, "確定收貨-直接使用 (無入庫)")
     End Sub
     Private Sub 開立指定入庫單_bt_MouseEnter(sender As Object, e As EventArgs) Handles 開立指定入庫單_bt.MouseEnter
         ToolTip1.SetToolTip(開立指定入庫單_bt, "開立指定入庫單")

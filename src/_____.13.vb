@@ -505,10 +505,10 @@ Partial Public Class 請購單核准
             請購單作廢_bt.Enabled = False
         End If
 
-        ' The warehouse is taken from the first detail row's 備註. With no detail rows, the dropdown
+        ' The warehouse is taken from the first detail row's 倉名 (its 用途 warehouse). With no detail rows, the dropdown
         ' is reloaded and the warehouse fields are cleared.
         If 請購明細_dgv.Rows.Count > 0 Then
-            指定倉庫_cb.Text = 請購明細_dgv.Rows(0).Cells("備註").Value.ToString
+            指定倉庫_cb.Text = 請購明細_dgv.Rows(0).Cells("倉名").Value.ToString
         Else
             Call ComboBox1下拉表單資料載入()
             倉庫編號_tb.Text = ""
@@ -555,7 +555,7 @@ Partial Public Class 請購單核准
             作業選擇()
 
             If 請購明細_dgv.Rows.Count > 0 Then
-                指定倉庫_cb.Text = 請購明細_dgv.Rows(0).Cells("備註").Value.ToString
+                指定倉庫_cb.Text = 請購明細_dgv.Rows(0).Cells("倉名").Value.ToString
             Else
                 Call ComboBox1下拉表單資料載入()
                 倉庫編號_tb.Text = ""

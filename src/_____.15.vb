@@ -39,6 +39,17 @@ Partial Public Class 請購單核准
 
     End Sub
 
+    ' A line's click puts its material picture in 物料圖_pb (which nothing else fills), as 請購單申請 does.
+    Private Sub 請購明細_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 請購明細_dgv.CellClick
+        If e.RowIndex = -1 Then Exit Sub
+        物料圖_pb.Image = Nothing
+        PA1 = 請購明細_dgv.Rows(e.RowIndex).Cells("群組碼").Value.ToString
+        PA2 = 請購明細_dgv.Rows(e.RowIndex).Cells("群組原則").Value.ToString
+        Call SQL_倉儲系統管理.SQL_物料圖庫_圖檔讀取()
+        If dr.Read AndAlso Not IsDBNull(dr("圖檔")) Then 物料圖_pb.Image = Image.FromStream(New System.IO.MemoryStream(CType(dr("圖檔"), Byte())))
+        conn.Close()
+    End Sub
+
     Private Sub 詳細資料2_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 詳細資料2_ch.CheckedChanged
         If 詳細資料2_ch.Checked = True Then
             詳細資料2_ch.Checked = True
@@ -158,8 +169,7 @@ Partial Public Class 請購單核准
         xlSheet.Range("C5").Value = "申請人：" & 申請人_tb.Text
         xlSheet.Range("D5").Value = "申請日期：" & Format(申請日期_dtp.Value, "yyyy/MM/dd")
         xlSheet.Range("B6").Value = "合約號：" & 合約號_tb.Text
-        xlSheet.Range("C6").Value = "部門：" & 申請人部門_tb.Text & " " & 申請人課別_tb.Text & " " & 申請人組別_tb.Text
-        xlSheet.Range("D6").Value = "需求日期：" & 需求日期_dtp.Text.Trim
+        xlSheet.Range("C6").Value = "需求日期：" & If(需求日期_dtp.Text.Trim = "", "", Format(需求日期_dtp.Value, "yyyy/MM/dd"))
         xlSheet.Range("B7").Value = "使用地點：" & 指定倉庫_cb.Text
         xlSheet.Range("C7").Value = "核准人：" & 審核_tb.Text
         xlSheet.Range("D7").Value = "備註：" & 備註_tb.Text

@@ -317,7 +317,10 @@ Partial Public Class 請購單申請
             已作廢1_rb.Checked = False
             已審核1_rb.Checked = False
 
+            ' 開立 empties 請購明細_dgv, so the lines to copy are put back after it
+            Dim 複製來源 As Object = 請購明細_dgv.DataSource
             開立建築物料請購單_bt.PerformClick()
+            請購明細_dgv.DataSource = 複製來源
 
 
             資料數 = 請購明細_dgv.Rows.Count

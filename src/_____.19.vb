@@ -82,7 +82,7 @@ Public Class 市構件分類
             ' triggers that screen's read button.
             If 舊群組開啟位置 = "物料採購統計表" Then
                 PA1 = 規則_tb.Text
-                物料採購統計表.讀取_bt.PerformClick()
+                InvokeOnClick(物料採購統計表.讀取_bt, EventArgs.Empty)
             End If
         End If
     End Sub
@@ -100,15 +100,15 @@ Public Class 市構件分類
             If 舊群組開啟位置 = "物料資料庫" Then
                 ' 精準 is set with PA1 so the target screen searches for the exact code.
                 PA1 = 規則_tb.Text : 精準 = True
-                物料資料庫.關鍵字_bt.PerformClick()
+                InvokeOnClick(物料資料庫.關鍵字_bt, EventArgs.Empty)
             End If
             If 舊群組開啟位置 = "專案項目BOM表" Then
                 PA1 = 規則_tb.Text : 精準 = True
-                專案項目BOM表.關鍵字_bt.PerformClick()
+                InvokeOnClick(專案項目BOM表.關鍵字_bt, EventArgs.Empty)
             End If
             If 舊群組開啟位置 = "請購單申請" Then
                 PA1 = 規則_tb.Text : 精準 = True
-                請購單申請.關鍵字_bt.PerformClick()
+                InvokeOnClick(請購單申請.關鍵字_bt, EventArgs.Empty)
             End If
         End If
     End Sub
@@ -126,11 +126,11 @@ Public Class 市構件分類
                 ' fields with the level-2 "code-name" and the name fields with this level's name.
                 If 物料資料庫.改料號原則_ts.Checked = False Then
                     PA1 = 規則_tb.Text : 精準 = True
-                    物料資料庫.關鍵字_bt.PerformClick()
+                    InvokeOnClick(物料資料庫.關鍵字_bt, EventArgs.Empty)
 
                 Else
                     PA1 = 規則_tb.Text : 精準 = True
-                    物料資料庫.關鍵字_bt.PerformClick()
+                    InvokeOnClick(物料資料庫.關鍵字_bt, EventArgs.Empty)
                     物料資料庫.群組碼1_tb.Text = B2_tb.Text & "-" & C2_tb.Text
                     物料資料庫.品名1_tb.Text = ""
                     物料資料庫.品名2_tb.Text = ""
@@ -145,11 +145,11 @@ Public Class 市構件分類
             End If
             If 舊群組開啟位置 = "專案項目BOM表" Then
                 PA1 = 規則_tb.Text : 精準 = True
-                專案項目BOM表.關鍵字_bt.PerformClick()
+                InvokeOnClick(專案項目BOM表.關鍵字_bt, EventArgs.Empty)
             End If
             If 舊群組開啟位置 = "請購單申請" Then
                 PA1 = 規則_tb.Text : 精準 = True
-                請購單申請.關鍵字_bt.PerformClick()
+                InvokeOnClick(請購單申請.關鍵字_bt, EventArgs.Empty)
             End If
         End If
     End Sub
@@ -452,7 +452,7 @@ Public Class 市構件分類
                         conn.Close() : PA49 = ""
                         ' Refreshes the material screen only when this form was opened from it.
                         If 舊群組開啟位置 = "物料資料庫" Then
-                            物料資料庫.市購新增_bt.PerformClick()
+                            InvokeOnClick(物料資料庫.市購新增_bt, EventArgs.Empty)
                         End If
                     End If
                 End If
@@ -489,18 +489,18 @@ Public Class 市構件分類
                     共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改0_11() : CmdSet_For_dr()  '0:修改後為空值
                     共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改0_21() : CmdSet_For_dr()
                     共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改0_31() : CmdSet_For_dr()
-                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改1() : CmdSet_For_dr() '1.修改群組碼
-                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改2() : CmdSet_For_dr() '2.修改品名1
-                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改3() : CmdSet_For_dr() '3.修改品名2
-                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改4() : CmdSet_For_dr() '4.修改品名3 
-                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改5() : CmdSet_For_dr() '5.修改物料原則
-                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改6() : CmdSet_For_dr() '6.修改物料原則
-                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改7() : CmdSet_For_dr() '7.修改物料原則
-                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改8() : CmdSet_For_dr() '8.修改物料原則
+                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改11() : CmdSet_For_dr() '1.修改群組碼
+                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改21() : CmdSet_For_dr() '2.修改品名1
+                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改31() : CmdSet_For_dr() '3.修改品名2
+                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改41() : CmdSet_For_dr() '4.修改品名3 
+                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改51() : CmdSet_For_dr() '5.修改物料原則
+                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改61() : CmdSet_For_dr() '6.修改物料原則
+                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改71() : CmdSet_For_dr() '7.修改物料原則
+                    共用() : SQL_倉儲系統管理.SQL_物料資料庫_群組碼修改81() : CmdSet_For_dr() '8.修改物料原則
                     ' The updates below refresh the material screen only when it opened this form.
                     conn.Close()
                     If 舊群組開啟位置 = "物料資料庫" Then
-                        物料資料庫.市購新增_bt.PerformClick()
+                        InvokeOnClick(物料資料庫.市購新增_bt, EventArgs.Empty)
                     End If
                 End If
             End If

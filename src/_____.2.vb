@@ -405,9 +405,9 @@ Partial Public Class 採購單編輯
             尋價日期_tb.Text = 採購單_dgv.Item(7, e.RowIndex).Value.ToString
             手動號碼_tb.Text = 採購單_dgv.Item(18, e.RowIndex).Value.ToString
 
-            If Microsoft.VisualBasic.Left(採購單號_tb.Text, 3) = "VELVANOR" Then
+            If Microsoft.VisualBasic.Left(採購單號_tb.Text, 8) = "VELVANOR" Then
                 選擇公司_cb.Text = "PT MIVENO INDUSTRIAL"
-            ElseIf Microsoft.VisualBasic.Left(採購單號_tb.Text, 3) = "VALMELOR" Then
+            ElseIf Microsoft.VisualBasic.Left(採購單號_tb.Text, 8) = "VALMELOR" Then
                 選擇公司_cb.Text = "PT ZALRILOR"
             End If
 

@@ -363,8 +363,8 @@ Partial Public Class 物料資料庫
             資料數 = 物料明細2_dgv.Rows.Count
             Call MyMod.進度條()
 
-            ' Column 15 is the selection checkbox; only ticked rows are copied.
-            If 物料明細2_dgv.Item(15, i).Value = True Then
+            ' The 選擇 checkbox column; only ticked rows are copied.
+            If 物料明細2_dgv.Item("選擇", i).Value = True Then
 
 
                 ' The highest suffix is read again for every selected row, so each copy inserted

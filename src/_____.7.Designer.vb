@@ -396,5 +396,11 @@ Partial Class 物料資料庫
         批量刪除_bt.UseVisualStyleBackColor = True
         ' 計算分流 (enabled in Shown; its Tick turns it off again and loads the lists and the SYSTEM report)
         計算分流.Interval = 100
+        ' The grids whose queries carry a picture field get its image column under Mono too
+        Mono圖片欄.補圖片欄(物料資訊1_dgv)
+        Mono圖片欄.補圖片欄(物料資訊2_dgv)
+        Mono圖片欄.補圖片欄(物料資訊3_dgv)
+        Mono圖片欄.補圖片欄(物料資訊4_dgv)
+        Mono圖片欄.補圖片欄(新群組_物料_dgv)
     End Sub
 End Class

@@ -252,6 +252,8 @@ Partial Class 請購單申請
         Me.SplitContainer1.Panel2.Controls.Add(Me.項次_tb)
         Me.SplitContainer1.Panel2.Controls.Add(Me.Label1)
         Me.SplitContainer1.Panel2.Controls.Add(Me.備註_tb)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Label40)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.合約號_tb)
         Me.SplitContainer1.Panel2.Controls.Add(Me.開立建築物料請購單_bt)
         Me.SplitContainer1.Panel2.Controls.Add(Me.申請完成_bt)
         Me.SplitContainer1.Panel2.Controls.Add(Me.送出_bt)
@@ -388,7 +390,7 @@ Partial Class 請購單申請
         Me.物料清單1_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.物料清單1_dgv.Location = New System.Drawing.Point(6, 36)
         Me.物料清單1_dgv.Name = "物料清單1_dgv"
-        Me.物料清單1_dgv.Size = New System.Drawing.Size(620, 300)
+        Me.物料清單1_dgv.Size = New System.Drawing.Size(620, 200)
         '
         '物料_p
         '
@@ -406,54 +408,54 @@ Partial Class 請購單申請
         Me.物料_p.Controls.Add(Me.申請數1_nud)
         Me.物料_p.Controls.Add(Me.新增1_bt)
         Me.物料_p.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.物料_p.Location = New System.Drawing.Point(6, 340)
+        Me.物料_p.Location = New System.Drawing.Point(6, 240)
         Me.物料_p.Name = "物料_p"
-        Me.物料_p.Size = New System.Drawing.Size(620, 444)
+        Me.物料_p.Size = New System.Drawing.Size(620, 544)
         '
         '物料規格1_dgv
         '
-        Me.物料規格1_dgv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.物料規格1_dgv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.物料規格1_dgv.AllowUserToAddRows = False
         Me.物料規格1_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.物料規格1_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.物料規格1_dgv.Location = New System.Drawing.Point(0, 0)
+        Me.物料規格1_dgv.Location = New System.Drawing.Point(0, 152)
         Me.物料規格1_dgv.Name = "物料規格1_dgv"
-        Me.物料規格1_dgv.Size = New System.Drawing.Size(620, 250)
+        Me.物料規格1_dgv.Size = New System.Drawing.Size(620, 392)
         '
         '物料圖1_pb
         '
         Me.物料圖1_pb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.物料圖1_pb.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.物料圖1_pb.TabStop = False
-        Me.物料圖1_pb.Location = New System.Drawing.Point(0, 256)
+        Me.物料圖1_pb.Location = New System.Drawing.Point(0, 0)
         Me.物料圖1_pb.Name = "物料圖1_pb"
-        Me.物料圖1_pb.Size = New System.Drawing.Size(200, 180)
+        Me.物料圖1_pb.Size = New System.Drawing.Size(160, 146)
         '
         '料號1_lb
         '
         Me.料號1_lb.AutoSize = True
-        Me.料號1_lb.Location = New System.Drawing.Point(210, 260)
+        Me.料號1_lb.Location = New System.Drawing.Point(170, 4)
         Me.料號1_lb.Name = "料號1_lb"
         Me.料號1_lb.Text = "料號"
         '
         '料號1_tb
         '
         Me.料號1_tb.ReadOnly = True
-        Me.料號1_tb.Location = New System.Drawing.Point(290, 256)
+        Me.料號1_tb.Location = New System.Drawing.Point(250, 0)
         Me.料號1_tb.Name = "料號1_tb"
-        Me.料號1_tb.Size = New System.Drawing.Size(220, 24)
+        Me.料號1_tb.Size = New System.Drawing.Size(200, 24)
         '
         '最大庫存量1_lb
         '
         Me.最大庫存量1_lb.AutoSize = True
-        Me.最大庫存量1_lb.Location = New System.Drawing.Point(210, 290)
+        Me.最大庫存量1_lb.Location = New System.Drawing.Point(170, 34)
         Me.最大庫存量1_lb.Name = "最大庫存量1_lb"
         Me.最大庫存量1_lb.Text = "最大庫存量"
         '
         '最大庫存量1_tb
         '
         Me.最大庫存量1_tb.ReadOnly = True
-        Me.最大庫存量1_tb.Location = New System.Drawing.Point(290, 286)
+        Me.最大庫存量1_tb.Location = New System.Drawing.Point(250, 30)
         Me.最大庫存量1_tb.Name = "最大庫存量1_tb"
         Me.最大庫存量1_tb.Size = New System.Drawing.Size(100, 24)
         Me.最大庫存量1_tb.Text = "0"
@@ -461,14 +463,14 @@ Partial Class 請購單申請
         '庫存量1_lb
         '
         Me.庫存量1_lb.AutoSize = True
-        Me.庫存量1_lb.Location = New System.Drawing.Point(210, 320)
+        Me.庫存量1_lb.Location = New System.Drawing.Point(170, 64)
         Me.庫存量1_lb.Name = "庫存量1_lb"
         Me.庫存量1_lb.Text = "庫存量"
         '
         '庫存量1_tb
         '
         Me.庫存量1_tb.ReadOnly = True
-        Me.庫存量1_tb.Location = New System.Drawing.Point(290, 316)
+        Me.庫存量1_tb.Location = New System.Drawing.Point(250, 60)
         Me.庫存量1_tb.Name = "庫存量1_tb"
         Me.庫存量1_tb.Size = New System.Drawing.Size(100, 24)
         Me.庫存量1_tb.Text = "0"
@@ -476,14 +478,14 @@ Partial Class 請購單申請
         '可申請1_lb
         '
         Me.可申請1_lb.AutoSize = True
-        Me.可申請1_lb.Location = New System.Drawing.Point(210, 350)
+        Me.可申請1_lb.Location = New System.Drawing.Point(170, 94)
         Me.可申請1_lb.Name = "可申請1_lb"
         Me.可申請1_lb.Text = "可申請"
         '
         '可申請1_tb
         '
         Me.可申請1_tb.ReadOnly = True
-        Me.可申請1_tb.Location = New System.Drawing.Point(290, 346)
+        Me.可申請1_tb.Location = New System.Drawing.Point(250, 90)
         Me.可申請1_tb.Name = "可申請1_tb"
         Me.可申請1_tb.Size = New System.Drawing.Size(100, 24)
         Me.可申請1_tb.Text = "0"
@@ -491,22 +493,22 @@ Partial Class 請購單申請
         '申請數1_lb
         '
         Me.申請數1_lb.AutoSize = True
-        Me.申請數1_lb.Location = New System.Drawing.Point(210, 380)
+        Me.申請數1_lb.Location = New System.Drawing.Point(170, 124)
         Me.申請數1_lb.Name = "申請數1_lb"
         Me.申請數1_lb.Text = "申請數"
         '
         '申請數1_nud
         '
         Me.申請數1_nud.Maximum = New Decimal(New Integer() {999999, 0, 0, 0})
-        Me.申請數1_nud.Location = New System.Drawing.Point(290, 376)
+        Me.申請數1_nud.Location = New System.Drawing.Point(250, 120)
         Me.申請數1_nud.Name = "申請數1_nud"
         Me.申請數1_nud.Size = New System.Drawing.Size(100, 24)
         '
         '新增1_bt
         '
-        Me.新增1_bt.Location = New System.Drawing.Point(400, 372)
+        Me.新增1_bt.Location = New System.Drawing.Point(360, 117)
         Me.新增1_bt.Name = "新增1_bt"
-        Me.新增1_bt.Size = New System.Drawing.Size(120, 30)
+        Me.新增1_bt.Size = New System.Drawing.Size(110, 30)
         Me.新增1_bt.Text = "加入請購單"
         Me.新增1_bt.UseVisualStyleBackColor = True
         '
@@ -638,48 +640,48 @@ Partial Class 請購單申請
         Me.請購單號_tb.ReadOnly = True
         Me.請購單號_tb.Location = New System.Drawing.Point(70, 6)
         Me.請購單號_tb.Name = "請購單號_tb"
-        Me.請購單號_tb.Size = New System.Drawing.Size(170, 24)
+        Me.請購單號_tb.Size = New System.Drawing.Size(150, 24)
         '
         '申請人_lb
         '
         Me.申請人_lb.AutoSize = True
-        Me.申請人_lb.Location = New System.Drawing.Point(250, 10)
+        Me.申請人_lb.Location = New System.Drawing.Point(228, 10)
         Me.申請人_lb.Name = "申請人_lb"
         Me.申請人_lb.Text = "申請人"
         '
         '申請人_tb
         '
         Me.申請人_tb.ReadOnly = True
-        Me.申請人_tb.Location = New System.Drawing.Point(300, 6)
+        Me.申請人_tb.Location = New System.Drawing.Point(274, 6)
         Me.申請人_tb.Name = "申請人_tb"
-        Me.申請人_tb.Size = New System.Drawing.Size(110, 24)
+        Me.申請人_tb.Size = New System.Drawing.Size(100, 24)
         '
         '申請日期_lb
         '
         Me.申請日期_lb.AutoSize = True
-        Me.申請日期_lb.Location = New System.Drawing.Point(420, 10)
+        Me.申請日期_lb.Location = New System.Drawing.Point(382, 10)
         Me.申請日期_lb.Name = "申請日期_lb"
         Me.申請日期_lb.Text = "申請日期"
         '
         '申請日期_dtp
         '
         Me.申請日期_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Short
-        Me.申請日期_dtp.Location = New System.Drawing.Point(480, 6)
+        Me.申請日期_dtp.Location = New System.Drawing.Point(440, 6)
         Me.申請日期_dtp.Name = "申請日期_dtp"
-        Me.申請日期_dtp.Size = New System.Drawing.Size(130, 24)
+        Me.申請日期_dtp.Size = New System.Drawing.Size(120, 24)
         '
         '需求日期_lb
         '
         Me.需求日期_lb.AutoSize = True
-        Me.需求日期_lb.Location = New System.Drawing.Point(620, 10)
+        Me.需求日期_lb.Location = New System.Drawing.Point(568, 10)
         Me.需求日期_lb.Name = "需求日期_lb"
         Me.需求日期_lb.Text = "需求日期"
         '
         '需求日期_dtp
         '
-        Me.需求日期_dtp.Location = New System.Drawing.Point(680, 6)
+        Me.需求日期_dtp.Location = New System.Drawing.Point(626, 6)
         Me.需求日期_dtp.Name = "需求日期_dtp"
-        Me.需求日期_dtp.Size = New System.Drawing.Size(130, 24)
+        Me.需求日期_dtp.Size = New System.Drawing.Size(110, 24)
         '
         '指定倉庫_lb
         '
@@ -693,49 +695,49 @@ Partial Class 請購單申請
         Me.指定倉庫_cb.FormattingEnabled = True
         Me.指定倉庫_cb.Location = New System.Drawing.Point(70, 38)
         Me.指定倉庫_cb.Name = "指定倉庫_cb"
-        Me.指定倉庫_cb.Size = New System.Drawing.Size(170, 24)
+        Me.指定倉庫_cb.Size = New System.Drawing.Size(150, 24)
         '
         '倉庫編號_lb
         '
         Me.倉庫編號_lb.AutoSize = True
-        Me.倉庫編號_lb.Location = New System.Drawing.Point(250, 42)
+        Me.倉庫編號_lb.Location = New System.Drawing.Point(228, 42)
         Me.倉庫編號_lb.Name = "倉庫編號_lb"
         Me.倉庫編號_lb.Text = "倉庫編號"
         '
         '倉庫編號_tb
         '
         Me.倉庫編號_tb.ReadOnly = True
-        Me.倉庫編號_tb.Location = New System.Drawing.Point(310, 38)
+        Me.倉庫編號_tb.Location = New System.Drawing.Point(286, 38)
         Me.倉庫編號_tb.Name = "倉庫編號_tb"
-        Me.倉庫編號_tb.Size = New System.Drawing.Size(100, 24)
+        Me.倉庫編號_tb.Size = New System.Drawing.Size(88, 24)
         '
         '倉庫級別_lb
         '
         Me.倉庫級別_lb.AutoSize = True
-        Me.倉庫級別_lb.Location = New System.Drawing.Point(420, 42)
+        Me.倉庫級別_lb.Location = New System.Drawing.Point(382, 42)
         Me.倉庫級別_lb.Name = "倉庫級別_lb"
         Me.倉庫級別_lb.Text = "倉庫級別"
         '
         '倉庫級別_tb
         '
         Me.倉庫級別_tb.ReadOnly = True
-        Me.倉庫級別_tb.Location = New System.Drawing.Point(480, 38)
+        Me.倉庫級別_tb.Location = New System.Drawing.Point(440, 38)
         Me.倉庫級別_tb.Name = "倉庫級別_tb"
-        Me.倉庫級別_tb.Size = New System.Drawing.Size(60, 24)
+        Me.倉庫級別_tb.Size = New System.Drawing.Size(50, 24)
         '
         '項次_lb
         '
         Me.項次_lb.AutoSize = True
-        Me.項次_lb.Location = New System.Drawing.Point(550, 42)
+        Me.項次_lb.Location = New System.Drawing.Point(500, 42)
         Me.項次_lb.Name = "項次_lb"
         Me.項次_lb.Text = "項次"
         '
         '項次_tb
         '
         Me.項次_tb.ReadOnly = True
-        Me.項次_tb.Location = New System.Drawing.Point(590, 38)
+        Me.項次_tb.Location = New System.Drawing.Point(536, 38)
         Me.項次_tb.Name = "項次_tb"
-        Me.項次_tb.Size = New System.Drawing.Size(60, 24)
+        Me.項次_tb.Size = New System.Drawing.Size(50, 24)
         '
         'Label1
         '
@@ -748,7 +750,7 @@ Partial Class 請購單申請
         '
         Me.備註_tb.Location = New System.Drawing.Point(70, 70)
         Me.備註_tb.Name = "備註_tb"
-        Me.備註_tb.Size = New System.Drawing.Size(740, 24)
+        Me.備註_tb.Size = New System.Drawing.Size(460, 24)
         '
         '開立建築物料請購單_bt
         '
@@ -892,8 +894,6 @@ Partial Class 請購單申請
         Me.Panel1.Controls.Add(Me.群組編碼_cb)
         Me.Panel1.Controls.Add(Me.物料原則一_cb)
         Me.Panel1.Controls.Add(Me.物料原則二_cb)
-        Me.Panel1.Controls.Add(Me.Label40)
-        Me.Panel1.Controls.Add(Me.合約號_tb)
         Me.Panel1.Controls.Add(Me.項目流水1_tb)
         Me.Panel1.Controls.Add(Me.群組碼_cb)
         Me.Panel1.Controls.Add(Me.群組碼中_cb)
@@ -956,15 +956,15 @@ Partial Class 請購單申請
         'Label40
         '
         Me.Label40.AutoSize = True
-        Me.Label40.Location = New System.Drawing.Point(4, 98)
+        Me.Label40.Location = New System.Drawing.Point(540, 74)
         Me.Label40.Name = "Label40"
         Me.Label40.Text = "合約號"
         '
         '合約號_tb
         '
-        Me.合約號_tb.Location = New System.Drawing.Point(70, 94)
+        Me.合約號_tb.Location = New System.Drawing.Point(590, 70)
         Me.合約號_tb.Name = "合約號_tb"
-        Me.合約號_tb.Size = New System.Drawing.Size(120, 24)
+        Me.合約號_tb.Size = New System.Drawing.Size(140, 24)
         '
         '項目流水1_tb
         '
@@ -1061,6 +1061,8 @@ Partial Class 請購單申請
         Me.請購明細_dgv.Location = New System.Drawing.Point(342, 170)
         Me.請購明細_dgv.Name = "請購明細_dgv"
         Me.請購明細_dgv.Size = New System.Drawing.Size(588, 642)
+        Mono圖片欄.補圖片欄(Me.物料清單1_dgv)
+        Mono圖片欄.補圖片欄(Me.請購明細_dgv)
         '
         '請購單申請
         '

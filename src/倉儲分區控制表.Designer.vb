@@ -129,8 +129,9 @@ Partial Public Class 倉儲分區控制表
         '
         '倉儲分區控制表
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
         Me.ClientSize = New System.Drawing.Size(824, 460)
         Me.Text = "倉儲分區控制表"
         Me.Controls.Add(Me.倉儲分區_dgv)

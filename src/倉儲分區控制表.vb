@@ -53,11 +53,6 @@ Public Class 倉儲分區控制表
     ''' the same CXL state is refused.
     ''' </summary>
     Private Sub 修改_bt_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
-        If 倉名編號_tb.Text = "" Then
-            MsgBox("沒有選擇資料!!")
-            Exit Sub
-        End If
-
         SQL_倉儲系統管理.SQL_倉儲分區控制表_倉名查詢()
         If dr.Read Then
             conn.Close()
@@ -73,11 +68,6 @@ Public Class 倉儲分區控制表
     End Sub
 
     Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
-        If 倉名編號_tb.Text = "" Then
-            MsgBox("沒有選擇資料!!")
-            Exit Sub
-        End If
-
         SQL_倉儲系統管理.SQL_倉儲分區控制表_刪除()
         conn.Close()
         Call 清單()

@@ -89,17 +89,13 @@ Public Class 採購單二級核准
         清除()
     End Sub
 
-    '驗證碼不可空白, 也不可與其他採購單重複 (SQL_建築驗證碼)
+    '驗證碼不可與其他採購單重複 (SQL_建築驗證碼; 空白也算重複, 未核准的單據驗證碼都是空白)
     Private Function 驗證碼可用() As Boolean
-        If 驗證碼_tb.Text = "" Then
-            MsgBox("請輸入驗證碼!!")
-            Return False
-        End If
         PA20 = 驗證碼_tb.Text
         SQL_請採購系統管理.SQL_建築驗證碼()
         驗證碼可用 = Not dr.Read
         conn.Close()
-        If 驗證碼可用 = False Then MsgBox("驗證碼已使用, 請重新輸入!!")
+        If 驗證碼可用 = False Then MsgBox("資料重複，請從新輸入或檢查?")
     End Function
 
     Private Sub 作廢_bt_Click(sender As Object, e As EventArgs) Handles 作廢_bt.Click

@@ -48,7 +48,7 @@ Partial Public Class 採購單初級審核
         '採購單清單_dgv
         '
         Me.採購單清單_dgv.AllowUserToAddRows = False
-        Me.採購單清單_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.採購單清單_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.採購單清單_dgv.BackgroundColor = System.Drawing.Color.White
         Me.採購單清單_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.採購單清單_dgv.ReadOnly = True
@@ -213,7 +213,7 @@ Partial Public Class 採購單初級審核
         '明細_dgv
         '
         Me.明細_dgv.AllowUserToAddRows = False
-        Me.明細_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.明細_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.明細_dgv.BackgroundColor = System.Drawing.Color.White
         Me.明細_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.明細_dgv.ReadOnly = True
@@ -255,6 +255,8 @@ Partial Public Class 採購單初級審核
         CType(Me.明細_dgv, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        ' The lines' picture field gets its image column under Mono too
+        Mono圖片欄.補圖片欄(Me.明細_dgv)
 
     End Sub
 

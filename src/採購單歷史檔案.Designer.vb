@@ -842,6 +842,14 @@ Partial Public Class 採購單歷史檔案
         Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        ' The grids whose queries carry a picture field get its image column under Mono too
+        Mono圖片欄.補圖片欄(Me.已核准_dgv, True)
+        Mono圖片欄.補圖片欄(Me.明細_dgv)
+        Mono圖片欄.補圖片欄(Me.明細1_dgv)
+        ' and the grids whose code hides columns share their width among the visible ones
+        Mono填滿欄寬.填滿欄寬(Me.已核准_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.已作廢_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.明細_dgv)
 
     End Sub
 End Class

@@ -390,6 +390,7 @@ Partial Public Class 採購單編輯
         Me.折扣比_tb.Location = New System.Drawing.Point(5, 118)
         Me.折扣比_tb.Name = "折扣比_tb"
         Me.折扣比_tb.Size = New System.Drawing.Size(50, 23)
+        Me.折扣比_tb.Text = "0"
         Me.ToolTip1.SetToolTip(Me.折扣比_tb, "折扣比 %")
         '
         '折扣金額_tb
@@ -412,6 +413,7 @@ Partial Public Class 採購單編輯
         Me.稅金比_tb.Location = New System.Drawing.Point(265, 118)
         Me.稅金比_tb.Name = "稅金比_tb"
         Me.稅金比_tb.Size = New System.Drawing.Size(50, 23)
+        Me.稅金比_tb.Text = "10"
         Me.ToolTip1.SetToolTip(Me.稅金比_tb, "稅金比 %")
         '
         '稅金金額_tb
@@ -587,11 +589,12 @@ Partial Public Class 採購單編輯
         '
         '採購單編輯
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1500, 900)
         Me.Text = "採購單編輯"
         Me.Controls.Add(Me.SplitContainer1)
+        Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
         Me.Name = "採購單編輯"
         CType(Me.價錢_dgv, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.料號_dgv, System.ComponentModel.ISupportInitialize).EndInit()
@@ -610,6 +613,8 @@ Partial Public Class 採購單編輯
         Me.SplitContainer1.Panel2.ResumeLayout(False)
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.SplitContainer1.ResumeLayout(False)
+        ' The grids whose queries carry a picture field get its image column under Mono too
+        Mono圖片欄.補圖片欄(明細_dgv)
         Me.ResumeLayout(False)
 
     End Sub

@@ -226,7 +226,7 @@ Partial Public Class 採購單驗收
         Me.切換_ts.Location = New System.Drawing.Point(745, 8)
         Me.切換_ts.Name = "切換_ts"
         Me.切換_ts.Size = New System.Drawing.Size(160, 20)
-        Me.切換_ts.Text = "收貨後自動指定入庫"
+        Me.切換_ts.Text = "略過驗收完成訊息"
         '
         '切換1_ts
         '
@@ -595,7 +595,7 @@ Partial Public Class 採購單驗收
         Me.未入庫_dgv.ContextMenuStrip = Me.ContextMenuStrip2
         Me.未入庫_dgv.Location = New System.Drawing.Point(5, 36)
         Me.未入庫_dgv.Name = "未入庫_dgv"
-        Me.未入庫_dgv.Size = New System.Drawing.Size(1280, 450)
+        Me.未入庫_dgv.Size = New System.Drawing.Size(1280, 260)
         '
         '物料圖檔1_pb
         '
@@ -608,14 +608,14 @@ Partial Public Class 採購單驗收
         '指定入庫單號1_lb
         '
         Me.指定入庫單號1_lb.AutoSize = True
-        Me.指定入庫單號1_lb.Location = New System.Drawing.Point(310, 495)
+        Me.指定入庫單號1_lb.Location = New System.Drawing.Point(310, 305)
         Me.指定入庫單號1_lb.Name = "指定入庫單號1_lb"
         Me.指定入庫單號1_lb.Size = New System.Drawing.Size(80, 17)
         Me.指定入庫單號1_lb.Text = "指定入庫單號"
         '
         '指定入庫單號1_tb
         '
-        Me.指定入庫單號1_tb.Location = New System.Drawing.Point(395, 492)
+        Me.指定入庫單號1_tb.Location = New System.Drawing.Point(395, 302)
         Me.指定入庫單號1_tb.Name = "指定入庫單號1_tb"
         Me.指定入庫單號1_tb.Size = New System.Drawing.Size(160, 23)
         '
@@ -624,17 +624,17 @@ Partial Public Class 採購單驗收
         Me.入庫申請_dgv.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.入庫申請_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.入庫申請_dgv.ReadOnly = True
-        Me.入庫申請_dgv.Location = New System.Drawing.Point(5, 520)
+        Me.入庫申請_dgv.Location = New System.Drawing.Point(5, 330)
         Me.入庫申請_dgv.Name = "入庫申請_dgv"
-        Me.入庫申請_dgv.Size = New System.Drawing.Size(300, 308)
+        Me.入庫申請_dgv.Size = New System.Drawing.Size(300, 498)
         '
         '入庫明細_dgv
         '
         Me.入庫明細_dgv.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.入庫明細_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
-        Me.入庫明細_dgv.Location = New System.Drawing.Point(310, 520)
+        Me.入庫明細_dgv.Location = New System.Drawing.Point(310, 330)
         Me.入庫明細_dgv.Name = "入庫明細_dgv"
-        Me.入庫明細_dgv.Size = New System.Drawing.Size(1175, 308)
+        Me.入庫明細_dgv.Size = New System.Drawing.Size(1175, 498)
         '
         '無料明細_dgv
         '
@@ -811,8 +811,9 @@ Partial Public Class 採購單驗收
         '
         '採購單驗收
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
         Me.ClientSize = New System.Drawing.Size(1500, 900)
         Me.Text = "採購單驗收"
         Me.Controls.Add(Me.TabControl1)
@@ -842,6 +843,18 @@ Partial Public Class 採購單驗收
         Me.Panel1.PerformLayout()
         Me.TabControl1.ResumeLayout(False)
         Me.ResumeLayout(False)
+        ' The grids whose queries carry a picture field get its image column under Mono too
+        Mono圖片欄.補圖片欄(Me.明細_dgv)
+        Mono圖片欄.補圖片欄(Me.未入庫_dgv)
+        Mono圖片欄.補圖片欄(Me.入庫明細_dgv)
+        ' and the grids whose code hides columns share their width among the visible ones
+        Mono填滿欄寬.填滿欄寬(Me.已核准_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.明細_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.未入庫_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.入庫明細_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.無料明細_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.物料清單_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.物料規格_dgv)
 
     End Sub
 

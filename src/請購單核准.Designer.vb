@@ -180,7 +180,6 @@ Partial Class 請購單核准
         '
         'Panel1
         '
-        Me.Panel1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Panel1.Controls.Add(Me.請購單號_tb)
         Me.Panel1.Controls.Add(Me.申請人_tb)
         Me.Panel1.Controls.Add(Me.申請日期_dtp)
@@ -437,7 +436,6 @@ Partial Class 請購單核准
         '請購明細_dgv
         '
         Me.請購明細_dgv.AllowUserToAddRows = False
-        Me.請購明細_dgv.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.請購明細_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.請購明細_dgv.ContextMenuStrip = Me.ContextMenuStrip1
         Me.請購明細_dgv.Location = New System.Drawing.Point(450, 138)
@@ -448,7 +446,6 @@ Partial Class 請購單核准
         '
         '物料圖_pb
         '
-        Me.物料圖_pb.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.物料圖_pb.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.物料圖_pb.Location = New System.Drawing.Point(1421, 138)
         Me.物料圖_pb.Name = "物料圖_pb"
@@ -459,7 +456,6 @@ Partial Class 請購單核准
         '
         'PB1
         '
-        Me.PB1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PB1.Image = My.Resources.Resources.FHLOG01
         Me.PB1.Location = New System.Drawing.Point(1421, 300)
         Me.PB1.Name = "PB1"
@@ -472,7 +468,7 @@ Partial Class 請購單核准
         '請購明細1_dgv
         '
         Me.請購明細1_dgv.AllowUserToAddRows = False
-        Me.請購明細1_dgv.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.請購明細1_dgv.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.請購明細1_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.請購明細1_dgv.Location = New System.Drawing.Point(450, 624)
         Me.請購明細1_dgv.Name = "請購明細1_dgv"
@@ -512,6 +508,14 @@ Partial Class 請購單核准
         CType(Me.請購明細1_dgv, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        ' The grids whose queries carry a picture field get its image column under Mono too
+        Mono圖片欄.補圖片欄(Me.請購明細_dgv)
+        Mono圖片欄.補圖片欄(Me.請購明細1_dgv)
+        ' and the grids whose code hides columns share their width among the visible ones
+        Mono填滿欄寬.填滿欄寬(Me.未核准_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.已核准_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.作廢清單_dgv)
+        Mono填滿欄寬.填滿欄寬(Me.請購明細_dgv)
 
     End Sub
 

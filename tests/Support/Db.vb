@@ -21,7 +21,7 @@ Friend Module Db
         listener.Stop()
         DataFolder = Path.Combine(Path.GetTempPath(), "fherp-tests-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(DataFolder)
-        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SqlServer.exe")
+        Dim exe = Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), "SqlServer.exe")
         server = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & Port & " """ & DataFolder & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         Dim line = server.StandardOutput.ReadLine()

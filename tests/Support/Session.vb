@@ -48,8 +48,10 @@ Friend Module Session
     ''' <summary>Clicks the main form's menu item that opens the named form (e.g. "物料資料庫").</summary>
     Public Sub OpenMenu(formName As String)
         Ui.Run(Sub()
-                   Dim item = CType(Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.Find(formName & "_tsm", True).Single(), ToolStripMenuItem)
-                   item.PerformClick()
+                   ' Mono's Items.Find does not search the drop-downs, so walk them.
+                   Dim all = Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().
+                       SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)())
+                   all.Single(Function(m) m.Name = formName & "_tsm").PerformClick()
                End Sub)
         Ui.Pump(300)
     End Sub

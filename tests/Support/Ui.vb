@@ -125,10 +125,20 @@ Friend Module Ui
         Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
     End Function
 
+    Private Sub 重新顯示(sender As Object, e As EventArgs)
+        Dim f = CType(sender, Form)
+        If Not f.Visible Then
+            seen.Remove(f)
+            RemoveHandler f.VisibleChanged, AddressOf 重新顯示
+        End If
+    End Sub
+
     Private Sub driver_Tick(sender As Object, e As EventArgs) Handles driver.Tick
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Visible OrElse Not f.Modal OrElse seen.Contains(f) Then Continue For
             seen.Add(f)
+            ' A dialog closed and shown again between two ticks is answered again.
+            AddHandler f.VisibleChanged, AddressOf 重新顯示
             Dim typeName = f.GetType().Name
             If typeName = "MessageBoxForm" Then
                 Dim text = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
