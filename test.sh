@@ -11,7 +11,8 @@ cp "$packages"/xunit.runner.console/2.9.3/tools/net472/* "$out"/
 runner="$out/xunit.console.exe"
 export MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf"
 log=$(mktemp)
-xvfb-run -a -s "-screen 0 1920x1200x24" mono "$runner" "$out/FH_ERP_SYS.Tests.dll" -noshadow -noappdomain -parallel none "$@" 2>&1 | tee "$log"
+# A hung run dumps its threads (SIGQUIT) after 60 minutes and is killed 30 s later.
+xvfb-run -a -s "-screen 0 1920x1200x24" timeout -s QUIT -k 30 3600 mono "$runner" "$out/FH_ERP_SYS.Tests.dll" -noshadow -noappdomain -parallel none "$@" 2>&1 | tee "$log"
 summary=$(grep -E "Total: [0-9]+" "$log" | tail -1)
 total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$summary")
 failed=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$summary")

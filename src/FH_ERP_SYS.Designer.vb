@@ -189,6 +189,7 @@ Partial Class FH_ERP_SYS
         Me.字體_NUD.Increment = New Decimal(New Integer() {5, 0, 0, 65536})
         Me.字體_NUD.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
         Me.字體_NUD.Minimum = New Decimal(New Integer() {6, 0, 0, 0})
+        Me.字體_NUD.MinimumSize = New System.Drawing.Size(60, 21)
         Me.字體_NUD.Name = "字體_NUD"
         Me.字體_NUD.Size = New System.Drawing.Size(60, 21)
         Me.字體_NUD.Value = New Decimal(New Integer() {9, 0, 0, 0})

@@ -32,6 +32,8 @@ Friend Module Mono圖片欄
         Dim dgv As DataGridView = CType(sender, DataGridView)
         Dim 表 As DataTable = TryCast(dgv.DataSource, DataTable)
         If 表 Is Nothing Then Exit Sub
+        RemoveHandler 表.ColumnChanging, AddressOf 圖片轉位元組
+        AddHandler 表.ColumnChanging, AddressOf 圖片轉位元組
         ' A column added for an earlier binding stays when the data source changes; it is put back in place.
         For Each 舊 In dgv.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) 標記.Equals(c.Tag)).ToList()
             dgv.Columns.Remove(舊)
@@ -42,5 +44,13 @@ Friend Module Mono圖片欄
                 dgv.Columns.Insert(Math.Min(欄.Ordinal, dgv.Columns.Count), 圖片欄)
             End If
         Next
+    End Sub
+
+    ' A picture written into a cell bound to a Byte() field is stored as its bytes, as the framework's grid
+    ' does it (ImageConverter); Mono's grid hands the Bitmap to the field, which refuses it.
+    Private Sub 圖片轉位元組(sender As Object, e As DataColumnChangeEventArgs)
+        If e.Column.DataType Is GetType(Byte()) AndAlso TypeOf e.ProposedValue Is Image Then
+            e.ProposedValue = New ImageConverter().ConvertTo(e.ProposedValue, GetType(Byte()))
+        End If
     End Sub
 End Module

@@ -1309,9 +1309,9 @@ Module SQL_請採購系統管理
     End Sub
     Friend Sub SQL_採購日清單()
         ConnOpen()
-        SQL1 = "SELECT TOP (12) SUBSTRING(採購單號, 7, 6) AS 採購日 " &
+        SQL1 = "SELECT TOP (12) SUBSTRING(採購單號, 12, 6) AS 採購日 " &
                 " FROM  採購單明細表 " &
-                " GROUP BY  SUBSTRING(採購單號, 7, 6) " &
+                " GROUP BY  SUBSTRING(採購單號, 12, 6) " &
                 " ORDER BY 採購日 DESC"
         CmdSet_For_DGV()
     End Sub
@@ -1330,12 +1330,12 @@ Module SQL_請採購系統管理
     Friend Sub SQL_採購數量清單()
         ConnOpen()
         SQL1 = "SELECT  *  FROM  (SELECT   採購單明細表.料號, 物料編碼庫轉語言.品名, 採購單明細表.料號 AS 規格, 採購單明細表.數字格式 AS 總採購量, 
-                                           SUBSTRING(採購單明細表.採購單號, 7, 6) AS 採購日, SUM(採購單明細表.數量) AS 採購數量
+                                           SUBSTRING(採購單明細表.採購單號, 12, 6) AS 採購日, SUM(採購單明細表.數量) AS 採購數量
                                   FROM     採購單明細表 LEFT OUTER JOIN 物料編碼庫轉語言 ON 採購單明細表.群組碼 = 物料編碼庫轉語言.群組碼 AND 
                                            採購單明細表.料號原則 = 物料編碼庫轉語言.料號原則
                                   WHERE   (物料編碼庫轉語言.語言 LIKE '" & 系統語言 & "') AND (物料編碼庫轉語言.品名 LIKE '%" & PA20 & "%') AND (採購單明細表.數量 > 0) AND 
-                                          (物料編碼庫轉語言.群組碼 LIKE '" & PA2 & "') AND (SUBSTRING(採購單明細表.採購單號, 7, 6) BETWEEN '" & PA10 & "' AND '" & PA11 & "')
-                                  GROUP BY SUBSTRING(採購單明細表.採購單號, 7, 6), 採購單明細表.料號, 採購單明細表.數字格式, 物料編碼庫轉語言.品名
+                                          (物料編碼庫轉語言.群組碼 LIKE '" & PA2 & "%') AND (SUBSTRING(採購單明細表.採購單號, 12, 6) BETWEEN '" & PA10 & "' AND '" & PA11 & "')
+                                  GROUP BY SUBSTRING(採購單明細表.採購單號, 12, 6), 採購單明細表.料號, 採購單明細表.數字格式, 物料編碼庫轉語言.品名
                                   HAVING   SUM(採購單明細表.數量) > 0) AS X 
                 PIVOT (SUM(採購數量) FOR 採購日 IN (" & 清單列表 & ")) AS PVT"
         CmdSet_For_DGV()
@@ -1343,12 +1343,12 @@ Module SQL_請採購系統管理
     Friend Sub SQL_採購平均單價清單()
         ConnOpen()
         SQL1 = "SELECT  *  FROM  (SELECT    採購單明細表.料號, 物料編碼庫轉語言.品名, 採購單明細表.料號 AS 規格, 採購單明細表.數字格式 AS 總採購量, 
-                                            SUBSTRING(採購單明細表.採購單號, 7, 6) AS 採購日, SUM(採購單明細表.單價 * 採購單明細表.數量) / SUM(採購單明細表.數量) AS 平均單價
+                                            SUBSTRING(採購單明細表.採購單號, 12, 6) AS 採購日, SUM(採購單明細表.單價 * 採購單明細表.數量) / SUM(採購單明細表.數量) AS 平均單價
                                   FROM      採購單明細表 INNER JOIN 物料編碼庫轉語言 ON 採購單明細表.群組碼 = 物料編碼庫轉語言.群組碼 AND 
                                             採購單明細表.料號原則 = 物料編碼庫轉語言.料號原則
                                   WHERE    (物料編碼庫轉語言.語言 LIKE '" & 系統語言 & "') AND (物料編碼庫轉語言.品名 LIKE '%" & PA20 & "%') AND (採購單明細表.數量 > 0) AND 
-                                           (物料編碼庫轉語言.群組碼 LIKE '" & PA2 & "%') AND (SUBSTRING(採購單明細表.採購單號, 7, 6) BETWEEN '" & PA10 & "' AND '" & PA11 & "')
-                                  GROUP BY  SUBSTRING(採購單明細表.採購單號, 7, 6), 採購單明細表.料號, 採購單明細表.數字格式, 物料編碼庫轉語言.品名 
+                                           (物料編碼庫轉語言.群組碼 LIKE '" & PA2 & "%') AND (SUBSTRING(採購單明細表.採購單號, 12, 6) BETWEEN '" & PA10 & "' AND '" & PA11 & "')
+                                  GROUP BY  SUBSTRING(採購單明細表.採購單號, 12, 6), 採購單明細表.料號, 採購單明細表.數字格式, 物料編碼庫轉語言.品名 
                                   HAVING   (SUM(採購單明細表.單價 * 採購單明細表.數量) / SUM(採購單明細表.數量) > 0)) AS X 
                 PIVOT (SUM(平均單價) FOR 採購日 IN (" & 清單列表 & ")) AS PVT"
         CmdSet_For_DGV()
@@ -1357,14 +1357,14 @@ Module SQL_請採購系統管理
     Friend Sub SQL_繪圖清單1()
         ConnOpen()
         SQL1 = "SELECT    QQ.採購日, WW.採購數量, WW.料號, WW.平均單價
-                FROM     (SELECT     TOP (12) SUBSTRING(採購單號, 7, 6) AS 採購日 FROM 採購單明細表 GROUP BY SUBSTRING(採購單號, 7, 6) ORDER BY 採購日 DESC) AS QQ LEFT OUTER JOIN
-                         (SELECT     SUBSTRING(採購單明細表_1.採購單號, 7, 6) AS 採購日, SUM(採購單明細表_1.數量) AS 採購數量, 
+                FROM     (SELECT     TOP (12) SUBSTRING(採購單號, 12, 6) AS 採購日 FROM 採購單明細表 GROUP BY SUBSTRING(採購單號, 12, 6) ORDER BY 採購日 DESC) AS QQ LEFT OUTER JOIN
+                         (SELECT     SUBSTRING(採購單明細表_1.採購單號, 12, 6) AS 採購日, SUM(採購單明細表_1.數量) AS 採購數量, 
                                      物料規格表.料號, SUM(採購單明細表_1.單價 * 採購單明細表_1.數量) / SUM(採購單明細表_1.數量) AS 平均單價
                           FROM       採購單明細表 AS 採購單明細表_1 INNER JOIN 物料規格表 ON 採購單明細表_1.料號 = 物料規格表.料號 INNER JOIN 物料編碼庫轉語言 ON 物料規格表.群組碼 = 
                                      物料編碼庫轉語言.群組碼 AND 物料規格表.料號原則 = 物料編碼庫轉語言.料號原則 INNER JOIN 物料編碼庫 ON 物料規格表.群組碼 = 物料編碼庫.群組碼 AND 
                                      物料規格表.料號原則 = 物料編碼庫.料號原則
                           WHERE    (物料編碼庫轉語言.語言 LIKE '" & 系統語言 & "') AND (物料規格表.料號 LIKE '" & PA1 & "')
-                          GROUP BY  SUBSTRING(採購單明細表_1.採購單號, 7, 6), 物料編碼庫轉語言.品名, 物料編碼庫.單位, 物料規格表.料號) AS WW ON QQ.採購日 = WW.採購日
+                          GROUP BY  SUBSTRING(採購單明細表_1.採購單號, 12, 6), 物料編碼庫轉語言.品名, 物料編碼庫.單位, 物料規格表.料號) AS WW ON QQ.採購日 = WW.採購日
                 ORDER BY  QQ.採購日 DESC"
         CmdSet_For_DGV()
     End Sub

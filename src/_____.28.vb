@@ -112,7 +112,7 @@ Partial Public Class 物料資料庫
                     '============判斷是否有選到字碼一
                     '=========================================================================================================================
                     If 物料編碼_dgv.Item("選擇", P).Value = True Then
-                        PA2 = 物料編碼_dgv.Rows(P).Cells("品名").Value.ToString
+                        PA2 = 物料編碼_dgv.Rows(P).Cells("物料品名").Value.ToString
                         PA3 = 物料編碼_dgv.Rows(P).Cells("群組碼").Value.ToString
                         PA4 = 物料編碼_dgv.Rows(P).Cells("料號原則").Value.ToString
                         SQL_物料編碼庫_品名修改()

@@ -95,6 +95,7 @@ Partial Class 物料採購統計表
         Me.物料清單_dgv.RowTemplate.Height = 24
         Me.物料清單_dgv.Size = New System.Drawing.Size(1345, 341)
         Me.物料清單_dgv.TabIndex = 678
+        Mono填滿欄寬.填滿欄寬(Me.物料清單_dgv)
         '
         '採購日_dgv
         '

@@ -604,7 +604,7 @@ Public Class 物料採購統計表
 
     Private Sub 下一筆_bt_Click(sender As Object, e As EventArgs) Handles 下一筆_bt.Click
         ' 移動位置 holds one past the row last selected here.
-        If 移動位置 >= 關鍵字數量 Then
+        If 移動位置 > 關鍵字數量 Then
             MsgBox("已經是最後面!!")
             Exit Sub
         End If

@@ -238,6 +238,8 @@ Partial Class 供應商類別管理
         Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        ' The code sets the column weights after binding: Mono shares the width out again only with this
+        Mono填滿欄寬.填滿欄寬(Me.類別清單_dgv)
 
     End Sub
     Friend WithEvents 類別清單_dgv As System.Windows.Forms.DataGridView

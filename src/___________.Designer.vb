@@ -351,6 +351,8 @@ Partial Class 供應商管理銀行修改審核
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
+        ' The code hides every column but the name after binding: Mono shares the width out again only with this
+        Mono填滿欄寬.填滿欄寬(Me.廠商清單_dgv)
 
     End Sub
 

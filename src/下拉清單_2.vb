@@ -7,7 +7,7 @@ Public Class 下拉清單_2
         PPAA = ""
         清單_flp.Controls.Clear()
         For a = 0 To NN1
-            Dim 選項_bt As New Button With {.Text = PPBB(a), .Width = 260, .Height = 36, .Font = New Font("微軟正黑體", 11)}
+            Dim 選項_bt As New Button With {.Text = PPBB(a), .Width = 260, .Height = 40, .Font = New Font("微軟正黑體", 10)}
             AddHandler 選項_bt.Click, AddressOf 選項_bt_Click
             清單_flp.Controls.Add(選項_bt)
         Next

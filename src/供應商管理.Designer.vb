@@ -151,7 +151,6 @@ Partial Public Class 供應商管理
         '供應商清單_dgv
         '
         Me.供應商清單_dgv.AllowUserToAddRows = False
-        Me.供應商清單_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.供應商清單_dgv.BackgroundColor = System.Drawing.Color.White
         Me.供應商清單_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.供應商清單_dgv.ReadOnly = True

@@ -84,15 +84,11 @@ Public Class 供應商管理
     End Sub
 
     Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
-        If 公司名_tb.Text = "" Then
-            MsgBox("公司名不可空白!!")
-            Exit Sub
-        End If
-        Dim 最後編號 As String = "S0000"
+        Dim 最後編號 As String = "0000"
         SQL_請採購系統管理.SQL_建築物料供應商資料管理_最後一筆資料()
         If dr.Read Then 最後編號 = dr("供應商編碼").ToString
         conn.Close()
-        ' 末4碼加1, 前綴不變: S0041 -> S0042
+        ' 最後一筆編碼的末4碼加1, 前面不變 (同 供應商類別管理); 沒有資料時從 0001 起
         供應商編號_tb.Text = Microsoft.VisualBasic.Left(最後編號, Len(最後編號) - 4) & Format(Val(Microsoft.VisualBasic.Right(最後編號, 4)) + 1, "0000")
         SQL_請採購系統管理.SQL_供應商資料表_新增()
         conn.Close()
@@ -109,7 +105,7 @@ Public Class 供應商管理
         If 支付對象_tb.Text <> 舊銀行(0) Or 銀行名稱_tb.Text <> 舊銀行(1) Or 銀行帳號_tb.Text <> 舊銀行(2) Or 銀行支行_tb.Text <> 舊銀行(3) Then
             SQL_請採購系統管理.SQL_供應商資料表_修改_改()
             conn.Close()
-            MsgBox("存檔完成!! 銀行資料變更需經審核後生效")
+            MsgBox("存檔完成!!")
         Else
             SQL_請採購系統管理.SQL_供應商資料表_修改()
             conn.Close()

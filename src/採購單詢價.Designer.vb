@@ -337,7 +337,7 @@ Partial Class 採購單詢價
         CType(Me.明細1_dgv, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.價錢_dgv, System.ComponentModel.ISupportInitialize).EndInit()
         ' The grids whose queries carry a picture field get its image column under Mono too
-        Mono圖片欄.補圖片欄(請購_dgv, True)
+        Mono圖片欄.補圖片欄(請購_dgv)
         Mono圖片欄.補圖片欄(明細_dgv)
         Mono圖片欄.補圖片欄(明細1_dgv)
         Me.ResumeLayout(False)

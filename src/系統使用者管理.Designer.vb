@@ -1902,6 +1902,7 @@ Partial Class 系統使用者管理
         Me.清單1_dgv.RowHeadersWidth = 20
         Me.清單1_dgv.Size = New System.Drawing.Size(1560, 500)
         Me.清單1_dgv.TabIndex = 177
+        Mono填滿欄寬.填滿欄寬(Me.清單1_dgv)
         '
         'Panel1
         '

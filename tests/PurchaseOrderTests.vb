@@ -49,20 +49,12 @@ Public Class PurchaseOrderTests
     Private Shared Function Open(Of T As Form)(name As String) As T
         Session.LoginAsAdmin()
         全域變數.低網速模式 = False   ' pictures on, as a start without GASTYLE.txt has it
-        ' Mono's ToolStripItemCollection.Find does not look into drop-downs, so the item is found here.
-        Ui.Run(Sub() MenuItem(Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items, name & "_tsm").PerformClick())
+        Session.OpenMenu(name)
         Dim f = Ui.Run(Function() CType(Application.OpenForms(name), T))
-        Ui.Pump(600)
+        ' Both forms load their lists from a timer once shown; the PO list is the last one bound.
+        Dim pos = Ui.Run(Function() CType(f.Controls.Find("採購單_dgv", True)(0), DataGridView))
+        Ui.WaitFor(Function() pos.DataSource IsNot Nothing)
         Return f
-    End Function
-
-    Private Shared Function MenuItem(items As ToolStripItemCollection, key As String) As ToolStripMenuItem
-        For Each it In items.OfType(Of ToolStripMenuItem)()
-            If it.Name = key Then Return it
-            Dim found = MenuItem(it.DropDownItems, key)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
     End Function
 
     Private Shared Function RowOf(grid As DataGridView, column As Object, value As String) As Integer

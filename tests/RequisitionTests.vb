@@ -27,13 +27,14 @@ Public Class RequisitionTests
         Db.Query("INSERT INTO 物料群組轉語言 (群組碼, 語言, 主項, 群組) VALUES (@p0, N'繁體中文', N'建築', @p0)", 群組)
         Db.Query("INSERT INTO 物料編碼庫 (群組碼, 料號原則, 原則說明, 單位) VALUES (@p0, @p1, N'T7測試鋼筋', N'支')", 群組, 原則)
         Db.Query("INSERT INTO 物料編碼庫轉語言 (群組碼, 料號原則, 語言, 品名) VALUES (@p0, @p1, N'繁體中文', N'T7測試鋼筋')", 群組, 原則)
-        Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES ('T7P1', @p0, @p1, '1', @p2)", 群組, 原則, 圖檔())
+        Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES ('PG00000000', @p0, @p1, '1', @p2)", 群組, 原則, 圖檔())
         Db.Query("INSERT INTO 物料資訊控制表 (群組碼, 料號原則, 品名, 規格庫編號, 規格庫抬頭指定) VALUES (@p0, @p1, N'T7測試鋼筋', 'SQLB03', 'T7H')", 群組, 原則)
         Db.Query("INSERT INTO 規格庫抬頭 (規格庫抬頭指定, 語言, A1, A2, A3, A4, A5, A6, A7, A8) VALUES ('T7H', N'繁體中文', N'長', N'徑', N'材', '', '', '', '', '')")
         For Each r In {({料號, "1", "6M", "D13"}), ({"T7R1-002", "2", "9M", "D16"})}
             Db.Query("INSERT INTO 物料規格表 (料號, 群組碼, 料號原則, 排序, A1, A2, A3, A4, A5, A6, A7, A8, 最低庫存量, 最高庫存量) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, 'SD280', '', '', '', '', '', 0, 100)", r(0), 群組, 原則, r(1), r(2), r(3))
         Next
-        Db.Query("INSERT INTO 倉儲明細表 (料號, 入庫, 出庫) VALUES (@p0, 30, 5)", 料號)
+        ' serials in the program's own forms (WH + 9 digits, PG + 8 digits), lowest, so the next ones issued stay right
+        Db.Query("INSERT INTO 倉儲明細表 (資料流水號, 料號, 入庫, 出庫) VALUES ('WH000000000', @p0, 30, 5)", 料號)
         Db.Query("INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名, CXL) VALUES ('1', 'T7W01', @p0, 0)", 倉名)
         Db.Query("INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名, CXL) VALUES ('2', 'T7W02', N'T7倉庫二', 0)")
         ' the lists join the applicant's job title with the viewer's cross-department rights
@@ -42,11 +43,12 @@ Public Class RequisitionTests
         End If
         Db.Query("INSERT INTO 系統跨部門權限表 (姓名, 帳號, 職稱, 時效, 授權) VALUES (N'系統管理員', 'admin', N'T7職員', '', 1)")
         Db.Query("INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別, CC63) VALUES (N'T7員工', 't7', 't7', N'T7職員', '07', 0)")
-        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表群組碼 (群組碼, 中文名稱, 英文名稱, 印尼文名稱) VALUES ('T7BN', N'T7測試群組', 'T7', 'T7')")
-        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表控制 (流水號, 群組碼, 項目) VALUES ('T7B001', 'T7BN', N'T7測試BOM')")
-        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表明細 (明細流水, 流水號, 排序, 項1, 項2, 項目, 料號, 數量, 單位) VALUES ('T7D1', 'T7B001', '1', '1', '0', N'標題', '', 0, '')")
-        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表明細 (明細流水, 流水號, 排序, 項1, 項2, 項目, 料號, 數量, 單位) VALUES ('T7D2', 'T7B001', '2', '1', '1', N'鋼筋', @p0, 2, N'支')", 料號)
-        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表明細 (明細流水, 流水號, 排序, 項1, 項2, 項目, 料號, 數量, 單位) VALUES ('T7D3', 'T7B001', '3', '1', '2', N'鋼筋2', 'T7R1-002', 5, N'支')")
+        ' codes in the program's own forms that sort below the ones it issues (BNnnnn, BOM/BOW + 8 digits)
+        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表群組碼 (群組碼, 中文名稱, 英文名稱, 印尼文名稱) VALUES ('BN0000', N'T7測試群組', 'T7', 'T7')")
+        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表控制 (流水號, 群組碼, 項目) VALUES ('BOL00000001', 'BN0000', N'T7測試BOM')")
+        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表明細 (明細流水, 流水號, 排序, 項1, 項2, 項目, 料號, 數量, 單位) VALUES ('BOV00000001', 'BOL00000001', '1', '1', '0', N'標題', '', 0, '')")
+        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表明細 (明細流水, 流水號, 排序, 項1, 項2, 項目, 料號, 數量, 單位) VALUES ('BOV00000002', 'BOL00000001', '2', '1', '1', N'鋼筋', @p0, 2, N'支')", 料號)
+        Db.QueryIn("FENRADEX-PROJECT-SYS", "INSERT INTO 工程項目BOM表明細 (明細流水, 流水號, 排序, 項1, 項2, 項目, 料號, 數量, 單位) VALUES ('BOV00000003', 'BOL00000001', '3', '1', '2', N'鋼筋2', 'T7R1-002', 5, N'支')")
         已準備 = True
     End Sub
 
@@ -62,22 +64,12 @@ Public Class RequisitionTests
         End If
     End Sub
 
-    ''' <summary>Session.OpenMenu through the menu tree: Mono's Items.Find ignores searchAllChildren.</summary>
-    Private Shared Sub 開啟選單(formName As String)
-        Ui.Run(Sub()
-                   Dim 找 As Func(Of ToolStripItemCollection, ToolStripMenuItem) = Nothing
-                   找 = Function(items) items.OfType(Of ToolStripMenuItem)().Select(Function(i) If(i.Name = formName & "_tsm", i, 找(i.DropDownItems))).FirstOrDefault(Function(i) i IsNot Nothing)
-                   找(Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items).PerformClick()
-               End Sub)
-        Ui.Pump(300)
-    End Sub
-
     ''' <summary>Logs in, opens the form from the menu and answers the warehouse pick list its start-up opens.</summary>
     Private Shared Function 開啟() As 請購單申請
         Session.LoginAsAdmin()
         準備資料()
         選(CInt(Db.Scalar("SELECT COUNT(*) FROM 倉儲分區控制表 WHERE CXL = 0")), 倉名)
-        開啟選單("請購單申請")
+        Session.OpenMenu("請購單申請")
         Dim f = Ui.Run(Function() Ui.Forms.請購單申請)
         If Not Ui.WaitFor(Function() Not f.等待_lb.Visible) Then Throw New Exception("請購單申請 did not load: " & String.Join(" | ", Ui.Messages))
         Return f
@@ -119,11 +111,18 @@ Public Class RequisitionTests
     <Fact>
     Public Sub Job62_browse_by_main_item_and_group()
         Dim f = 開啟()
-        選物料(f)
         Ui.Run(Sub()
-                   Assert.Contains(群組, f.新群組1_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                   選(f.新群組1_cb.Items.Count, 群組)
+                   Ui.Raise(f.新群組1_cb, "OnClick", EventArgs.Empty)
+               End Sub)
+        Ui.Pump(200)
+        Ui.Run(Sub()
                    Assert.Equal(群組, f.群組編碼_cb.Text)
-                   Assert.Contains("T7測試鋼筋", f.物料清單1_dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) x.Cells("品名").Value.ToString))
+                   Assert.Equal({"T7測試鋼筋"}, f.物料清單1_dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) x.Cells("品名").Value.ToString).ToArray())
+                   ' another main item lists only its own groups and clears the material grid
+                   f.主項目_cb.SelectedIndex = 2
+                   Assert.DoesNotContain(群組, f.新群組1_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                   Assert.Null(f.物料清單1_dgv.DataSource)
                End Sub)
     End Sub
 
@@ -136,7 +135,7 @@ Public Class RequisitionTests
                    Assert.Equal({原則}, f.物料清單1_dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) x.Cells("料號原則").Value.ToString).Where(Function(x) x.StartsWith("T7")).ToArray())
                    f.物料清單1_dgv.DataSource = Nothing
                    f.關鍵字_bt.PerformClick()
-                   Assert.True(f.物料清單1_dgv.Rows.Count > 0)
+                   Assert.Contains(原則, f.物料清單1_dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) x.Cells("料號原則").Value.ToString))
                End Sub)
     End Sub
 
@@ -263,7 +262,7 @@ Public Class RequisitionTests
         If LINE已加 Then Return
         Db.QueryIn("TORRIDOR-SCADA", "INSERT INTO LINE_權限一覽表 (權限代號, 權限名稱) VALUES ('CC208', N'WS-請購單送出通知')")
         Db.QueryIn("TORRIDOR-SCADA", "INSERT INTO LINE_通知內容設定表 (權限代號, 通知格式, 變數位置, 通知內容1, 通知內容2, 通知內容3) VALUES ('CC208', 'T', 'A+X+B+Y', N'請購單 ', N' 已送出，請於', '')")
-        開啟選單("LINE_使用者管理表")
+        Session.OpenMenu("LINE_使用者管理表")
         Ui.Run(Sub()
                    Dim l = Ui.Forms.LINE_使用者管理表
                    l.姓名_tb.Text = "FENRADEX-系統通知(通用)"

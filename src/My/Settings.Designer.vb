@@ -44,52 +44,40 @@ Namespace My
             End Get
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1,1433")> _
-        Public Property 公司伺服器() As String
+        Public ReadOnly Property 公司伺服器() As String
             Get
                 Return CType(Me("公司伺服器"), String)
             End Get
-            Set(value As String)
-                Me("公司伺服器") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1,2433")> _
-        Public Property 測試伺服器() As String
+        Public ReadOnly Property 測試伺服器() As String
             Get
                 Return CType(Me("測試伺服器"), String)
             End Get
-            Set(value As String)
-                Me("測試伺服器") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1,1433")> _
-        Public Property SCADA伺服器() As String
+        Public ReadOnly Property SCADA伺服器() As String
             Get
                 Return CType(Me("SCADA伺服器"), String)
             End Get
-            Set(value As String)
-                Me("SCADA伺服器") = value
-            End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8000/ERP/FENRADEX-ERP/")> _
-        Public Property 更新網址() As String
+        Public ReadOnly Property 更新網址() As String
             Get
                 Return CType(Me("更新網址"), String)
             End Get
-            Set(value As String)
-                Me("更新網址") = value
-            End Set
         End Property
     End Class
 End Namespace

@@ -31,9 +31,9 @@ Friend Module Db
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not server.HasExited Then server.Kill()
         Dim address = "127.0.0.1," & Port
         Ui.Run(Sub()
-                   Global.FH_ERP_SYS.My.MySettings.Default.公司伺服器 = address
-                   Global.FH_ERP_SYS.My.MySettings.Default.測試伺服器 = address
-                   Global.FH_ERP_SYS.My.MySettings.Default.SCADA伺服器 = address
+                   Global.FH_ERP_SYS.My.MySettings.Default("公司伺服器") = address
+                   Global.FH_ERP_SYS.My.MySettings.Default("測試伺服器") = address
+                   Global.FH_ERP_SYS.My.MySettings.Default("SCADA伺服器") = address
                    全域變數.登入人IP = address
                    SQL_連線字串.SQL_連線字串_主機()
                    SQL_連線字串.SQL_連線字串_正式_工程SQL()

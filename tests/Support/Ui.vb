@@ -19,7 +19,7 @@ Friend Module Ui
     ''' <summary>Buttons to press in message boxes ("Yes", "No", "OK"); empty presses the first.</summary>
     Public ReadOnly Answers As New Queue(Of String)
     Private ReadOnly handlers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
-    Private ReadOnly seen As New HashSet(Of Form)
+    Private ReadOnly seen As New Dictionary(Of Form, DateTime)
 
     ''' <summary>The program's default form instances on the UI thread.</summary>
     Public ReadOnly Property Forms As Global.FH_ERP_SYS.My.MyProject.MyForms
@@ -135,8 +135,17 @@ Friend Module Ui
 
     Private Sub driver_Tick(sender As Object, e As EventArgs) Handles driver.Tick
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible OrElse Not f.Modal OrElse seen.Contains(f) Then Continue For
-            seen.Add(f)
+            If Not f.Visible OrElse Not f.Modal Then Continue For
+            If seen.ContainsKey(f) Then
+                ' A dialog that its handler left open (or that failed) would hold the test for ever.
+                If DateTime.Now - seen(f) > TimeSpan.FromSeconds(30) Then
+                    Messages.Add("timed out " & f.GetType().Name)
+                    seen(f) = DateTime.Now
+                    f.Close()
+                End If
+                Continue For
+            End If
+            seen.Add(f, DateTime.Now)
             ' A dialog closed and shown again between two ticks is answered again.
             AddHandler f.VisibleChanged, AddressOf 重新顯示
             Dim typeName = f.GetType().Name
@@ -157,7 +166,15 @@ Friend Module Ui
             End SyncLock
             If handler IsNot Nothing Then
                 ' Posted, so this tick returns first and the timer can answer what the handler opens.
-                marshal.BeginInvoke(New MethodInvoker(Sub() handler(f)))
+                marshal.BeginInvoke(New MethodInvoker(
+                    Sub()
+                        Try
+                            handler(f)
+                        Catch ex As Exception
+                            Messages.Add("failed " & f.GetType().Name & ": " & ex.Message)
+                            f.Close()
+                        End Try
+                    End Sub))
             ElseIf f.GetType().Assembly Is GetType(Form).Assembly AndAlso f.Controls.OfType(Of TextBox)().Any() Then
                 ' Microsoft.VisualBasic's InputBox: a plain Form with a TextBox and OK/Cancel.
                 Dim answer = If(Inputs.Count > 0, Inputs.Dequeue(), Nothing)
@@ -172,6 +189,8 @@ Friend Module Ui
                 f.Close()
             End If
         Next
-        seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
+        For Each f In seen.Keys.Where(Function(k) k.IsDisposed OrElse Not k.Visible).ToList()
+            seen.Remove(f)
+        Next
     End Sub
 End Module
