@@ -401,6 +401,7 @@ Partial Public Class 採購單驗收
         conn.Close()
     End Sub
     Private Sub Sub廠商_cb_下拉表單資料載入()
+        SQL2 = ""
         SQL_請採購系統管理.SQL_供應商資料表_公司名_下拉用()
         廠商_cb.Items.Clear()
         Do While dr.Read()

@@ -464,6 +464,7 @@ Partial Public Class 採購單歷史檔案
     End Sub
 
     Private Sub ComboBox2下拉表單資料載入()
+        SQL2 = ""
         SQL_供應商資料表_公司名_下拉用()
         廠商_cb.Items.Clear()
 

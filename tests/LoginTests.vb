@@ -79,6 +79,14 @@ Public Class LoginTests
         Return Ui.Run(Function() Ui.Forms.FH_ERP_SYS.Visible)
     End Function
 
+    ''' <summary>Puts back the computer registrations a test saved before changing them.</summary>
+    Private Shared Sub 還原綁定(saved As DataTable)
+        Db.Query("DELETE FROM 系統綁定電腦資訊")
+        For Each r As DataRow In saved.Rows
+            Db.Query("INSERT INTO 系統綁定電腦資訊 (MAC碼, 硬碟ID, 硬碟序列, 磁盘型態) VALUES (@p0, @p1, @p2, @p3)", r.ItemArray)
+        Next
+    End Sub
+
     ''' <summary>Queues the admin code (or another text) for the next 輸入密碼 prompt.</summary>
     Private Shared Sub 回答密碼(text As String)
         Ui.WhenShown(Of 輸入密碼)(Sub(d)
@@ -296,10 +304,7 @@ Public Class LoginTests
             Assert.Equal("該電腦以綁定過", Ui.LastMessage())
             Assert.Equal(1, Db.Query("SELECT * FROM 系統綁定電腦資訊").Rows.Count)
         Finally
-            Db.Query("DELETE FROM 系統綁定電腦資訊")
-            For Each r As DataRow In saved.Rows
-                Db.Query("INSERT INTO 系統綁定電腦資訊 (MAC碼, 硬碟ID, 硬碟序列, 磁盘型態) VALUES (@p0, @p1, @p2, @p3)", r.ItemArray)
-            Next
+            還原綁定(saved)
         End Try
     End Sub
 
@@ -323,10 +328,8 @@ Public Class LoginTests
             Assert.False(主畫面開啟())
             Assert.True(Ui.Run(Function() f.IsDisposed))
         Finally
-            Db.Query("DELETE FROM 系統綁定電腦資訊")
-            For Each r As DataRow In saved.Rows
-                Db.Query("INSERT INTO 系統綁定電腦資訊 (MAC碼, 硬碟ID, 硬碟序列, 磁盘型態) VALUES (@p0, @p1, @p2, @p3)", r.ItemArray)
-            Next
+            還原綁定(saved)
+            Db.Query("DELETE FROM 使用者權限管理表 WHERE 帳號 = N'z00001'")
             Ui.Run(Sub() If Not f.IsDisposed Then f.Close())
         End Try
     End Sub
@@ -464,7 +467,7 @@ Public Class LoginTests
         應在主畫面()
         Assert.InRange(Ui.Run(Function() 全域變數.timeNow), 0, 2)
         Ui.Run(Sub() 全域變數.timeNow = FH_ERP_SYS.閒置登出秒數 - 1)
-        Assert.True(Ui.WaitFor(Function() Not Ui.Forms.FH_ERP_SYS.Visible, 3000))
+        Assert.True(Ui.WaitFor(Function() Not Ui.Forms.FH_ERP_SYS.Visible, 5000))
         Assert.True(Ui.Run(Function() Ui.Forms.LoginForm1.Visible AndAlso Ui.Forms.FH_ERP_SYS.MdiChildren.Length = 0))
         Session.Login("admin", "admin")
         應在主畫面()

@@ -70,13 +70,15 @@ Public Class SupplierTests
         Assert.True(Ui.WaitFor(Function()
                                    d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
                                    Return d IsNot Nothing
-                               End Function))
+                               End Function), GetType(T).Name & " did not open: " & String.Join(" | ", Ui.Messages))
         Ui.Pump(300)
         Try
             Ui.Run(Sub() 步驟(d))
         Finally
             Ui.Run(Sub() d.Close())
-            Ui.Pump(100)
+            ' ShowDialog returns only once its loop sees the close; the menu can show the form again only after that
+            ' (else Mono throws "already displayed as a modal dialog" inside the posted click, and nothing opens).
+            Ui.WaitFor(Function() Not d.Modal, 5000)
         End Try
     End Sub
 
@@ -118,13 +120,18 @@ Public Class SupplierTests
                           End Sub)
     End Sub
 
+    ''' <summary>The next code is the last one's number plus one in four digits; adding until the number ends in 0
+    ''' carries the padding over (N0009 -> N0010). Each add writes the name in all three languages.</summary>
     <Fact>
     Public Sub Job119_add_gives_the_next_code_in_three_languages()
         Session.LoginAsAdmin()
-        Dim n = 最後類別號() + 1
-        Dim 名 = 標記()
-        Dim code = 新類別(名)
-        Assert.Equal("N" & Format(n, "0000"), code)
+        Dim code As String, 名 As String
+        Do
+            Dim n = 最後類別號() + 1
+            名 = 標記()
+            code = 新類別(名)
+            Assert.Equal("N" & Format(n, "0000"), code)
+        Loop Until code.EndsWith("0")
         Assert.Equal({"English|" & 名, "Indonesian|" & 名, "繁體中文|" & 名}, 類別(code))
     End Sub
 
@@ -150,35 +157,28 @@ Public Class SupplierTests
         Assert.Empty(類別(code))
     End Sub
 
+    ''' <summary>Modify and delete with no category or supplier chosen: the code's message, nothing written.</summary>
     <Fact>
-    Public Sub Category_modify_or_delete_without_a_chosen_one_says_so_and_changes_nothing()
-        Session.LoginAsAdmin()
+    Public Sub Modify_or_delete_without_a_chosen_one_says_so_and_changes_nothing()
+        Dim f = 開啟()
         Dim code = 新類別(標記())
-        Dim 之前 = Db.Query("SELECT 編碼, 語言, 類別 FROM 供應商類別 ORDER BY 編碼, 語言").Rows.Count
+        Dim 之前 = {Db.Scalar("SELECT COUNT(*) FROM 供應商類別"), Db.Scalar("SELECT COUNT(*) FROM 供應商資料表")}
         對話(Of 供應商類別管理)(Sub(d)
                               d.類別編號_tb.Text = ""
                               d.類別1_tb.Text = "T9不該寫入"
                               d.修改_bt.PerformClick()
-                              Assert.Equal("沒有選擇資料!!", Ui.LastMessage())
                               d.刪除_bt.PerformClick()
-                              Assert.Equal("沒有選擇資料!!", Ui.LastMessage())
                           End Sub)
-        Assert.Equal(之前, Db.Query("SELECT 編碼 FROM 供應商類別").Rows.Count)
+        Ui.Run(Sub()
+                   f.公司名_tb.Text = "T9不該寫入"
+                   f.修改_bt.PerformClick()
+                   f.刪除_bt.PerformClick()
+               End Sub)
+        Assert.Equal(Enumerable.Repeat("沒有選擇資料!!", 4), Ui.Messages.Skip(Ui.Messages.Count - 4))
+        Assert.Equal(之前, {Db.Scalar("SELECT COUNT(*) FROM 供應商類別"), Db.Scalar("SELECT COUNT(*) FROM 供應商資料表")})
         Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM 供應商類別 WHERE 類別 = N'T9不該寫入'")))
+        Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM 供應商資料表 WHERE 公司名 = N'T9不該寫入'")))
         Assert.Equal(3, 類別(code).Length)
-    End Sub
-
-    ''' <summary>The next code is the last one's number plus one in four digits: adding until the number ends
-    ''' in 0 carries the padding over (N0009 -> N0010).</summary>
-    <Fact>
-    Public Sub Next_category_code_counts_on_with_four_digits()
-        Session.LoginAsAdmin()
-        Dim code As String
-        Do
-            Dim n = 最後類別號() + 1
-            code = 新類別(標記())
-            Assert.Equal("N" & n.ToString().PadLeft(4, "0"c), code)
-        Loop Until code.EndsWith("0")
     End Sub
 
     <Fact>
