@@ -65,11 +65,7 @@ Public Class ApprovalTests
 
     ''' <summary>Opens 請購單核准 from the main menu and waits for the lists its Shown loads.</summary>
     Private Shared Sub Open()
-        ' Mono's ToolStripItemCollection.Find only looks below items whose own name matches, so the menu is walked here.
-        Ui.Run(Sub()
-                   Dim top = Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)()
-                   top.SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripItem)()).Single(Function(i) i.Name = "請購單核准_tsm").PerformClick()
-               End Sub)
+        Session.OpenMenu("請購單核准")
         Assert.True(Ui.WaitFor(Function() Form().作廢清單_dgv.DataSource IsNot Nothing), String.Join(" | ", Ui.Messages))
     End Sub
 

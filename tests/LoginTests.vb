@@ -436,8 +436,7 @@ Public Class LoginTests
             Db.Query("INSERT INTO 物料群組轉語言 (群組碼, 語言, 主項, 群組) VALUES ('P1G', N'繁體中文', N'建築', N'P1選單群組')")
         End If
         Session.LoginAsAdmin()
-        Dim names = Ui.Run(Function() Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().
-                               SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)()).Select(Function(i) i.Name.Replace("_tsm", "")).ToList())
+        Dim names = Ui.Run(Function() Session.MenuItems().Select(Function(i) i.Name.Replace("_tsm", "")).ToList())
         Dim dialogs = {"供應商類別管理", "供應商管理銀行修改審核", "個人帳號管理", "系統執行檔版本管理", "系統綁定電腦資訊"}
         Assert.Equal(22, names.Count)
         For Each name In names

@@ -64,18 +64,10 @@ Public Class ReceivingTests
         Return Ui.Forms.採購單驗收
     End Function
 
-    ''' <summary>Clicks the main menu item (Session.OpenMenu's Items.Find does not look into sub-menus under Mono).</summary>
-    Private Shared Sub Menu(formName As String)
-        Ui.Run(Sub() Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().
-                   SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)()).
-                   Single(Function(m) m.Name = formName & "_tsm").PerformClick())
-        Ui.Pump(300)
-    End Sub
-
     ''' <summary>Logs in and opens 採購單驗收 from the menu.</summary>
     Private Shared Sub Open()
         Session.LoginAsAdmin()
-        Menu("採購單驗收")
+        Session.OpenMenu("採購單驗收")
         Assert.True(Ui.Run(Function() F().Visible), String.Join(" | ", Ui.Messages))
     End Sub
 
@@ -276,7 +268,7 @@ Public Class ReceivingTests
         Session.LoginAsAdmin()
         ' LoginForm1's 連線字串 leaves PA = "公司"; the supplier list filters 供應商簡稱 by PA (SQL________.vb:590).
         Ui.Run(Sub() 全域變數.PA = "公司")
-        Menu("採購單驗收")
+        Session.OpenMenu("採購單驗收")
         Pick(Function() F().倉名_cb, "R7主倉")
         Pick(Function() F().廠商_cb, "R7建材行")
         SelectPo("R7-PO99")
@@ -305,7 +297,7 @@ Public Class ReceivingTests
     <Fact>
     Public Sub Zones_are_added_modified_and_deleted()
         Session.LoginAsAdmin()
-        Menu("倉儲分區控制表")
+        Session.OpenMenu("倉儲分區控制表")
         Zone("7", "R7Z1", "R7乙倉")
         Click(Function() Z().新增_bt)
         Assert.Equal("7/R7Z1/R7乙倉/False", Rows("SELECT 倉級, 倉名編號, 倉名, CXL FROM 倉儲分區控制表 WHERE 倉名編號 = 'R7Z1'"))
@@ -327,7 +319,7 @@ Public Class ReceivingTests
     Public Sub A_duplicate_zone_or_zone_name_is_refused()
         Db.Query("INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名, CXL) VALUES ('7', 'R7Z2', N'R7丁倉', 0), ('7', 'R7Z3', N'R7戊倉', 0)")
         Session.LoginAsAdmin()
-        Menu("倉儲分區控制表")
+        Session.OpenMenu("倉儲分區控制表")
         Zone("7", "R7Z2", "R7丁倉")
         Click(Function() Z().新增_bt)
         Zone("7", "R7Z3", "R7丁倉")

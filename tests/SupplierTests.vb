@@ -62,8 +62,7 @@ Public Class SupplierTests
     Private Shared Sub 對話(Of T As Form)(步驟 As Action(Of T))
         Ui.WhenShown(Of T)(Sub(x) Return)
         Ui.Run(Sub()
-                   Dim m = Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().
-                       SelectMany(Function(x) x.DropDownItems.OfType(Of ToolStripMenuItem)()).Single(Function(x) x.Name = GetType(T).Name & "_tsm")
+                   Dim m = Session.MenuItem(GetType(T).Name)
                    Ui.Forms.FH_ERP_SYS.BeginInvoke(New MethodInvoker(AddressOf m.PerformClick))
                End Sub)
         Dim d As T = Nothing

@@ -45,14 +45,21 @@ Friend Module Session
             Throw New Exception("the main form did not open: " & String.Join(" | ", Ui.Messages))
         End If
     End Sub
+    ''' <summary>The main menu's items that open forms (on the UI thread). Mono's Items.Find does not search the
+    ''' drop-downs, so they are walked.</summary>
+    Public Function MenuItems() As IEnumerable(Of ToolStripMenuItem)
+        Return Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().
+            SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)())
+    End Function
+
+    ''' <summary>The menu item that opens the named form (on the UI thread).</summary>
+    Public Function MenuItem(formName As String) As ToolStripMenuItem
+        Return MenuItems().Single(Function(m) m.Name = formName & "_tsm")
+    End Function
+
     ''' <summary>Clicks the main form's menu item that opens the named form (e.g. "物料資料庫").</summary>
     Public Sub OpenMenu(formName As String)
-        Ui.Run(Sub()
-                   ' Mono's Items.Find does not search the drop-downs, so walk them.
-                   Dim all = Ui.Forms.FH_ERP_SYS.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().
-                       SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)())
-                   all.Single(Function(m) m.Name = formName & "_tsm").PerformClick()
-               End Sub)
+        Ui.Run(Sub() MenuItem(formName).PerformClick())
         Ui.Pump(300)
     End Sub
 End Module
