@@ -37,7 +37,7 @@ Public Class BomTests
         Next
         Using bmp As New Drawing.Bitmap(4, 4), ms As New MemoryStream
             bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
-            Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES ('BTP1', 'BT01', 'BT01-001', '1', @p0)", ms.ToArray())
+            Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES ('PG00000000', 'BT01', 'BT01-001', '1', @p0)", ms.ToArray())
         End Using
     End Sub
 

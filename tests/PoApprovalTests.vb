@@ -19,7 +19,7 @@ Public Class PoApprovalTests
         Next
         Db.Query("INSERT INTO 物料編碼庫 (群組碼, 料號原則, 原則說明, 單位) VALUES (N'P8G', N'P8G-001', N'', N'PCS')")
         Db.Query("INSERT INTO 物料編碼庫轉語言 (群組碼, 料號原則, 語言, 品名) VALUES (N'P8G', N'P8G-001', N'繁體中文', N'P8鋼筋')")
-        Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES (N'P8PIC', N'P8G', N'P8G-001', N'1', @p0)", 圖())
+        Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES (N'PG00000000', N'P8G', N'P8G-001', N'1', @p0)", 圖())
         Db.Query("INSERT INTO 物料資訊控制表 (群組碼, 料號原則, 品名, 規格庫編號, 規格庫抬頭指定) VALUES (N'P8G', N'P8G-001', N'P8鋼筋', N'P8K', N'P8H')")
         Db.Query("INSERT INTO 物料規格表 (料號, 群組碼, 料號原則, 排序, 圖檔編號, A1, A2, A3, A4, A5, A6, A7, A8) VALUES (N'P8G-001-01', N'P8G', N'P8G-001', N'1', N'', N'10mm', N'SD280', N'', N'', N'', N'', N'', N'')")
         For Each l In {({"繁體中文", "直徑", "材質"}), ({"Indonesian", "Diameter", "Bahan"})}

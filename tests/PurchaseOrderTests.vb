@@ -20,7 +20,7 @@ Public Class PurchaseOrderTests
         Using b As New Drawing.Bitmap(4, 4)
             b.Save(png, Drawing.Imaging.ImageFormat.Png)
         End Using
-        Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES (@p0, @p1, @p2, N'1', @p3)", "I" & t, "G" & t, "R" & t, png.ToArray())
+        Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES (N'PG00000000', @p0, @p1, N'1', @p2)", "G" & t, "R" & t, png.ToArray())
         Db.Query("INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名, CXL) VALUES (N'1', @p0, @p1, 0)", "W" & t, "倉" & t)
         Db.Query("INSERT INTO 請購單控制表 (請購單號, 申請人, 申請日期, 核准人, 核准日期, 已採購, 已收貨, 採購單號, 合約號, 備註, 乙方, 甲方, 立約日, 序號) " &
                  "VALUES (@p0, N'系統管理員', N'2024/08/01', N'系統管理員', N'2024/08/02', 0, 0, N'', @p1, N'', N'', N'', N'', N'')", "Q" & t, "C" & t)
