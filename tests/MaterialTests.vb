@@ -690,7 +690,7 @@ Public Class MaterialTests
         ' Lines of other forms: one uses the part, the others name parts the material master lacks.
         Db.Query("INSERT INTO 請購單明細表 (請購單號, 料號) VALUES ('RQ56', 'TR56A-00'), ('RQ56', 'LOST56-RQ')")
         Db.Query("INSERT INTO 採購單明細表 (採購單號, 料號) VALUES ('PO56', 'LOST56-PO')")
-        Db.Query("INSERT INTO 倉儲明細表 (執行單號, 料號) VALUES ('WH56', 'LOST56-WH')")
+        Db.Query("INSERT INTO 倉儲明細表 (資料流水號, 執行單號, 料號) VALUES ('WH000000000', 'WH56', 'LOST56-WH')")
         Db.Query("INSERT INTO 合約報價明細表 (合約號碼, 料號) VALUES ('CQ56', 'LOST56-CQ')")
         Db.Query("INSERT INTO 合約試算明細表 (合約編號, 料號) VALUES ('CT56', 'LOST56-CT')")
         Ui.Run(Sub()
