@@ -9,13 +9,22 @@ packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//
 out=tests/bin/Debug/net48
 cp "$packages"/xunit.runner.console/2.9.3/tools/net472/* "$out"/
 runner="$out/xunit.console.exe"
-# no-gdb-backtrace: a native crash ends the process at once instead of hanging in Mono's crash dump.
+# no-gdb-backtrace: a native crash does not wait for gdb in Mono's crash dump.
 export MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf" MONO_DEBUG=no-gdb-backtrace
 log=$(mktemp)
 for attempt in 1 2 3; do
   # A hung run dumps its threads (SIGQUIT) after 15 minutes and is killed 30 s later.
-  xvfb-run -a -s "-screen 0 1920x1200x24" timeout -s QUIT -k 30 900 mono "$runner" "$out/FH_ERP_SYS.Tests.dll" -noshadow -noappdomain -parallel none "$@" 2>&1 | tee "$log"
-  # libgdiplus can abort in a font finalizer (double free in fontconfig); such a run has no
+  xvfb-run -a -s "-screen 0 1920x1200x24" timeout -s QUIT -k 30 900 mono "$PWD/$runner" "$out/FH_ERP_SYS.Tests.dll" -noshadow -noappdomain -parallel none "$@" 2>&1 | tee "$log" &
+  # Mono's crash report can itself hang (malloc after heap corruption): such a run is ended 20 s
+  # after its report starts, with the SQL Server stand-in it started.
+  while kill -0 $! 2>/dev/null; do
+    if grep -q "Native Crash Reporting" "$log"; then
+      sleep 20; pkill -KILL -f "^mono $PWD/$runner"; pkill -f "$PWD/$out/SqlServer.exe"
+    fi
+    sleep 2
+  done
+  wait
+  # libgdiplus can abort in its font code (double free, heap corruption); such a run has no
   # summary and is run again.
   grep -qE "Total: [0-9]+" "$log" || ! grep -q "Native Crash Reporting" "$log" && break
   echo "test run $attempt ended in a native crash of Mono; running again"
