@@ -15,11 +15,12 @@ log=$(mktemp)
 for attempt in 1 2 3; do
   # A hung run dumps its threads (SIGQUIT) after 15 minutes and is killed 30 s later.
   xvfb-run -a -s "-screen 0 1920x1200x24" timeout -s QUIT -k 30 900 mono "$PWD/$runner" "$out/FH_ERP_SYS.Tests.dll" -noshadow -noappdomain -parallel none "$@" 2>&1 | tee "$log" &
-  # Mono's crash report can itself hang (malloc after heap corruption): such a run is ended 20 s
-  # after its report starts, with the SQL Server stand-in it started.
+  # Mono can hang after the summary (form finalizers at exit) or in its own crash report (malloc
+  # after heap corruption): such a run is ended 20 s later, with the SQL Server stand-in it started.
   while kill -0 $! 2>/dev/null; do
-    if grep -q "Native Crash Reporting" "$log"; then
-      sleep 20; pkill -KILL -f "^mono $PWD/$runner"; pkill -f "$PWD/$out/SqlServer.exe"
+    if grep -qE "Native Crash Reporting|Total: [0-9]+" "$log"; then
+      for i in 1 2 3 4 5 6 7 8 9 10; do kill -0 $! 2>/dev/null && sleep 2; done
+      kill -0 $! 2>/dev/null && { pkill -KILL -f "^mono $PWD/$runner"; pkill -f "$PWD/$out/SqlServer.exe"; }
     fi
     sleep 2
   done
