@@ -538,17 +538,35 @@ Partial Public Class 專案項目BOM表
     End Sub
 
     ''' <summary>
-    ''' Picks the BOM file; each of its lines becomes a blank BOM line whose 項1-項6 come from
-    ''' ParseDataToTextBoxes, added like 新增資料1_bt does (B99, then renumbered and saved).
+    ''' File import: the picked file makes a new BOM named in 主項目2_tb through 新建主項, as the manual
+    ''' 新建 does; each of its lines becomes a BOM line whose 項1-項6 come from ParseDataToTextBoxes, added
+    ''' like 新增資料1_bt does (B99, then renumbered and saved). 說明_tb gets a line per step. With
+    ''' 不存入系統_ch ticked the file's lines are only listed in 說明_tb.
     ''' </summary>
     Private Sub 選路徑1_bt_Click(sender As Object, e As EventArgs) Handles 選路徑1_bt.Click
         If 開啟檔案.ShowDialog() <> DialogResult.OK Then Exit Sub
         路徑1_tb.Text = 開啟檔案.FileName
-        If 項目流水_tb.Text = "" Then MsgBox("沒有選擇項目!!") : Exit Sub
+        Dim 檔案行() As String = File.ReadAllLines(路徑1_tb.Text)
+        說明_tb.Text = 說明_tb.Text & vbCrLf & "已讀取檔案 " & 路徑1_tb.Text & "，共 " & 檔案行.Length & " 行"
+        If 不存入系統_ch.Checked = True Then
+            For Each 行 As String In 檔案行
+                說明_tb.Text = 說明_tb.Text & vbCrLf & 行
+            Next
+            說明_tb.Text = 說明_tb.Text & vbCrLf & "不存入系統，沒有建立BOM表"
+            Exit Sub
+        End If
+        If 主項目2_tb.Text = "" Then 說明_tb.Text = 說明_tb.Text & vbCrLf & "沒有輸入項目名稱，停止建立!!" : Exit Sub
 
-        明細表存檔()
+        PA1 = 主項目2_tb.Text
+        主項目_tb.Text = PA1
+        新建主項()
+        If 不再動作1 = True Then 說明_tb.Text = 說明_tb.Text & vbCrLf & "主項目名稱重複，停止建立!!" : Exit Sub
+        ' 新建主項 shows the new serial (PA) in 項目流水_tb only when a group was picked.
+        If 項目流水_tb.Text <> PA Then 說明_tb.Text = 說明_tb.Text & vbCrLf & "沒有選擇群組，停止建立!!" : Exit Sub
+        Call Set_BOM表控制()
+        說明_tb.Text = 說明_tb.Text & vbCrLf & "已建立BOM表 " & 項目流水_tb.Text & " " & 主項目_tb.Text
 
-        For Each 行 As String In File.ReadAllLines(路徑1_tb.Text)
+        For Each 行 As String In 檔案行
             ParseDataToTextBoxes(行)
             PA = 項目流水_tb.Text
             PA2 = ""
@@ -576,6 +594,7 @@ Partial Public Class 專案項目BOM表
             End If
         Next
         明細表存檔()
+        說明_tb.Text = 說明_tb.Text & vbCrLf & "已加入明細 " & 檔案行.Length & " 筆"
     End Sub
 
 End Class

@@ -13,7 +13,7 @@ Public Class FH_ERP_SYS
     End Function
 
     Private Sub FH_ERP_SYS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim 主項() As String = {"建築", "鋼構", "機電", "裝修", "市購", "工具", "耗材", "設備", "行政", "其他"}
+        Dim 主項() As String = {"建築", "鋼構", "機電", "裝修", "D、市購件", "工具", "耗材", "設備", "行政", "其他"}
         主項.CopyTo(物料主項, 0)
         主頁開啟 = True
     End Sub

@@ -416,8 +416,14 @@ Partial Public Class 請購單申請
     End Sub
 
     Private Sub 新群組1_cb_TextChanged(sender As Object, e As EventArgs) Handles 新群組1_cb.TextChanged
-        群組碼_tb.Text = 新群組1_cb.Text
-        PA1 = 新群組1_cb.Text
+        ' The list is filtered by the chosen group's code, looked up as 新群組1_cb_Click does.
+        PA = 新群組1_cb.Text
+        SQL_倉儲系統管理.SQL_群組碼_語轉_選擇()
+        群組編碼_cb.Text = If(dr.Read, dr("群組碼").ToString, "")
+        conn.Close()
+        PA = ""
+        群組碼_tb.Text = 群組編碼_cb.Text
+        PA1 = 群組編碼_cb.Text
         Call Set_清單1_1()
     End Sub
 

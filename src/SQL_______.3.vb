@@ -342,7 +342,7 @@ Module SQL_業務系統管理
     Friend Sub SQL_BOM表控制_存檔()
 
         ConnOpen_工程SQL()
-        SQL1 = "UPDATE 工程項目BOM表控制 SET 項目 = N'" & 引號(PA1) & "' " &
+        SQL1 = "UPDATE 工程項目BOM表控制 SET 項目 = N'" & 引號(PA1) & "', 群組碼 = N'" & 引號(PA40) & "' " &
         " WHERE 流水號 LIKE N'" & 引號(PA) & "'"
         CmdSet_For_dr()
     End Sub

@@ -59,6 +59,8 @@ Partial Public Class 請購單申請
 
             PA = 請購單號_tb.Text
             PA1 = gUserName
+            ' 存檔 left DTP holding the need date; the approval is dated now.
+            Set_日期格式轉換()
 
             SQL_建築物料請購單核准_請購單核准()
 

@@ -484,6 +484,10 @@ Partial Public Class 物料資料庫
         查詢 = False
         da.Fill(DS1)
         物料編碼_dgv.DataSource = DS1.Tables(0)
+        ' Mono's grid, already in EditOnEnter from the last load, begins editing cell (0,0) while it
+        ' binds, before the columns below are read-only; that stray editor would take the keys (and
+        ' write its old text back) instead of the 單位 cell clicked next, so the edit is cancelled.
+        物料編碼_dgv.CancelEdit()
         da.Fill(DS2)
         物料編碼_存_dgv.DataSource = DS2.Tables(0)
         conn.Close()

@@ -6,6 +6,9 @@ Partial Public Class 物料資料庫
         Dim ds As New DataSet '資料集
         Dim Button3 As New DataGridViewCheckBoxColumn
         If 物料明細3_dgv.Columns.Count.ToString > 16 Then
+            ' Mono's grid throws ArgumentOutOfRangeException when the column of its current cell is
+            ' removed (a ticked 選擇 box), so the grid is left with no current cell first.
+            物料明細3_dgv.CurrentCell = Nothing
             物料明細3_dgv.Columns.Remove("選擇")
         End If
         物料明細3_dgv.DataSource = Nothing                  '清除之前顯示過的資料

@@ -153,6 +153,7 @@ Partial Public Class 物料資料庫
         ' The previous 選擇 column is removed before rebinding, so the Insert below does not add a
         ' second column with the same name.
         If 物料明細2_dgv.Columns.Count.ToString > 16 Then
+            物料明細2_dgv.CurrentCell = Nothing
             物料明細2_dgv.Columns.Remove("選擇")
         End If
         料號原則2_tb.Text = 物料資訊1_dgv(1, e.RowIndex).Value.ToString

@@ -339,8 +339,8 @@ Partial Public Class 物料資料庫
             ' appears.
             If ds.Tables(0).Rows.Count > 0 Then
                 Dim bytView As Byte() = CType(ds.Tables(0).Rows(0)("圖檔"), Byte())
-                Dim File1 As System.IO.FileStream = System.IO.File.Create(檔案路徑_tb.Text, bytView.Length - 1)
-                File1.Write(bytView, 0, bytView.Length - 1)
+                Dim File1 As System.IO.FileStream = System.IO.File.Create(檔案路徑_tb.Text, bytView.Length)
+                File1.Write(bytView, 0, bytView.Length)
                 File1.Close()
             End If
             conn.Close()
@@ -370,8 +370,8 @@ Partial Public Class 物料資料庫
 
             If ds.Tables(0).Rows.Count > 0 Then
                 Dim bytView As Byte() = CType(ds.Tables(0).Rows(0)("圖片"), Byte())
-                Dim File1 As System.IO.FileStream = System.IO.File.Create(檔案路徑_tb.Text, bytView.Length - 1)
-                File1.Write(bytView, 0, bytView.Length - 1)
+                Dim File1 As System.IO.FileStream = System.IO.File.Create(檔案路徑_tb.Text, bytView.Length)
+                File1.Write(bytView, 0, bytView.Length)
                 File1.Close()
             End If
             conn.Close()

@@ -71,6 +71,14 @@ Partial Public Class 採購單詢價
         Call Set_清單2()
     End Sub
 
+    ' ALL1, HX1 and PGS1 filter the requisition list the same way.
+    Private Sub ALL1_ch_Click(sender As Object, e As EventArgs) Handles ALL1_ch.Click, HX1_ch.Click, PGS1_ch.Click
+        ALL1_ch.Checked = sender Is ALL1_ch
+        HX1_ch.Checked = sender Is HX1_ch
+        PGS1_ch.Checked = sender Is PGS1_ch
+        Call Set_請購單清單()
+    End Sub
+
     Private Sub 採購單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 採購單_dgv.CellClick
         If e.RowIndex = -1 Then Exit Sub
         採購單號_tb.Text = 採購單_dgv.Item(0, e.RowIndex).Value.ToString

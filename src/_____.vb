@@ -206,7 +206,7 @@ Partial Public Class 採購單編輯
 
                 ' The two arrays are paired by index, so they must keep the same length and order.
                 Dim aryStr1() As String = {"規格", "A2", "A3", "A4", "A5", "A6", "A7", "A8"}
-                Dim aryStr2() As String = {"AAA1", "AAA2", "AAA3", "AAA4", "AAA5", "AAA6", "AAA7", "AAA8"}
+                Dim aryStr2() As String = {AAA1, AAA2, AAA3, AAA4, AAA5, AAA6, AAA7, AAA8}
                 For i2 As Integer = 0 To aryStr1.Length - 1
                     Dim nstr1 As String = 明細_dgv.Rows(i1).Cells(aryStr1(i2)).Value.ToString
 

@@ -126,7 +126,7 @@ Partial Public Class 採購單驗收
 
             End If
 
-            If 切換_ts.Created = True Then
+            If 切換_ts.Checked = True Then
 
                 If 未入庫_dgv.Rows.Count > 0 Then
                     採購單號1_tb.Text = 未入庫_dgv.Rows(0).Cells("採購單號").Value.ToString

@@ -403,7 +403,7 @@ Partial Public Class 物料資料庫
     End Sub
     ''' <summary>
     ''' The last path in the dropped list is used. The loop below trims characters off the end until
-    ''' the text ends with a backslash, and counts how many it removed. For example, "C:\a\b.txt"
+    ''' the text ends with a backslash or slash, and counts how many it removed. For example, "C:\a\b.txt"
     ''' loses 5 characters, so the name box keeps the right 5 characters, "b.txt".
     ''' </summary>
     Private Sub 檔案名稱_tb_DragEnter(sender As Object, e As DragEventArgs) Handles 檔案名稱_tb.DragEnter
@@ -422,7 +422,8 @@ Partial Public Class 物料資料庫
         ' Setting X to 9999 ends the loop on the next pass. At most 10000 characters are scanned.
         For X As Integer = 0 To 9999
             Dim LEN1 As Integer = Len(檔案路徑_be.Text)
-            If Microsoft.VisualBasic.Strings.Right(檔案路徑_be.Text, 1) = "\" Then
+            ' A path dropped on Linux uses "/" where Windows uses "\".
+            If Microsoft.VisualBasic.Strings.Right(檔案路徑_be.Text, 1) = "\" Or Microsoft.VisualBasic.Strings.Right(檔案路徑_be.Text, 1) = "/" Then
                 檔案路徑_be.Text = Microsoft.VisualBasic.Strings.Right(檔案名稱_tb.Text, 檢查路徑)
                 檔案名稱_tb.Text = 檔案路徑_be.Text
                 X = 9999
@@ -430,7 +431,7 @@ Partial Public Class 物料資料庫
             Else
                 LEN1 = LEN1 - 1
                 檢查路徑 = 檢查路徑 + 1
-                ' A path with no backslash is trimmed down to nothing, so both boxes are cleared.
+                ' A path with no backslash or slash is trimmed down to nothing, so both boxes are cleared.
                 If LEN1 = 0 Then
                     檔案路徑_be.Text = ""
                     檔案名稱_tb.Text = ""
@@ -497,7 +498,7 @@ Partial Public Class 物料資料庫
         If 檔案名稱1_tb.Text = "" Then Exit Sub
         For X As Integer = 0 To 9999
             Dim LEN1 As Integer = Len(檔案路徑_tb.Text)
-            If Microsoft.VisualBasic.Strings.Right(檔案路徑_tb.Text, 1) = "\" Then
+            If Microsoft.VisualBasic.Strings.Right(檔案路徑_tb.Text, 1) = "\" Or Microsoft.VisualBasic.Strings.Right(檔案路徑_tb.Text, 1) = "/" Then
                 檔案路徑_tb.Text = Microsoft.VisualBasic.Strings.Right(檔案名稱1_tb.Text, 檢查路徑)
                 檔案名稱1_tb.Text = 檔案路徑_tb.Text
                 X = 9999

@@ -520,7 +520,7 @@ Partial Public Class 請購單申請
         Call 指定倉庫_cb_下拉表單資料載入()
         SQL_Module.CB選擇清單(指定倉庫_cb, 指定倉庫_cb.Text)
         新群組1_cb.SelectedIndex = 0
-        群組碼_tb.Text = 新群組1_cb.Text
+        群組碼_tb.Text = 群組編碼_cb.Text
         群組碼中1_cb.SelectedIndex = 0
         等待_lb.Visible = False
     End Sub

@@ -173,30 +173,50 @@ Public Class BomTests
         End Try
     End Sub
 
-    ''' <summary>Job 109: 檔案導入 → 新建_bt shows the import panel; 選路徑1_bt picks the file, each line a BOM line.</summary>
+    ''' <summary>Job 109: 檔案導入 → 新建_bt shows the import panel; 選路徑1_bt's file makes the BOM named in 項目名稱
+    ''' (its group picked as for 新建), one line per level code; with 不存入系統 the lines are only listed.</summary>
     <Fact>
-    Public Sub Imports_a_bom_file_one_line_per_level_code()
-        Dim s = SelectedNewBom()
+    Public Sub Imports_a_bom_file_as_a_new_bom_one_line_per_level_code()
+        Dim g = "組" & Tag(), name = "匯入" & Tag()
+        Dim code = NewGroup(g)
         ' The file sits alone in its folder: Mono's file dialog makes thumbnails of the pictures in the folder
         ' it shows on a thread that deadlocks with the Open button.
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "bom-" & Tag())).FullName
         Dim file = Path.Combine(folder, "bom.txt")
         IO.File.WriteAllLines(file, {"1", "1.2", "1.2-3", "2"})
-        Ui.WhenShown(Of Form)(Sub(d)
-                                 d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = file
-                                 d.Controls.OfType(Of Button)().First(Function(x) x.Text = "Open").PerformClick()
-                             End Sub)
-        Ui.Run(Sub()
-                   B().開啟檔案.InitialDirectory = folder
-                   Ui.Raise(B().檔案導入_ch, "OnClick", EventArgs.Empty)
-                   B().新建_bt.PerformClick()
-                   Assert.True(B().物料群組1_P.Visible)
-                   B().選路徑1_bt.PerformClick()
-               End Sub)
+        Dim Import = Sub(listOnly As Boolean)
+                         Ui.WhenShown(Of Form)(Sub(d)
+                                                  d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = file
+                                                  d.Controls.OfType(Of Button)().First(Function(x) x.Text = "Open").PerformClick()
+                                              End Sub)
+                         Ui.Run(Sub()
+                                    B().開啟檔案.InitialDirectory = folder
+                                    If Not B().物料群組1_P.Visible Then
+                                        Ui.Raise(B().檔案導入_ch, "OnClick", EventArgs.Empty)
+                                        B().新建_bt.PerformClick()
+                                    End If
+                                    B().主項目2_tb.Text = name
+                                    B().不存入系統_ch.Checked = listOnly
+                                    B().選路徑1_bt.PerformClick()
+                                End Sub)
+                     End Sub
+        Dim count = Function() CInt(Db.QueryIn(PROJ, "SELECT COUNT(*) FROM 工程項目BOM表控制 WHERE 項目 = @p0", name).Rows(0)(0))
+        Import(True)
+        Assert.Contains("1.2-3", Ui.Run(Function() B().說明_tb.Text))
+        Assert.Equal(0, count())
+        Ui.WhenShown(Of 專案項目BOM表_選擇群組)(Sub(d) Ui.Raise(If(d.群組碼中_cb.Visible, d.群組碼中_cb, d.群組碼印_cb), "OnClick", EventArgs.Empty))
+        PickNext(g, CInt(Db.QueryIn(PROJ, "SELECT COUNT(*) FROM 工程項目BOM表群組碼").Rows(0)(0)))
+        Import(False)
         Assert.Equal(file, Ui.Run(Function() B().路徑1_tb.Text))
-        Dim t = Lines(s)
+        Dim h = Db.QueryIn(PROJ, "SELECT 流水號, 群組碼 FROM 工程項目BOM表控制 WHERE 項目 = @p0", name)
+        Assert.Equal(code, h.Rows(0)(1))
+        Dim t = Lines(CStr(h.Rows(0)(0)))
         Assert.Equal({"1.0.0.0.0.0", "1.2.0.0.0.0", "1.2.3.0.0.0", "2.0.0.0.0.0"}, t.Rows.Cast(Of DataRow)().Select(AddressOf Levels).ToArray())
         Assert.Equal({"B00", "B01", "B02", "B03"}, t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("排序"))).ToArray())
+        ' the same name again stops before anything is written
+        Import(False)
+        Assert.Equal(1, count())
+        Assert.EndsWith("主項目名稱重複，停止建立!!", Ui.Run(Function() B().說明_tb.Text))
     End Sub
 
     ''' <summary>ParseDataToTextBoxes, the import's line parser: its separators, its 1-99 range and its six levels.</summary>
@@ -214,7 +234,7 @@ Public Class BomTests
         Assert.Equal(",,,,,", parse(""))
     End Sub
 
-    ''' <summary>Job 110: 存檔_bt saves the header's name; 刪除專案_bt deletes header and lines only after Yes and a typed YES.</summary>
+    ''' <summary>Job 110: 存檔_bt saves the header's name and group; 刪除專案_bt deletes header and lines only after Yes and a typed YES.</summary>
     <Fact>
     Public Sub Saves_the_header_and_deletes_a_bom_only_when_confirmed_with_YES()
         Dim s = SelectedNewBom()
@@ -227,6 +247,15 @@ Public Class BomTests
                End Sub)
         Assert.Equal("存檔完成!!", Ui.LastMessage())
         Assert.Equal(name, Db.QueryIn(PROJ, "SELECT 項目 FROM 工程項目BOM表控制 WHERE 流水號 = @p0", s).Rows(0)(0))
+        ' another group chosen in the combo is saved with the header
+        Dim g2 = "組" & Tag()
+        Dim code2 = NewGroup(g2)
+        PickNext(g2, Ui.Run(Function() B().群組碼中_cb.Items.Count))
+        Ui.Run(Sub()
+                   Ui.Raise(B().群組碼中_cb, "OnClick", EventArgs.Empty)
+                   B().存檔_bt.PerformClick()
+               End Sub)
+        Assert.Equal(code2, Db.QueryIn(PROJ, "SELECT 群組碼 FROM 工程項目BOM表控制 WHERE 流水號 = @p0", s).Rows(0)(0))
 
         Dim count = Function() CInt(Db.QueryIn(PROJ, "SELECT COUNT(*) FROM 工程項目BOM表控制 WHERE 流水號 = @p0", s).Rows(0)(0))
         Ui.Answers.Enqueue("No")

@@ -60,8 +60,10 @@ Public Class MaterialTests
         Return Ui.Run(Function() grid().Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString()).ToArray())
     End Function
 
+    ''' <summary>Ticks the part's 選擇 box, which stays the grid's current cell as after a user's click.</summary>
     Private Shared Sub Tick(grid As DataGridView, part As String)
-        Row(grid, "料號", part).Cells("選擇").Value = True
+        grid.CurrentCell = Row(grid, "料號", part).Cells("選擇")
+        grid.CurrentCell.Value = True
     End Sub
 
     Private Shared Sub AddGroup(code As String, name As String) ' job 29
@@ -145,7 +147,7 @@ Public Class MaterialTests
                                  End Sub)
     End Sub
 
-    ''' <summary>A picture file; its path as Windows writes it (what the drop handlers parse; MONO_IOMAP opens it).</summary>
+    ''' <summary>A picture file and its path as a drop on Linux hands it over (with "/").</summary>
     Private Shared Function Picture(name As String, color As Drawing.Color, ByRef bytes As Byte()) As String
         Dim file = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "fherp-pictures")).FullName, Guid.NewGuid().ToString("N") & name)
         Using b As New Drawing.Bitmap(8, 8)
@@ -153,7 +155,7 @@ Public Class MaterialTests
             b.Save(file, If(name.EndsWith(".png"), Drawing.Imaging.ImageFormat.Png, Drawing.Imaging.ImageFormat.Jpeg))
         End Using
         bytes = IO.File.ReadAllBytes(file)
-        Return file.Replace("/", "\")
+        Return file
     End Function
 
     ''' <summary>A file dragged from Explorer onto the box: its DragEnter handler runs with the path.</summary>
@@ -257,8 +259,19 @@ Public Class MaterialTests
         PickGroup("TG35")
         PickRule("TR35A")
         Ui.Run(Sub()
+                   ' A click on the 單位 cell opens its editor (EditOnEnter) and the unit is typed into it;
+                   ' leaving the grid for the button ends the edit.
+                   Dim g = F.物料編碼_dgv
+                   Dim cell = Row(g, "料號原則", "TR35A").Cells("單位")
+                   Dim r = g.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
+                   Dim at As New MouseEventArgs(MouseButtons.Left, 1, r.X + 3, r.Y + 3, 0)
+                   Ui.Raise(g, "OnMouseDown", at)
+                   Ui.Raise(g, "OnMouseUp", at)
+                   Assert.Same(cell, g.CurrentCell)
+                   g.EditingControl.Text = "SET"
+                   g.EndEdit()
+                   Assert.Equal("1", Row(g, "料號原則", "TR35A").Cells("項次").Value.ToString())
                    F.品名1_tb.Text = "新名"
-                   Row(F.物料編碼_dgv, "料號原則", "TR35A").Cells("單位").Value = "SET"
                    F.修改品名後存檔_bt.PerformClick()
                End Sub)
         Said("存檔完成!!")
@@ -384,7 +397,7 @@ Public Class MaterialTests
         Upload(redFile, Function() F.圖片修改_bt)
         Said("存檔完成!!")
         Assert.Equal(red, CType(Db.Scalar("SELECT 圖檔 FROM 物料圖庫 WHERE 料號原則 = 'TR38A' AND 版本 = 'V02'"), Byte()))
-        ' Job 42 (the code writes all but the last byte)
+        ' Job 42
         Dim saved = ""
         PickRule("TR38A")
         Ui.Run(Sub()
@@ -392,7 +405,7 @@ Public Class MaterialTests
                    F.下載圖片_bt.PerformClick()
                End Sub)
         Said("下載完成!!")
-        Assert.Equal(red.Take(red.Length - 1), IO.File.ReadAllBytes(saved))
+        Assert.Equal(red, IO.File.ReadAllBytes(saved))
         ' Job 41
         PickRule("TR38A")
         Admin("1234")
@@ -423,11 +436,8 @@ Public Class MaterialTests
         Dim red As Byte() = Nothing
         Dim redFile = Picture("g.png", Drawing.Color.Red, red)
         PickGroup("TG40")
-        ' This drop handler previews with Image.FromFile, which opens no Windows path under Mono:
-        ' the boxes are set as the handler sets them, the name and the full path.
         Ui.Run(Sub()
-                   F.檔案名稱1_tb.Text = IO.Path.GetFileName(redFile.Replace("\", "/"))
-                   F.檔案路徑_be.Text = redFile
+                   Drop(F.檔案名稱1_tb, redFile)
                    F.圖檔入系統1_bt.PerformClick()
                End Sub)
         Said("存檔完成!!")
@@ -439,7 +449,7 @@ Public Class MaterialTests
                    F.下載圖片1_bt.PerformClick()
                End Sub)
         Said("下載完成!!")
-        Assert.Equal(red.Take(red.Length - 1), IO.File.ReadAllBytes(saved))
+        Assert.Equal(red, IO.File.ReadAllBytes(saved))
     End Sub
 
     <Fact>
@@ -571,6 +581,10 @@ Public Class MaterialTests
         Ui.Run(Sub()
                    F.TabControl1.SelectedTab = F.物料規格批量複製_tp
                    ClickRow(F.物料群組_語言2_dgv, 0, "TG50", 1)
+                   ClickRow(F.物料資訊1_dgv, 1, "TR50A")
+                   Tick(F.物料明細2_dgv, "TR50A-01")
+                   ' another source rule clicked while the ticked box is current reloads the parts
+                   ClickRow(F.物料資訊1_dgv, 1, "TR50B")
                    ClickRow(F.物料資訊1_dgv, 1, "TR50A")
                    Tick(F.物料明細2_dgv, "TR50A-01")
                    ClickRow(F.物料群組_語言3_dgv, 0, "TG50", 1)
@@ -764,6 +778,9 @@ Public Class MaterialTests
         Assert.Equal(0, N("物料群組", "群組碼 = @p0", c2 & "-測試二階"))
         Assert.Equal(1, N("物料群組", "群組碼 = @p0", c2 & "-測試二階改"))
         Assert.Equal(3, N("物料群組轉語言", "群組碼 = @p0", c2 & "-測試二階改"))
+        ' 存檔2 pressed 市購新增: the main item D、市購件 lists the renamed group
+        Assert.Equal("D、市購件", Ui.Run(Function() F.主項目1_cb.Text))
+        Assert.Contains(c2 & "-測試二階改", Listed(Function() F.物料群組_dgv, 0))
         Ui.Run(Sub() Picker.Close())
         ' Job 37
         Ui.Run(Sub() F.物料原則_tb.Text = c4)

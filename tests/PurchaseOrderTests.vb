@@ -99,6 +99,10 @@ Public Class PurchaseOrderTests
         Dim f = Open(Of 採購單詢價)("採購單詢價")
         Dim mine = Ui.Run(Function() f.請購_dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) r.Cells("請購單號").Value.ToString = "Q" & t).Select(Function(r) r.Cells("規格").Value.ToString).ToArray())
         Assert.Equal({"10mm、SUS304"}, mine)
+        ' HX1 alone ticked lists only the requisitions of HX contracts
+        Ui.Run(Sub() Ui.Raise(f.HX1_ch, "OnClick", EventArgs.Empty))
+        Assert.Equal({False, True, False}, Ui.Run(Function() {f.ALL1_ch.Checked, f.HX1_ch.Checked, f.PGS1_ch.Checked}))
+        Assert.DoesNotContain("Q" & t, Cells(f.請購_dgv, "請購單號"))
     End Sub
 
     ''' <summary>Jobs 81-82: an open PO's lines; a line's price history as weighted average, then latest.</summary>
@@ -137,6 +141,9 @@ Public Class PurchaseOrderTests
         ' the supplier's latest price fills the amount of the line that has none (Set_清單3)
         Assert.Equal({"0", "99"}, Cells(f.明細_dgv, "金額").Select(Function(v) CDec(v).ToString("0")).ToArray())
         Assert.Equal("", String.Join(" | ", Ui.Messages))
+        ' 詳細資料 names each value by its spec header
+        Ui.Run(Sub() Ui.Raise(f.詳細資料2_ch, "OnClick", EventArgs.Empty))
+        Assert.StartsWith("尺寸=10mm", Cells(f.明細_dgv, "規格")(0))
     End Sub
 
     ''' <summary>Job 85: the price analysis panel lists a part's earlier orders and draws them;

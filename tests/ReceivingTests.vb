@@ -145,21 +145,31 @@ Public Class ReceivingTests
                End Sub)
     End Sub
 
-    ''' <summary>確定收貨 stores each line's tick and flags the requisition; it then files every line waiting for put-away on a new slip.</summary>
+    ''' <summary>確定收貨 stores each line's tick and flags the requisition. With 切換 unticked the line waits in
+    ''' 未入庫_dgv to be added by hand; with 切換 ticked the receipt files its put-away on a new slip.</summary>
     <Fact>
     Public Sub Confirming_receipt_marks_the_ticked_line_and_files_its_putaway()
         ApprovedPo("R7-PO93")
         Open()
         SelectPo("R7-PO93")
         Pick(Function() F().倉名_cb, "R7主倉")
+        Tick(Function() F().明細_dgv, "項次1", "02")
+        Click(Function() F().確定收貨_bt)
+        Assert.Equal({"驗收完成。"}, Ui.Messages)
+        Assert.Equal("01/False/False;02/True/False", Rows("SELECT 項次, 已收貨, 已申請入庫 FROM 採購單明細表 WHERE 採購單號 = 'R7-PO93' ORDER BY 項次"))
+        Assert.Equal("", Rows("SELECT 料號 FROM 倉儲明細表 WHERE 採購單號 = 'R7-PO93'"))
+        Assert.NotEqual(-1, Ui.Run(Function() RowOf(F().未入庫_dgv, "採購單號", "R7-PO93", "項次", "02")))
+        Ui.Run(Sub()
+                   Ui.Messages.Clear()
+                   F().切換_ts.Checked = True
+               End Sub)
         Tick(Function() F().明細_dgv, "項次1", "01")
         Click(Function() F().確定收貨_bt)
-        Assert.Equal({"驗收完成。", "入庫申請完成。"}, Ui.Messages)
-        Assert.Equal("01/True/True;02/False/False", Rows("SELECT 項次, 已收貨, 已申請入庫 FROM 採購單明細表 WHERE 採購單號 = 'R7-PO93' ORDER BY 項次"))
+        Assert.Equal({"入庫申請完成。"}, Ui.Messages)
+        Assert.Equal("01/True/True;02/True/True", Rows("SELECT 項次, 已收貨, 已申請入庫 FROM 採購單明細表 WHERE 採購單號 = 'R7-PO93' ORDER BY 項次"))
         Assert.Equal("True", Rows("SELECT 已收貨 FROM 請購單控制表 WHERE 採購單號 = 'R7-PO93'"))
-        Dim slip = Rows("SELECT 執行單號, 倉級, 倉名編號, 料號, 入庫, 狀態, 合約編號, 單價 FROM 倉儲明細表 WHERE 採購單號 = 'R7-PO93'")
+        Dim slip = Rows("SELECT 執行單號, 倉級, 倉名編號, 料號, 入庫, 狀態, 合約編號, 單價 FROM 倉儲明細表 WHERE 採購單號 = 'R7-PO93' AND 料號 = 'R7G-001-0001'")
         Assert.Matches("^WH-" & Today8 & "-\d{3}/1/R7W1/R7G-001-0001/5\.0000/指定入庫/R7-PO93-C/100\.0000$", slip)
-        Assert.Equal(1, Ui.Run(Function() F().明細_dgv.Rows.Count))
     End Sub
 
     <Fact>

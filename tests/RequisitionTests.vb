@@ -8,6 +8,7 @@ Imports System.IO
 ''' </summary>
 Public Class RequisitionTests
     Private Const 群組 As String = "T7G1"
+    Private Const 群組名 As String = "T7鋼筋材料"
     Private Const 原則 As String = "T7R1"
     Private Const 料號 As String = "T7R1-001"
     Private Const 倉名 As String = "T7工地"
@@ -24,7 +25,7 @@ Public Class RequisitionTests
     Private Shared Sub 準備資料()
         If 已準備 Then Return
         Db.Query("INSERT INTO 物料群組 (群組碼, 版本) VALUES (@p0, '1')", 群組)
-        Db.Query("INSERT INTO 物料群組轉語言 (群組碼, 語言, 主項, 群組) VALUES (@p0, N'繁體中文', N'建築', @p0)", 群組)
+        Db.Query("INSERT INTO 物料群組轉語言 (群組碼, 語言, 主項, 群組) VALUES (@p0, N'繁體中文', N'建築', @p1)", 群組, 群組名)
         Db.Query("INSERT INTO 物料編碼庫 (群組碼, 料號原則, 原則說明, 單位) VALUES (@p0, @p1, N'T7測試鋼筋', N'支')", 群組, 原則)
         Db.Query("INSERT INTO 物料編碼庫轉語言 (群組碼, 料號原則, 語言, 品名) VALUES (@p0, @p1, N'繁體中文', N'T7測試鋼筋')", 群組, 原則)
         Db.Query("INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) VALUES ('PG00000000', @p0, @p1, '1', @p2)", 群組, 原則, 圖檔())
@@ -77,7 +78,7 @@ Public Class RequisitionTests
 
     ''' <summary>Browses to the material (jobs 62-64) and picks its first spec row T7R1-001.</summary>
     Private Shared Sub 選物料(f As 請購單申請)
-        Ui.Run(Sub() 選(f.新群組1_cb.Items.Count, 群組))
+        Ui.Run(Sub() 選(f.新群組1_cb.Items.Count, 群組名))
         Ui.Run(Sub() Ui.Raise(f.新群組1_cb, "OnClick", EventArgs.Empty))
         Ui.Pump(200)
         Ui.Run(Sub()
@@ -111,8 +112,10 @@ Public Class RequisitionTests
     <Fact>
     Public Sub Job62_browse_by_main_item_and_group()
         Dim f = 開啟()
+        ' the form opens on the first group, filtered by its code
+        Ui.Run(Sub() Assert.Equal(Db.Scalar("SELECT 群組碼 FROM 物料群組轉語言 WHERE 群組 = @p0", f.新群組1_cb.Items(0)), f.群組碼_tb.Text))
         Ui.Run(Sub()
-                   選(f.新群組1_cb.Items.Count, 群組)
+                   選(f.新群組1_cb.Items.Count, 群組名)
                    Ui.Raise(f.新群組1_cb, "OnClick", EventArgs.Empty)
                End Sub)
         Ui.Pump(200)
@@ -121,7 +124,7 @@ Public Class RequisitionTests
                    Assert.Equal({"T7測試鋼筋"}, f.物料清單1_dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(x) x.Cells("品名").Value.ToString).ToArray())
                    ' another main item lists only its own groups and clears the material grid
                    f.主項目_cb.SelectedIndex = 2
-                   Assert.DoesNotContain(群組, f.新群組1_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                   Assert.DoesNotContain(群組名, f.新群組1_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
                    Assert.Null(f.物料清單1_dgv.DataSource)
                End Sub)
     End Sub
@@ -288,6 +291,7 @@ Public Class RequisitionTests
         Ui.Run(Sub() f.送出_bt.PerformClick())
         Assert.Equal("您的權限大於5級，所以單據 [" & 單號 & "] 已自動核准完成。", Ui.LastMessage())
         Assert.Equal("系統管理員", Db.Scalar("SELECT 核准人 FROM 請購單控制表 WHERE 請購單號 = @p0", 單號))
+        Assert.StartsWith(Date.Today.ToString("yyyy/MM/dd") & "-", CStr(Db.Scalar("SELECT 核准日期 FROM 請購單控制表 WHERE 請購單號 = @p0", 單號)))
         Ui.Run(Sub() Assert.Equal("", f.請購單號_tb.Text))
         Dim q = Db.QueryIn("TORRIDOR-SCADA", "SELECT 發送APP, token, 發送內容, 隨機碼 FROM LINE_通知設定表 WHERE 發送內容 LIKE @p0 ORDER BY 發送APP, token", "%" & 單號 & "%")
         Assert.Equal({"Line|T7TOKEN", "WhatsApp|T7-0911", "WhatsApp|T7-0922"}, q.Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0) & "|" & x(1))).ToArray())
