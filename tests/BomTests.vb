@@ -64,11 +64,16 @@ Public Class BomTests
         Return CStr(Db.QueryIn(PROJ, "SELECT 群組碼 FROM 工程項目BOM表群組碼 WHERE 中文名稱 = @p0", name).Rows(0)(0))
     End Function
 
+    ''' <summary>Answers the next 專案項目BOM表_選擇群組: a click on its visible list, then the group in the pick list.</summary>
+    Private Shared Sub PickGroupInDialog(group As String)
+        Ui.WhenShown(Of 專案項目BOM表_選擇群組)(Sub(d) Ui.Raise(If(d.群組碼中_cb.Visible, d.群組碼中_cb, d.群組碼印_cb), "OnClick", EventArgs.Empty))
+        PickNext(group, CInt(Db.QueryIn(PROJ, "SELECT COUNT(*) FROM 工程項目BOM表群組碼").Rows(0)(0)))
+    End Sub
+
     ''' <summary>新建_bt (手工建立): the name into the InputBox, the group picked in 專案項目BOM表_選擇群組; returns the new 流水號.</summary>
     Private Shared Function NewBom(name As String, group As String) As String
         Ui.Inputs.Enqueue(name)
-        Ui.WhenShown(Of 專案項目BOM表_選擇群組)(Sub(d) Ui.Raise(If(d.群組碼中_cb.Visible, d.群組碼中_cb, d.群組碼印_cb), "OnClick", EventArgs.Empty))
-        PickNext(group, CInt(Db.QueryIn(PROJ, "SELECT COUNT(*) FROM 工程項目BOM表群組碼").Rows(0)(0)))
+        PickGroupInDialog(group)
         Ui.Run(Sub() B().新建_bt.PerformClick())
         Dim t = Db.QueryIn(PROJ, "SELECT 流水號 FROM 工程項目BOM表控制 WHERE 項目 = @p0", name)
         Return If(t.Rows.Count = 0, "", CStr(t.Rows(0)(0)))
@@ -204,8 +209,7 @@ Public Class BomTests
         Import(True)
         Assert.Contains("1.2-3", Ui.Run(Function() B().說明_tb.Text))
         Assert.Equal(0, count())
-        Ui.WhenShown(Of 專案項目BOM表_選擇群組)(Sub(d) Ui.Raise(If(d.群組碼中_cb.Visible, d.群組碼中_cb, d.群組碼印_cb), "OnClick", EventArgs.Empty))
-        PickNext(g, CInt(Db.QueryIn(PROJ, "SELECT COUNT(*) FROM 工程項目BOM表群組碼").Rows(0)(0)))
+        PickGroupInDialog(g)
         Import(False)
         Assert.Equal(file, Ui.Run(Function() B().路徑1_tb.Text))
         Dim h = Db.QueryIn(PROJ, "SELECT 流水號, 群組碼 FROM 工程項目BOM表控制 WHERE 項目 = @p0", name)
