@@ -467,7 +467,7 @@ Partial Public Class 專案項目BOM表
 
     ''' <summary>
     ''' Order matters here. 主項目 index 1 is set before the group list loads. SelectedIndex = 0 throws
-    ''' if the group query returned no rows. 群組碼_tb takes the first group, and Set_清單1 reads it into
+    ''' if the group query returned no rows. 群組碼_tb takes the first group's code, and Set_清單1 reads it into
     ''' PA1.
     ''' </summary>
     Private Sub 工程項目BOM表_Shown(sender As Object, e As EventArgs) Handles Me.Shown
@@ -477,7 +477,10 @@ Partial Public Class 專案項目BOM表
         群組碼_cb_語轉_下拉表單資料載入()
 
         新群組1_cb.SelectedIndex = 0
-        群組碼_tb.Text = 新群組1_cb.Text
+        PA = 新群組1_cb.Text
+        Call SQL_群組碼_語轉_選擇()
+        If dr.Read Then 群組碼_tb.Text = dr.Item("群組碼").ToString
+        PA = ""
         載入群組碼()
         群組碼_cb.SelectedIndex = 0
         群組碼中_cb.SelectedIndex = 0

@@ -528,6 +528,7 @@ Partial Public Class 請購單申請
         Else
 
             開立建築物料請購單_bt.Enabled = False
+            新增1_bt.Enabled = True
             刪除_bt.Enabled = True
             申請完成_bt.Enabled = True
             送出_bt.Enabled = True

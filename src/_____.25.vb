@@ -23,6 +23,7 @@ Partial Public Class 物料資料庫
         Call SQL_倉儲系統管理.SQL_物料規格表_物料清單()
         da.Fill(ds)
         物料明細3_dgv.DataSource = ds.Tables(0)
+        物料明細3_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (_____.22.vb)
         conn.Close()
         ' The checkbox column is rebuilt on every load, and the old one was removed above.
         Button3.FillWeight = 50

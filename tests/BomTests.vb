@@ -281,6 +281,9 @@ Public Class BomTests
     <Fact>
     Public Sub Searches_materials_by_keyword_and_by_group_and_picks_a_spec_row()
         Dim rules = Function() Ui.Run(Function() String.Join(",", B().物料清單_dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("料號原則").Value)).OrderBy(Function(x) x)))
+        ' opened on the first 建築 group, BT01 named BOM測試群組, its materials listed at once
+        Assert.Equal("BT01", Ui.Run(Function() B().群組碼_tb.Text))
+        Assert.Equal("BT01-001", rules())
         Ui.Inputs.Enqueue("BOM測試")
         Ui.Run(Sub() B().搜尋_bt.PerformClick())
         Assert.Equal("BT01-001,BT01-002", rules())

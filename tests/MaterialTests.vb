@@ -254,13 +254,14 @@ Public Class MaterialTests
     <Fact>
     Public Sub Rule_rename_units_and_recode_with_the_admin_code()
         Open()
-        AddGroup("TG35", "品名群組")
-        AddRule("TG35", "TR35A", "舊名")
+        AddHeader("HE03-T35", "長", "寬", "高")
+        Material("TG35", "TR35A", "HE03-T35")
+        AddPart("TR35A", "10", "20", "30")
         PickGroup("TG35")
         PickRule("TR35A")
         Ui.Run(Sub()
-                   ' A click on the 單位 cell opens its editor (EditOnEnter) and the unit is typed into it;
-                   ' leaving the grid for the button ends the edit.
+                   ' A click on the 單位 cell of a rule with parts opens its editor (EditOnEnter), which
+                   ' keeps the focus while the parts reload, and the unit is typed into it.
                    Dim g = F.物料編碼_dgv
                    Dim cell = Row(g, "料號原則", "TR35A").Cells("單位")
                    Dim r = g.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)

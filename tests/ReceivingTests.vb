@@ -244,6 +244,7 @@ Public Class ReceivingTests
         PutawayTab()
         Pick(Function() F().倉名_cb, "R7主倉")
         Click(Function() F().開立指定入庫單_bt)
+        Dim first = Ui.Run(Function() F().指定入庫單號_tb.Text)
         Tick(Function() F().未入庫_dgv, "採購單號", "R7-PO97", "項次", "01")
         Click(Function() F().選定內容加入指定入庫申請單_bt)
         Ui.Run(Sub() F().入庫明細_dgv.Rows(0).Cells("備註").Value = "B區上架")
@@ -251,6 +252,23 @@ Public Class ReceivingTests
         Assert.Equal({"入庫申請完成。"}, Ui.Messages)
         Assert.Equal("B區上架", Rows("SELECT 備註 FROM 倉儲明細表 WHERE 採購單號 = 'R7-PO97'"))
         Assert.Equal({True, True, False, 0}, Ui.Run(Function() New Object() {F().倉名_cb.Enabled, F().開立指定入庫單_bt.Enabled, F().指定入庫申請單建立完成_bt.Enabled, F().入庫明細_dgv.Rows.Count}))
+        ' after a click on that slip in the list, the next slip's row 1 remark is typed into the editor its click opens
+        Ui.Run(Sub() Ui.ClickCell(F().入庫申請_dgv, RowOf(F().入庫申請_dgv, "執行單號", first), "執行單號"))
+        Pick(Function() F().倉名_cb, "R7主倉")
+        Click(Function() F().開立指定入庫單_bt)
+        Tick(Function() F().未入庫_dgv, "採購單號", "R7-PO97", "項次", "02")
+        Click(Function() F().選定內容加入指定入庫申請單_bt)
+        Ui.Run(Sub()
+                   Dim g = F().入庫明細_dgv
+                   Dim r = g.GetCellDisplayRectangle(g.Columns("備註").Index, 0, False)
+                   Dim at As New MouseEventArgs(MouseButtons.Left, 1, r.X + 3, r.Y + 3, 0)
+                   Ui.Raise(g, "OnMouseDown", at)
+                   Ui.Raise(g, "OnMouseUp", at)
+                   g.EditingControl.Text = "C區上架"
+                   g.EndEdit()
+               End Sub)
+        Click(Function() F().指定入庫申請單建立完成_bt)
+        Assert.Equal("R7G-001-0001/B區上架;R7G-001-0002/C區上架", Rows("SELECT 料號, 備註 FROM 倉儲明細表 WHERE 採購單號 = 'R7-PO97' ORDER BY 料號"))
     End Sub
 
     ''' <summary>存檔備註 runs first when lines are added: every listed line's remark is saved, ticked or not.</summary>

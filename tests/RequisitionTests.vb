@@ -211,6 +211,16 @@ Public Class RequisitionTests
                End Sub)
         Assert.Equal("沒有填寫申請數量!!", Ui.LastMessage())
         Assert.Equal(1, 明細(單號).Length)
+        ' after 送出, the next request opened in the same form takes lines again
+        Ui.Run(Sub() f.送出_bt.PerformClick())
+        Dim 下一張 = Ui.Run(Function()
+                             f.開立建築物料請購單_bt.PerformClick()
+                             f.申請數1_nud.Value = 2
+                             f.新增1_bt.PerformClick()
+                             Return f.請購單號_tb.Text
+                         End Function)
+        Assert.NotEqual(單號, 下一張)
+        Assert.Equal({"01|T7R1-002|2|"}, 明細(下一張))
     End Sub
 
     <Fact>
