@@ -264,10 +264,7 @@ Public Class MaterialTests
                    ' keeps the focus while the parts reload, and the unit is typed into it.
                    Dim g = F.物料編碼_dgv
                    Dim cell = Row(g, "料號原則", "TR35A").Cells("單位")
-                   Dim r = g.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, False)
-                   Dim at As New MouseEventArgs(MouseButtons.Left, 1, r.X + 3, r.Y + 3, 0)
-                   Ui.Raise(g, "OnMouseDown", at)
-                   Ui.Raise(g, "OnMouseUp", at)
+                   Ui.MouseClickCell(g, cell.RowIndex, "單位")
                    Assert.Same(cell, g.CurrentCell)
                    g.EditingControl.Text = "SET"
                    g.EndEdit()

@@ -260,10 +260,7 @@ Public Class ReceivingTests
         Click(Function() F().選定內容加入指定入庫申請單_bt)
         Ui.Run(Sub()
                    Dim g = F().入庫明細_dgv
-                   Dim r = g.GetCellDisplayRectangle(g.Columns("備註").Index, 0, False)
-                   Dim at As New MouseEventArgs(MouseButtons.Left, 1, r.X + 3, r.Y + 3, 0)
-                   Ui.Raise(g, "OnMouseDown", at)
-                   Ui.Raise(g, "OnMouseUp", at)
+                   Ui.MouseClickCell(g, 0, "備註")
                    g.EditingControl.Text = "C區上架"
                    g.EndEdit()
                End Sub)

@@ -121,6 +121,15 @@ Friend Module Ui
         Raise(grid, "OnCellContentClick", args)
     End Sub
 
+    ''' <summary>A user's click as the grid sees it: a mouse press and release on the cell, so the grid makes it
+    ''' current (in EditOnEnter opening its editor) before it raises CellClick.</summary>
+    Public Sub MouseClickCell(grid As DataGridView, rowIndex As Integer, column As String)
+        Dim r = grid.GetCellDisplayRectangle(grid.Columns(column).Index, rowIndex, False)
+        Dim at As New MouseEventArgs(MouseButtons.Left, 1, r.X + 3, r.Y + 3, 0)
+        Raise(grid, "OnMouseDown", at)
+        Raise(grid, "OnMouseUp", at)
+    End Sub
+
     Public Function LastMessage() As String
         Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
     End Function
