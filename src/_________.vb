@@ -31,6 +31,7 @@ Partial Public Class 請購單申請
         SQL_請採購系統管理.SQL_建築物料請購單申請_請購單清單()
         da.Fill(ds)
         請購明細_dgv.DataSource = ds.Tables(0)
+        請購明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
         conn.Close()
 
         請購明細_dgv.Columns(0).Visible = False
@@ -486,6 +487,10 @@ Partial Public Class 請購單申請
         ToolTip1.ToolTipTitle = "系統說明"
         需求日期_dtp.Format = DateTimePickerFormat.Custom
         需求日期_dtp.CustomFormat = " "
+        ' Mono's NumericUpDown leaves the first text change after EndInit uncounted (its text already showed 0),
+        ' so a first typed number never reached Value; a Value set away and back rewrites the text and uses that up.
+        申請數1_nud.Value = 1
+        申請數1_nud.Value = 0
 
         ' Called on load and on every resize, so all grids keep the same row font.
         Call 銷售單申請_Size()

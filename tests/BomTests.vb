@@ -375,6 +375,14 @@ Public Class BomTests
         Ui.Run(Sub() B().總表選擇刪除1_bt.PerformClick())
         Assert.Equal({first}, Lines(s).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("明細流水"))).ToArray())
         Assert.Equal(1, Ui.Run(Function() B().BOM表明細_dgv.Rows.Count))
+        ' row 1's 項1 typed into its editor, the lines having been loaded again since the BOM was picked
+        Ui.Run(Sub()
+                   Ui.MouseClickCell(B().BOM表明細_dgv, 0, "項1")
+                   B().BOM表明細_dgv.EditingControl.Text = "5"
+                   B().BOM表明細_dgv.EndEdit()
+                   B().存檔_bt.PerformClick()
+               End Sub)
+        Assert.Equal({"B00", "5"}, {CStr(Lines(s).Rows(0)("排序")), Lines(s).Rows(0)("項1").ToString()})
     End Sub
 
     ''' <summary>Job 114: 專案項目BOM表_群組設定 adds (BNnnnn), renames and deletes (typed YES only) groups; an empty name is refused.</summary>

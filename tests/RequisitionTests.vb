@@ -93,12 +93,13 @@ Public Class RequisitionTests
         Ui.Run(Sub() Ui.Raise(f.需求日期_dtp, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
     End Sub
 
-    ''' <summary>A new requisition holding the picked material as line 01 through 新增1_bt; returns its number.</summary>
+    ''' <summary>A new requisition holding the picked material as line 01 through 新增1_bt, its quantity typed into
+    ''' 申請數 (the NumericUpDown's text box); returns its number.</summary>
     Private Shared Function 新請購單(f As 請購單申請, Optional 數量 As Integer = 3) As String
         選物料(f)
         選需求日期(f)
         Return Ui.Run(Function()
-                          f.申請數1_nud.Value = 數量
+                          f.申請數1_nud.Controls.OfType(Of TextBox)().Single().Text = CStr(數量)
                           f.新增1_bt.PerformClick()
                           Return f.請購單號_tb.Text
                       End Function)
