@@ -355,10 +355,6 @@ Public Class 物料採購統計表
         ' The chart stays hidden until 讀取_bt loads data.
         Chart1.Visible = False
         ToolTip1.ToolTipTitle = "系統說明"
-        ' Mono's NumericUpDown leaves the first text change after EndInit uncounted (its text already showed 0),
-        ' so a first typed number never reached Value; a Value set away and back rewrites the text and uses that up.
-        數列_NUD.Value = 1
-        數列_NUD.Value = 0
 
         物料採購統計表_Siz()
     End Sub
