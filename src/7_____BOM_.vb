@@ -12,6 +12,7 @@ Partial Public Class 專案項目BOM表
         ' each call.
         PA = 項目流水_tb.Text
         Set_BOM表明細()
+        明細流水_tb.Text = ""
 
 
         項1_tb.Text = "1"
@@ -511,7 +512,7 @@ Partial Public Class 專案項目BOM表
     End Sub
 
     Private Sub 修改明細表上的材料指定_bt_Click(sender As Object, e As EventArgs) Handles 修改明細表上的材料指定_bt.Click
-        If 項目流水_tb.Text = "" Then MsgBox("請先選擇要修改的資料是哪一筆!!") : Exit Sub
+        If 項目流水_tb.Text = "" Or 明細流水_tb.Text = "" Then MsgBox("請先選擇要修改的資料是哪一筆!!") : Exit Sub
         If 料號1_tb.Text = "" Then MsgBox("沒有選擇物料!!") : Exit Sub
 
         明細表存檔()
@@ -525,6 +526,7 @@ Partial Public Class 專案項目BOM表
     End Sub
 
     Private Sub 詳細資料2_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 詳細資料2_ch.Click
+        PA = 項目流水_tb.Text
         Set_BOM表明細()
     End Sub
 
