@@ -52,6 +52,7 @@ Partial Public Class 請購單申請
             PA1 = 請購明細_dgv.Rows(e.RowIndex).Cells("群組碼").Value
             PA2 = 請購明細_dgv.Rows(e.RowIndex).Cells("群組原則").Value
             Call SQL_倉儲系統管理.SQL_物料圖庫_圖檔讀取()
+            物料圖1_pb.Image = Nothing
             Do While dr.Read
                 Dim file As Byte() = New Byte() {}
                 file = (CType(dr("圖檔"), Byte()))
@@ -71,6 +72,7 @@ Partial Public Class 請購單申請
             PA1 = 物料清單1_dgv.Rows(e.RowIndex).Cells("群組碼").Value
             PA2 = 物料清單1_dgv.Rows(e.RowIndex).Cells("料號原則").Value
             Call SQL_倉儲系統管理.SQL_物料圖庫_圖檔讀取()
+            物料圖1_pb.Image = Nothing
 
 
             Do While dr.Read
@@ -85,12 +87,18 @@ Partial Public Class 請購單申請
 
             SQL_業務系統管理.SQL_建築物料請購單申請_物料規格讀取()
 
+            KKK2 = ""
             If dr.Read Then
                 KKK2 = dr("規格庫編號")
                 PA3 = dr("規格庫抬頭指定")
                 PA4 = dr("群組碼")
             End If
             conn.Close()
+            If KKK2 = "" Then
+                物料規格1_dgv.DataSource = Nothing
+                料號1_tb.Text = ""
+                Exit Sub
+            End If
 
 
             SQL_倉儲系統管理.SQL_規格庫抬頭讀取()
@@ -339,7 +347,7 @@ Partial Public Class 請購單申請
             End If
             conn.Close()
 
-            If 申請數1_nud.Value > CInt(可申請1_tb.Text) Then
+            If 申請數1_nud.Value > Val(可申請1_tb.Text) Then
                 MsgBox("可申請數只剩下 [" & 可申請1_tb.Text & "] ，不可大於可申請數。", ,)
                 申請數1_nud.Value = 0
 
