@@ -100,7 +100,7 @@ Module SQL_LINE
 
     Public Function SQL_LINE_隨機碼()
         Dim LINE_隨機號碼 As String
-        Dim 隨機 As New Random
+        Static 隨機 As New Random
         ' Str() puts a leading space before positive numbers, hence Trim. The code is the 4-digit
         ' year and 2-digit month, day, hour, minute and second, then Next(1000) (0–999) padded to
         ' 4 digits, so it is 18 characters and its 15th is always 0. Codes made in the same second
@@ -147,10 +147,10 @@ Module SQL_LINE
             If LINE_使用者管理表.LINE_通知內容清單_dgv.Rows.Count = 0 Then Continue For
 
             通知格式 = LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(0).Value
-            wang2 = LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(1).Value
-            wang3 = LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(2).Value
-            wang4 = LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(3).Value
-            wang1 = LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(4).Value
+            wang2 = Convert.ToString(LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(1).Value)
+            wang3 = Convert.ToString(LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(2).Value)
+            wang4 = Convert.ToString(LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(3).Value)
+            wang1 = Convert.ToString(LINE_使用者管理表.LINE_通知內容清單_dgv.Rows(0).Cells(4).Value)
 
 
             ' A, B and C are 通知內容1, 2 and 3, and X and Y are the caller's variables. For example,
