@@ -156,10 +156,10 @@ Module SQL_Module
         Dim startColIndex As Integer = If(lastFoundRowIndex = -1, 0, lastFoundColIndex) '從哪個欄位開始找
 
         For colIndex As Integer = startColIndex To totalColCount - 1
-            For rowIndex As Integer = startRowForCurrentCol To dgv.Rows.Count - 1
+            For rowIndex As Integer = If(colIndex = startColIndex, startRowForCurrentCol, 0) To dgv.Rows.Count - 1
                 ' Contains is case-sensitive. An empty keyword matches every cell, so each call
                 ' just steps to the next row.
-                Dim cellVal As String = dgv.Rows(rowIndex).Cells(colIndex).Value.ToString()
+                Dim cellVal As String = Convert.ToString(dgv.Rows(rowIndex).Cells(colIndex).Value)
 
                 '在欄位中依序尋找
                 If cellVal.Contains(keyword) Then
@@ -210,8 +210,8 @@ Module SQL_Module
         Dim startColIndex As Integer = If(lastFoundRowIndex = -1, 0, lastFoundColIndex) '從哪個欄位開始找
 
         For colIndex As Integer = startColIndex To totalColCount - 1
-            For rowIndex As Integer = startRowForCurrentCol To dgv.Rows.Count - 1
-                Dim cellVal As String = dgv.Rows(rowIndex).Cells(colIndex).Value.ToString()
+            For rowIndex As Integer = If(colIndex = startColIndex, startRowForCurrentCol, 0) To dgv.Rows.Count - 1
+                Dim cellVal As String = Convert.ToString(dgv.Rows(rowIndex).Cells(colIndex).Value)
 
                 '在欄位中依序尋找
                 If cellVal.Contains(keyword) Then
