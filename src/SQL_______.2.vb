@@ -1,4 +1,7 @@
 Module SQL_倉儲系統管理
+    Private Function SQL字面(ByVal 文字 As String) As String
+        Return 引號(文字).Replace("[", "[[]").Replace("%", "[%]").Replace("_", "[_]")
+    End Function
 #Region "新物料群組"
     Friend Sub SQL_新物料群組()
         ConnOpen()
@@ -94,9 +97,9 @@ Module SQL_倉儲系統管理
                 GROUP BY   物料編碼庫.群組碼, 物料編碼庫.料號原則, 物料編碼庫.原則說明, 物料編碼庫轉語言.群組碼, 
                            物料編碼庫轉語言.料號原則, 物料編碼庫轉語言.語言, 物料編碼庫轉語言.品名, 物料規格表.群組碼, 
                            物料規格表.料號原則
-                HAVING     (物料編碼庫.群組碼 + 物料編碼庫.料號原則 <> 物料編碼庫轉語言.群組碼 + 物料編碼庫轉語言.料號原則) OR
-                           (物料編碼庫.群組碼 + 物料編碼庫.料號原則 <> 物料規格表.群組碼 + 物料規格表.料號原則) OR
-                           (物料編碼庫轉語言.群組碼 + 物料編碼庫轉語言.料號原則 <> 物料規格表.群組碼 + 物料規格表.料號原則)"
+                HAVING     (ISNULL(物料編碼庫.群組碼 + 物料編碼庫.料號原則, N'') <> ISNULL(物料編碼庫轉語言.群組碼 + 物料編碼庫轉語言.料號原則, N'')) OR
+                           (ISNULL(物料編碼庫.群組碼 + 物料編碼庫.料號原則, N'') <> ISNULL(物料規格表.群組碼 + 物料規格表.料號原則, N'')) OR
+                           (ISNULL(物料編碼庫轉語言.群組碼 + 物料編碼庫轉語言.料號原則, N'') <> ISNULL(物料規格表.群組碼 + 物料規格表.料號原則, N''))"
         CmdSet_For_DGV()
     End Sub
 
@@ -486,19 +489,19 @@ Module SQL_倉儲系統管理
 
     Friend Sub SQL_物料資料庫語言選定()
         ConnOpen()
-        SQL1 = "SELECT 語言, 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' ORDER BY 語言"
+        SQL1 = "SELECT 語言, 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & 引號(物料資料庫.群組碼_tb.Text) & "' ORDER BY 語言"
         CmdSet_For_dr()
     End Sub
 
 #Region "新增群組碼"
     Friend Sub SQL_物料資料庫_新增群組碼_語轉1()
-        SQL1 = "INSERT INTO 物料群組轉語言 (群組碼, 語言, 群組, 主項) VALUES (N'" & 物料資料庫.群組碼_tb.Text & "', '繁體中文', N'" & 物料資料庫.類別1_tb.Text & "', N'" & PA49 & "')"
+        SQL1 = "INSERT INTO 物料群組轉語言 (群組碼, 語言, 群組, 主項) VALUES (N'" & 物料資料庫.群組碼_tb.Text & "', '繁體中文', N'" & 引號(物料資料庫.類別1_tb.Text) & "', N'" & PA49 & "')"
     End Sub
     Friend Sub SQL_物料資料庫_新增群組碼_語轉2()
-        SQL1 = "INSERT INTO 物料群組轉語言 (群組碼, 語言, 群組, 主項) VALUES (N'" & 物料資料庫.群組碼_tb.Text & "', 'Indonesian', N'" & 物料資料庫.類別3_tb.Text & "', N'" & PA49 & "')"
+        SQL1 = "INSERT INTO 物料群組轉語言 (群組碼, 語言, 群組, 主項) VALUES (N'" & 物料資料庫.群組碼_tb.Text & "', 'Indonesian', N'" & 引號(物料資料庫.類別3_tb.Text) & "', N'" & PA49 & "')"
     End Sub
     Friend Sub SQL_物料資料庫_新增群組碼_語轉3()
-        SQL1 = "INSERT INTO 物料群組轉語言 (群組碼, 語言, 群組, 主項) VALUES (N'" & 物料資料庫.群組碼_tb.Text & "', 'English', N'" & 物料資料庫.類別2_tb.Text & "', N'" & PA49 & "')"
+        SQL1 = "INSERT INTO 物料群組轉語言 (群組碼, 語言, 群組, 主項) VALUES (N'" & 物料資料庫.群組碼_tb.Text & "', 'English', N'" & 引號(物料資料庫.類別2_tb.Text) & "', N'" & PA49 & "')"
     End Sub
     Friend Sub SQL_物料資料庫_新增群組碼_語轉11()
         SQL1 = "INSERT INTO 物料群組轉語言 (群組碼, 語言, 群組, 主項) VALUES (N'" & PA20 & "', '繁體中文', N'" & PA20 & "', N'" & PA49 & "')"
@@ -510,7 +513,7 @@ Module SQL_倉儲系統管理
         SQL1 = "INSERT INTO 物料群組轉語言 (群組碼, 語言, 群組, 主項) VALUES (N'" & PA20 & "', 'English', N'" & PA20 & "', N'" & PA49 & "')"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼刪除_語轉()
-        SQL1 = "DELETE FROM 物料群組轉語言 WHERE (群組碼 = N'" & 物料資料庫.群組碼_tb.Text & "')"
+        SQL1 = "DELETE FROM 物料群組轉語言 WHERE (群組碼 = N'" & 引號(物料資料庫.群組碼_tb.Text) & "')"
     End Sub
 
     Friend Sub SQL_物料圖庫_群組圖檔()
@@ -531,13 +534,13 @@ Module SQL_倉儲系統管理
         SQL1 = "SELECT 群組碼 FROM 物料群組 WHERE 群組碼 LIKE N'" & PA20 & "'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼重複查詢_語轉1()
-        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'繁體中文' AND 群組 = N'" & 物料資料庫.類別1_tb.Text & "'"
+        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'繁體中文' AND 群組 = N'" & 引號(物料資料庫.類別1_tb.Text) & "'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼重複查詢_語轉2()
-        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'Indonesian' AND 群組 = N'" & 物料資料庫.類別3_tb.Text & "'"
+        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'Indonesian' AND 群組 = N'" & 引號(物料資料庫.類別3_tb.Text) & "'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼重複查詢_語轉3()
-        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'English' AND 群組 = N'" & 物料資料庫.類別2_tb.Text & "'"
+        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'English' AND 群組 = N'" & 引號(物料資料庫.類別2_tb.Text) & "'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼重複查詢_語轉1_1()
         SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 LIKE N'" & PA20 & "' AND 語言 LIKE N'繁體中文' AND 群組 = N'" & PA20 & "'"
@@ -556,13 +559,13 @@ Module SQL_倉儲系統管理
     End Sub
 
     Friend Sub SQL_物料資料庫_群組碼重複查詢_語轉反1()
-        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 NOT LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'繁體中文' AND 群組 = N'" & 物料資料庫.類別1_tb.Text & "'"
+        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 NOT LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'繁體中文' AND 群組 = N'" & 引號(物料資料庫.類別1_tb.Text) & "'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼重複查詢_語轉反2()
-        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 NOT LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'Indonesian' AND 群組 = N'" & 物料資料庫.類別3_tb.Text & "'"
+        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 NOT LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'Indonesian' AND 群組 = N'" & 引號(物料資料庫.類別3_tb.Text) & "'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼重複查詢_語轉反3()
-        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 NOT LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'English' AND 群組 = N'" & 物料資料庫.類別2_tb.Text & "'"
+        SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 NOT LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'English' AND 群組 = N'" & 引號(物料資料庫.類別2_tb.Text) & "'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼重複查詢_語轉反11()
         SQL1 = "SELECT 群組 FROM 物料群組轉語言 WHERE 群組碼 NOT LIKE N'" & PA20 & "' AND 語言 LIKE N'繁體中文' AND 群組 = N'" & PA20 & "'"
@@ -577,15 +580,15 @@ Module SQL_倉儲系統管理
 #End Region
 
     Friend Sub SQL_物料資料庫_群組碼修改0_1()
-        SQL1 = "UPDATE 物料群組轉語言 SET 群組碼 = N'" & PA & "', 群組 = N'" & 物料資料庫.類別1_tb.Text & "', 主項 = N'" & PA49 & "'
-                WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'繁體中文'"
+        SQL1 = "UPDATE 物料群組轉語言 SET 群組碼 = N'" & PA & "', 群組 = N'" & 引號(物料資料庫.類別1_tb.Text) & "', 主項 = N'" & PA49 & "'
+                WHERE 群組碼 LIKE N'" & 引號(物料資料庫.群組碼_tb.Text) & "' AND 語言 LIKE N'繁體中文'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼修改0_2()
-        SQL1 = "UPDATE 物料群組轉語言 SET 群組碼 = N'" & PA & "', 群組 = N'" & 物料資料庫.類別3_tb.Text & "', 主項 = N'" & PA49 & "'
+        SQL1 = "UPDATE 物料群組轉語言 SET 群組碼 = N'" & PA & "', 群組 = N'" & 引號(物料資料庫.類別3_tb.Text) & "', 主項 = N'" & PA49 & "'
                 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'Indonesian'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼修改0_3()
-        SQL1 = "UPDATE 物料群組轉語言 SET 群組碼 = N'" & PA & "', 群組 = N'" & 物料資料庫.類別2_tb.Text & "', 主項 = N'" & PA49 & "'
+        SQL1 = "UPDATE 物料群組轉語言 SET 群組碼 = N'" & PA & "', 群組 = N'" & 引號(物料資料庫.類別2_tb.Text) & "', 主項 = N'" & PA49 & "'
                 WHERE 群組碼 LIKE N'" & 物料資料庫.群組碼_tb.Text & "' AND 語言 LIKE N'English'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼修改0_11()
@@ -659,7 +662,7 @@ Module SQL_倉儲系統管理
         SQL1 = "UPDATE  物料編碼庫轉語言  SET  群組碼 = N'" & PA & "'  WHERE  群組碼 LIKE N'" & PA3 & "'"
     End Sub
     Friend Sub SQL_物料資料庫_群組碼刪除()
-        SQL1 = "DELETE FROM 物料群組 WHERE (群組碼 = N'" & 物料資料庫.群組碼_tb.Text & "')"
+        SQL1 = "DELETE FROM 物料群組 WHERE (群組碼 = N'" & 引號(物料資料庫.群組碼_tb.Text) & "')"
     End Sub
 
     Friend Sub SQL_物料圖庫_圖檔讀取三() '依圖片流水號選取圖檔
@@ -862,8 +865,8 @@ Module SQL_倉儲系統管理
     Friend Sub SQL_物料資料庫_圖檔入系統()
 
         ConnOpen()
-        SQL1 = "INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) SELECT '" & 物料資料庫.圖檔編號_tb.Text & "', '" & 物料資料庫.群組碼1_tb.Text & "', 
-                '" & 物料資料庫.物料原則_tb.Text & "', 'V01', @binary_file"
+        SQL1 = "INSERT INTO 物料圖庫 (圖片流水號, 群組碼, 料號原則, 版本, 圖檔) SELECT '" & 引號(物料資料庫.圖檔編號_tb.Text) & "', '" & 引號(物料資料庫.群組碼1_tb.Text) & "', 
+                '" & 引號(物料資料庫.物料原則_tb.Text) & "', 'V01', @binary_file"
         CmdSet_For_dr_pic()
     End Sub
     Friend Sub SQL_物料資料庫_圖檔入系統1()
@@ -906,7 +909,7 @@ Module SQL_倉儲系統管理
 
     Friend Sub SQL_物料資料庫_物料圖庫()
         ConnOpen()
-        SQL1 = "DELETE FROM 物料圖庫 WHERE (圖片流水號 = N'" & 物料資料庫.圖檔編號_tb.Text & "')"
+        SQL1 = "DELETE FROM 物料圖庫 WHERE (圖片流水號 = N'" & 引號(物料資料庫.圖檔編號_tb.Text) & "')"
         CmdSet_For_dr()
     End Sub
 #End Region
@@ -919,13 +922,13 @@ Module SQL_倉儲系統管理
     End Sub
     Friend Sub SQL_物料資料庫_規格庫抬頭指定修改()
         ConnOpen()
-        SQL1 = "UPDATE 規格庫抬頭 SET A1 = N'" & 物料資料庫.A1_tb.Text & "', A2 = N'" & 物料資料庫.A2_tb.Text & "', A3 = N'" & 物料資料庫.A3_tb.Text & "', A4 = N'" & 物料資料庫.A4_tb.Text & "', A5 = N'" & 物料資料庫.A5_tb.Text & "', A6 = N'" & 物料資料庫.A6_tb.Text & "', A7 = N'" & 物料資料庫.A7_tb.Text & "', A8 = N'" & 物料資料庫.A8_tb.Text & "' 
-               WHERE 規格庫抬頭指定 LIKE N'" & 物料資料庫.規格庫抬頭指定_tb.Text & "' AND 語言 LIKE N'" & 物料資料庫.系統語言_cb.Text & "'"
+        SQL1 = "UPDATE 規格庫抬頭 SET A1 = N'" & 引號(物料資料庫.A1_tb.Text) & "', A2 = N'" & 引號(物料資料庫.A2_tb.Text) & "', A3 = N'" & 引號(物料資料庫.A3_tb.Text) & "', A4 = N'" & 引號(物料資料庫.A4_tb.Text) & "', A5 = N'" & 引號(物料資料庫.A5_tb.Text) & "', A6 = N'" & 引號(物料資料庫.A6_tb.Text) & "', A7 = N'" & 引號(物料資料庫.A7_tb.Text) & "', A8 = N'" & 引號(物料資料庫.A8_tb.Text) & "' 
+               WHERE 規格庫抬頭指定 LIKE N'" & 引號(物料資料庫.規格庫抬頭指定_tb.Text) & "' AND 語言 LIKE N'" & 引號(物料資料庫.系統語言_cb.Text) & "'"
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_物料資料庫_規格庫抬頭指定刪除()
         ConnOpen()
-        SQL1 = "DELETE FROM 規格庫抬頭 WHERE 規格庫抬頭指定 LIKE N'" & 物料資料庫.規格庫抬頭指定_tb.Text & "'"
+        SQL1 = "DELETE FROM 規格庫抬頭 WHERE 規格庫抬頭指定 LIKE N'" & SQL字面(物料資料庫.規格庫抬頭指定_tb.Text) & "'"
         CmdSet_For_dr()
     End Sub
 #End Region
@@ -1092,7 +1095,7 @@ Module SQL_倉儲系統管理
     End Sub
     Friend Sub SQL_物料資料庫_規格庫抬頭指定新增()
         ConnOpen()
-        SQL1 = "INSERT INTO 規格庫抬頭 (規格庫抬頭指定, A1, A2, A3, A4, A5, A6, A7, A8, 語言) VALUES (N'" & 物料資料庫.規格庫抬頭指定_tb.Text & "', N'" & 物料資料庫.A1_tb.Text & "', N'" & 物料資料庫.A2_tb.Text & "', N'" & 物料資料庫.A3_tb.Text & "', N'" & 物料資料庫.A4_tb.Text & "', N'" & 物料資料庫.A5_tb.Text & "', N'" & 物料資料庫.A6_tb.Text & "', N'" & 物料資料庫.A7_tb.Text & "', N'" & 物料資料庫.A8_tb.Text & "' , '" & PA & "')"
+        SQL1 = "INSERT INTO 規格庫抬頭 (規格庫抬頭指定, A1, A2, A3, A4, A5, A6, A7, A8, 語言) VALUES (N'" & 引號(物料資料庫.規格庫抬頭指定_tb.Text) & "', N'" & 引號(物料資料庫.A1_tb.Text) & "', N'" & 引號(物料資料庫.A2_tb.Text) & "', N'" & 引號(物料資料庫.A3_tb.Text) & "', N'" & 引號(物料資料庫.A4_tb.Text) & "', N'" & 引號(物料資料庫.A5_tb.Text) & "', N'" & 引號(物料資料庫.A6_tb.Text) & "', N'" & 引號(物料資料庫.A7_tb.Text) & "', N'" & 引號(物料資料庫.A8_tb.Text) & "' , '" & PA & "')"
         CmdSet_For_dr()
     End Sub
 
@@ -1133,33 +1136,33 @@ Module SQL_倉儲系統管理
     End Sub
     Friend Sub SQL_倉儲分區控制表_倉名查詢() '如無重複才可新增
         ConnOpen()
-        SQL1 = "SELECT 倉名編號 FROM 倉儲分區控制表 WHERE 倉名 LIKE N'" & 倉儲分區控制表.倉名_tb.Text & "' AND CXL =  N'" & 倉儲分區控制表.CXL_ch.Checked & "'"
+        SQL1 = "SELECT 倉名編號 FROM 倉儲分區控制表 WHERE 倉名 LIKE N'" & 引號(倉儲分區控制表.倉名_tb.Text) & "' AND CXL =  N'" & 倉儲分區控制表.CXL_ch.Checked & "'"
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_倉儲分區控制表_不重複查詢() '如無重複才可新增
         ConnOpen()
         SQL1 = "SELECT 倉名編號 FROM 倉儲分區控制表 
-                WHERE 倉級 LIKE N'" & 倉儲分區控制表.倉級_tb.Text & "' AND 倉名編號 LIKE N'" & 倉儲分區控制表.倉名編號_tb.Text & "' AND 
-                      倉名 LIKE N'" & 倉儲分區控制表.倉名_tb.Text & "' AND CXL =  N'" & 倉儲分區控制表.CXL_ch.Checked & "'"
+                WHERE 倉級 LIKE N'" & 引號(倉儲分區控制表.倉級_tb.Text) & "' AND 倉名編號 LIKE N'" & 引號(倉儲分區控制表.倉名編號_tb.Text) & "' AND 
+                      倉名 LIKE N'" & 引號(倉儲分區控制表.倉名_tb.Text) & "' AND CXL =  N'" & 倉儲分區控制表.CXL_ch.Checked & "'"
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_倉儲分區控制表_新增()
         ConnOpen()
         SQL1 = "INSERT INTO 倉儲分區控制表 (倉級, 倉名編號, 倉名, CXL) 
-                VALUES (N'" & 倉儲分區控制表.倉級_tb.Text & "',N'" & 倉儲分區控制表.倉名編號_tb.Text & "',N'" & 倉儲分區控制表.倉名_tb.Text & "', '0')"
+                VALUES (N'" & 引號(倉儲分區控制表.倉級_tb.Text) & "',N'" & 引號(倉儲分區控制表.倉名編號_tb.Text) & "',N'" & 引號(倉儲分區控制表.倉名_tb.Text) & "', '0')"
         CmdSet_For_dr()
     End Sub
 
     Friend Sub SQL_倉儲分區控制表_修改()
         ConnOpen()
-        SQL1 = "UPDATE 倉儲分區控制表 SET 倉名 = N'" & 倉儲分區控制表.倉名_tb.Text & "', CXL =  N'" & 倉儲分區控制表.CXL_ch.Checked & "'
-                WHERE (倉級 LIKE N'" & 倉儲分區控制表.倉級_tb.Text & "' AND 倉名編號 LIKE N'" & 倉儲分區控制表.倉名編號_tb.Text & "')"
+        SQL1 = "UPDATE 倉儲分區控制表 SET 倉名 = N'" & 引號(倉儲分區控制表.倉名_tb.Text) & "', CXL =  N'" & 倉儲分區控制表.CXL_ch.Checked & "'
+                WHERE (倉級 LIKE N'" & 引號(倉儲分區控制表.倉級_tb.Text) & "' AND 倉名編號 LIKE N'" & 引號(倉儲分區控制表.倉名編號_tb.Text) & "')"
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_倉儲分區控制表_刪除()
         ConnOpen()
         SQL1 = "DELETE FROM 倉儲分區控制表 
-                WHERE 倉級 LIKE N'" & 倉儲分區控制表.倉級_tb.Text & "' AND 倉名編號 LIKE N'" & 倉儲分區控制表.倉名編號_tb.Text & "' AND 倉名 LIKE N'" & 倉儲分區控制表.倉名_tb.Text & "'"
+                WHERE 倉級 LIKE N'" & SQL字面(倉儲分區控制表.倉級_tb.Text) & "' AND 倉名編號 LIKE N'" & SQL字面(倉儲分區控制表.倉名編號_tb.Text) & "' AND 倉名 LIKE N'" & SQL字面(倉儲分區控制表.倉名_tb.Text) & "'"
         CmdSet_For_dr()
     End Sub
 

@@ -1,6 +1,6 @@
 Module SQL_業務系統管理
 
-    Private Function 引號(文字 As String) As String
+    Friend Function 引號(文字 As String) As String
         Return Replace(文字, "'", "''")
     End Function
 
