@@ -225,7 +225,7 @@ Module SQL_人事系統管理
     Friend Sub SQL_系統帳號確認()
         ConnOpen()
         ' Runs the same kind of check for an account name.
-        SQL1 = "SELECT 帳號 FROM 使用者權限管理表 WHERE (帳號 LIKE @PA32)"
+        SQL1 = "SELECT 帳號 FROM 使用者權限管理表 WHERE (帳號 = @PA32)"
         cmd.Parameters.Clear()
         加入參數("@PA32", PA32)
         CmdSet_For_dr()
