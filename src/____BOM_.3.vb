@@ -340,7 +340,7 @@ Partial Public Class 專案項目BOM表
     End Sub
 
     ''' <summary>
-    ''' Index 0 maps to "" and indexes 1 to 6 to 物料主項(index−1). Any other index falls to "%%".
+    ''' Index 0 maps to "" and indexes 1 to 10 to 物料主項(index−1). Any other index falls to "%%".
     ''' </summary>
     Private Sub 群組碼_cb_語轉_下拉表單資料載入()
         If 主項目_cb.SelectedIndex = 0 Then
@@ -357,13 +357,13 @@ Partial Public Class 專案項目BOM表
             PA49 = 物料主項(4)
         ElseIf 主項目_cb.SelectedIndex = 6 Then
             PA49 = 物料主項(5)
-        ElseIf 主項目_cb.SelectedIndex = 6 Then
+        ElseIf 主項目_cb.SelectedIndex = 7 Then
             PA49 = 物料主項(6)
-        ElseIf 主項目_cb.SelectedIndex = 6 Then
+        ElseIf 主項目_cb.SelectedIndex = 8 Then
             PA49 = 物料主項(7)
-        ElseIf 主項目_cb.SelectedIndex = 6 Then
+        ElseIf 主項目_cb.SelectedIndex = 9 Then
             PA49 = 物料主項(8)
-        ElseIf 主項目_cb.SelectedIndex = 6 Then
+        ElseIf 主項目_cb.SelectedIndex = 10 Then
             PA49 = 物料主項(9)
         Else
             PA49 = "%%"
