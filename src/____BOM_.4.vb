@@ -9,7 +9,7 @@ Partial Public Class 專案項目BOM表
         My.Forms.FH_ERP_SYS.Timer1.Enabled = True
     End Sub
     Private Sub BOM表明細_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles BOM表明細_dgv.RowPostPaint
-        Dim myBrush As New Pen(Color.Blue, 2)
+        Using myBrush As New Pen(Color.Blue, 2)
         If e.RowIndex = BOM表明細_dgv.Rows.Count - 1 Then Exit Sub
         ' A blue line is drawn under a row only where 項1 changes on the next row, which separates
         ' the top-level groups. The last row is skipped above because it has no next row to
@@ -64,6 +64,7 @@ Partial Public Class 專案項目BOM表
                 End If
             Next ii
         End If
+        End Using
     End Sub
 
     Private Sub 物料清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 物料清單_dgv.CellClick
@@ -72,9 +73,10 @@ Partial Public Class 專案項目BOM表
         PA = 物料清單_dgv.Item(1, e.RowIndex).Value.ToString
         PA1 = 物料清單_dgv.Rows(e.RowIndex).Cells("群組碼").Value
         PA2 = 物料清單_dgv.Rows(e.RowIndex).Cells("料號原則").Value
+        物料圖1_pb.Image = Nothing
         SQL_物料圖庫_圖檔讀取()
         ' If several picture rows come back, the last one is shown. If none come back, the
-        ' previous material's picture stays, because the box is not cleared here.
+        ' box stays empty.
         Do While dr.Read
             Dim bytes(-1) As Byte
             Dim imageBytes As Byte() = CType(dr("圖檔"), Byte())
@@ -86,14 +88,19 @@ Partial Public Class 專案項目BOM表
         conn.Close()
         物料圖1_pb.SizeMode = PictureBoxSizeMode.Zoom
         SQL_建築物料請購單申請_物料規格讀取()
-        ' When no spec row is found, KKK2, PA3 and PA4 keep the values from the previous click.
-        ' The same holds for AAA1 to AAA8 below.
+        ' When no spec row is found, the spec grid is emptied.
+        KKK2 = ""
         If dr.Read Then
             KKK2 = dr("規格庫編號")
             PA3 = dr("規格庫抬頭指定")
             PA4 = dr("群組碼")
         End If
         conn.Close()
+        If KKK2 = "" Then
+            物料規格_dgv.DataSource = Nothing
+            料號1_tb.Text = ""
+            Exit Sub
+        End If
         SQL_規格庫抬頭讀取()
         If dr.Read Then
             AAA1 = dr("A1")
@@ -277,7 +284,7 @@ Partial Public Class 專案項目BOM表
 
     End Sub
     Private Sub 報價明細表_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles BOM表明細1_dgv.RowPostPaint
-        Dim myBrush As New Pen(Color.Blue, 2)
+        Using myBrush As New Pen(Color.Blue, 2)
         If e.RowIndex = BOM表明細1_dgv.Rows.Count - 1 Then Exit Sub
         ' This follows the same separator and level-colour rules as the upper BOM grid.
         If BOM表明細1_dgv.Item("項1", e.RowIndex).Value.ToString <> BOM表明細1_dgv.Item("項1", e.RowIndex + 1).Value.ToString Then
@@ -324,6 +331,7 @@ Partial Public Class 專案項目BOM表
                 End If
             Next ii
         End If
+        End Using
     End Sub
     Private Sub 物料規格_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 物料規格_dgv.CellClick
         If e.RowIndex = -1 Then Exit Sub
