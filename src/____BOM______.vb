@@ -39,6 +39,7 @@ Public Class 專案項目BOM表_群組設定
     End Sub
 
     Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
+        印尼文名稱_tb.Text = 中文名稱_tb.Text
         If 中文名稱_tb.Text = "" Or 印尼文名稱_tb.Text = "" Then
             MsgBox("沒有選擇資料!!")
             Exit Sub
@@ -113,8 +114,8 @@ Public Class 專案項目BOM表_群組設定
     End Sub
 
     ''' <summary>
-    ''' The Chinese name must be set before the Indonesian one, because setting it copies its text
-    ''' into the Indonesian box.
+    ''' The group code is set first, so setting the Chinese name does not copy its text into the
+    ''' Indonesian box.
     ''' </summary>
     Private Sub 清單_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單_dgv.CellClick
         If e.RowIndex = -1 Then Exit Sub
@@ -124,10 +125,10 @@ Public Class 專案項目BOM表_群組設定
     End Sub
 
     ''' <summary>
-    ''' The Indonesian box starts in a hidden panel, so a new group gets its Chinese name for both
-    ''' names.
+    ''' The Indonesian box starts in a hidden panel, so it follows the Chinese name only while no
+    ''' group is picked; 新增 gives a new group its Chinese name for both names.
     ''' </summary>
     Private Sub 中文名稱_tb_TextChanged(sender As Object, e As EventArgs) Handles 中文名稱_tb.TextChanged
-        印尼文名稱_tb.Text = 中文名稱_tb.Text
+        If 群組碼_tb.Text = "" Then 印尼文名稱_tb.Text = 中文名稱_tb.Text
     End Sub
 End Class
