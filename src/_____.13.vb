@@ -493,6 +493,7 @@ Partial Public Class 請購單核准
             申請人組別_tb.Text = dr("組別")
             申請人級別_tb.Text = dr("級別")
         End If
+        conn.Close()
 
 
         ' This check runs after 作業選擇 has enabled the buttons, so it overrides that choice: only
