@@ -513,6 +513,7 @@ Public Class 市構件分類
             MsgBox("請重新使用滑鼠點選下方要修改的資料!!")
             Exit Sub
         End If
+        If A2_tb.Text = "" Then MsgBox("沒有輸入修改內容!!") : Exit Sub
         Dim results As DialogResult = MessageBox.Show("請確定是否要修改項目名稱?", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If results = DialogResult.Yes Then
             PA11 = A2_tb.Text : PA12 = B2_tb.Text
