@@ -41,7 +41,7 @@ Partial Public Class 採購單編輯
 
         折扣金額_tb.Text = (CLng(折扣比_tb.Text) * 金額A) / 100
 
-        If 稅金計算_ch.Checked = True Then
+        If 稅金計算_ch.Checked = True AndAlso 稅金比_tb.Text <> "" Then
             ' A zero discount leaves the base unchanged, so both branches tax the same value.
             If 折扣比_tb.Text = "0" Then
                 稅金金額_tb.Text = (金額A * CLng(稅金比_tb.Text)) / 100
@@ -237,9 +237,9 @@ Partial Public Class 採購單編輯
                 ' describes.
                 If FE < 比例1 Then
                     明細_dgv.Rows(i).DefaultCellStyle.BackColor = Color.White
-                ElseIf FE > 比例1 And FE < 比例2 Then
+                ElseIf FE >= 比例1 And FE < 比例2 Then
                     明細_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightGreen
-                ElseIf FE > 比例2 And FE < 比例3 Then
+                ElseIf FE >= 比例2 And FE < 比例3 Then
                     明細_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue
                 ElseIf FE >= 比例3 Then
                     明細_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
