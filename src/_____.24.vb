@@ -280,10 +280,6 @@ Partial Public Class 物料資料庫
                 物料檔案快速拷貝_P.Visible = True
             End If
 
-            ' Rescales the split by Width / (Width - SplitterWidth) using the current width. For
-            ' example, Width 1004, SplitterWidth 4 and distance 500 give CInt(1004 * 500 / 1000) =
-            ' 502, so each call moves the splitter slightly right.
-            SplitContainer4.SplitterDistance = CInt(SplitContainer4.Width * (SplitContainer4.SplitterDistance / (SplitContainer4.Width - SplitContainer4.SplitterWidth)))
             SplitContainer5.SplitterDistance = initialPanel1Width
         End If
     End Sub
