@@ -61,6 +61,7 @@ Partial Public Class 物料資料庫
     End Sub
 
     Private Sub DA_5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles DA_5.SelectedIndexChanged
+        If DA_5.SelectedIndex = -1 Then Exit Sub
         CA_5.Text = DA_5.Text
         CB_5.Text = DB_5.Items(DA_5.SelectedIndex).ToString
         CC_5.Text = DC_5.Items(DA_5.SelectedIndex).ToString
@@ -70,6 +71,7 @@ Partial Public Class 物料資料庫
     End Sub
 
     Private Sub DB_5_SelectedIndexChanged(sender As Object, e As EventArgs) Handles DB_5.SelectedIndexChanged
+        If DB_5.SelectedIndex = -1 Then Exit Sub
         CA_5.Text = DA_5.Items(DB_5.SelectedIndex).ToString
         CB_5.Text = DB_5.Text
         CC_5.Text = DC_5.Items(DB_5.SelectedIndex).ToString
