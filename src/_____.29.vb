@@ -439,6 +439,10 @@ Partial Public Class 物料資料庫
     End Sub
 
     Private Sub 批量刪除_bt_Click(sender As Object, e As EventArgs) Handles 批量刪除_bt.Click
+        If Val(登入人級別) <> 1 And Val(登入人級別) <> 0 Then
+            MsgBox("料號修改對於整個物料系統是很重要的決定，為確保系統運作不崩潰，請聯繫老闆或是系統開發人員!!")
+            Exit Sub
+        End If
         If 料號原則3_tb.Text = "" Then
             MsgBox("沒有選擇物料!!")
             Exit Sub
