@@ -522,9 +522,9 @@ Partial Public Class 物料資料庫
 
     Private Sub S1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles S1_ch.CheckedChanged
         For i = 0 To 物料明細5_dgv.Rows.Count - 1
-            ' Only rows whose columns 16 to 23 are all ticked are changed. Every other row keeps
+            ' Only rows whose columns 17 to 23 are all ticked are changed. Every other row keeps
             ' its values.
-            If 物料明細5_dgv.Item(16, i).Value = True And 物料明細5_dgv.Item(17, i).Value = True And 物料明細5_dgv.Item(18, i).Value = True And
+            If 物料明細5_dgv.Item(17, i).Value = True And 物料明細5_dgv.Item(18, i).Value = True And
                 物料明細5_dgv.Item(19, i).Value = True And 物料明細5_dgv.Item(20, i).Value = True And 物料明細5_dgv.Item(21, i).Value = True And
                 物料明細5_dgv.Item(22, i).Value = True And 物料明細5_dgv.Item(23, i).Value = True Then
                 物料明細5_dgv.Item(16, i).Value = S1_ch.Checked
@@ -537,7 +537,7 @@ Partial Public Class 物料資料庫
     ''' </summary>
     Private Sub S2_ch_CheckedChanged(sender As Object, e As EventArgs) Handles S2_ch.CheckedChanged
         For i = 0 To 物料明細5_dgv.Rows.Count - 1
-            If 物料明細5_dgv.Item(16, i).Value = True And 物料明細5_dgv.Item(17, i).Value = True And 物料明細5_dgv.Item(18, i).Value = True And
+            If 物料明細5_dgv.Item(16, i).Value = True And 物料明細5_dgv.Item(18, i).Value = True And
                 物料明細5_dgv.Item(19, i).Value = True And 物料明細5_dgv.Item(20, i).Value = True And 物料明細5_dgv.Item(21, i).Value = True And
                 物料明細5_dgv.Item(22, i).Value = True And 物料明細5_dgv.Item(23, i).Value = True Then
                 物料明細5_dgv.Item(17, i).Value = S2_ch.Checked
@@ -550,7 +550,7 @@ Partial Public Class 物料資料庫
     ''' </summary>
     Private Sub S3_ch_CheckedChanged(sender As Object, e As EventArgs) Handles S3_ch.CheckedChanged
         For i = 0 To 物料明細5_dgv.Rows.Count - 1
-            If 物料明細5_dgv.Item(16, i).Value = True And 物料明細5_dgv.Item(17, i).Value = True And 物料明細5_dgv.Item(18, i).Value = True And
+            If 物料明細5_dgv.Item(16, i).Value = True And 物料明細5_dgv.Item(17, i).Value = True And
                 物料明細5_dgv.Item(19, i).Value = True And 物料明細5_dgv.Item(20, i).Value = True And 物料明細5_dgv.Item(21, i).Value = True And
                 物料明細5_dgv.Item(22, i).Value = True And 物料明細5_dgv.Item(23, i).Value = True Then
                 物料明細5_dgv.Item(18, i).Value = S3_ch.Checked
@@ -564,7 +564,7 @@ Partial Public Class 物料資料庫
     Private Sub S4_ch_CheckedChanged(sender As Object, e As EventArgs) Handles S4_ch.CheckedChanged
         For i = 0 To 物料明細5_dgv.Rows.Count - 1
             If 物料明細5_dgv.Item(16, i).Value = True And 物料明細5_dgv.Item(17, i).Value = True And 物料明細5_dgv.Item(18, i).Value = True And
-                物料明細5_dgv.Item(19, i).Value = True And 物料明細5_dgv.Item(20, i).Value = True And 物料明細5_dgv.Item(21, i).Value = True And
+                物料明細5_dgv.Item(20, i).Value = True And 物料明細5_dgv.Item(21, i).Value = True And
                 物料明細5_dgv.Item(22, i).Value = True And 物料明細5_dgv.Item(23, i).Value = True Then
                 物料明細5_dgv.Item(19, i).Value = S4_ch.Checked
             End If
@@ -577,7 +577,7 @@ Partial Public Class 物料資料庫
     Private Sub S5_ch_CheckedChanged(sender As Object, e As EventArgs) Handles S5_ch.CheckedChanged
         For i = 0 To 物料明細5_dgv.Rows.Count - 1
             If 物料明細5_dgv.Item(16, i).Value = True And 物料明細5_dgv.Item(17, i).Value = True And 物料明細5_dgv.Item(18, i).Value = True And
-                物料明細5_dgv.Item(19, i).Value = True And 物料明細5_dgv.Item(20, i).Value = True And 物料明細5_dgv.Item(21, i).Value = True And
+                物料明細5_dgv.Item(19, i).Value = True And 物料明細5_dgv.Item(21, i).Value = True And
                 物料明細5_dgv.Item(22, i).Value = True And 物料明細5_dgv.Item(23, i).Value = True Then
                 物料明細5_dgv.Item(20, i).Value = S5_ch.Checked
             End If
@@ -590,7 +590,7 @@ Partial Public Class 物料資料庫
     Private Sub S6_ch_CheckedChanged(sender As Object, e As EventArgs) Handles S6_ch.CheckedChanged
         For i = 0 To 物料明細5_dgv.Rows.Count - 1
             If 物料明細5_dgv.Item(16, i).Value = True And 物料明細5_dgv.Item(17, i).Value = True And 物料明細5_dgv.Item(18, i).Value = True And
-                物料明細5_dgv.Item(19, i).Value = True And 物料明細5_dgv.Item(20, i).Value = True And 物料明細5_dgv.Item(21, i).Value = True And
+                物料明細5_dgv.Item(19, i).Value = True And 物料明細5_dgv.Item(20, i).Value = True And
                 物料明細5_dgv.Item(22, i).Value = True And 物料明細5_dgv.Item(23, i).Value = True Then
                 物料明細5_dgv.Item(21, i).Value = S6_ch.Checked
             End If
