@@ -8,7 +8,7 @@ Partial Public Class 物料資料庫
 
     Private Sub S7_ch_CheckedChanged(sender As Object, e As EventArgs) Handles S7_ch.CheckedChanged
         For lop = 0 To 物料明細5_dgv.Rows.Count - 1
-            ' Only rows whose eight flags in columns 16-23 are all True are changed; a row with
+            ' Only rows whose other seven flags in columns 16-23 are all True are changed; a row with
             ' any False flag keeps its value.
             If 物料明細5_dgv(16, lop).Value = True And
                物料明細5_dgv(17, lop).Value = True And
@@ -16,7 +16,6 @@ Partial Public Class 物料資料庫
             物料明細5_dgv(19, lop).Value = True And
             物料明細5_dgv(20, lop).Value = True And
             物料明細5_dgv(21, lop).Value = True And
-            物料明細5_dgv(22, lop).Value = True And
             物料明細5_dgv(23, lop).Value = True Then
                 物料明細5_dgv(22, lop).Value = S7_ch.Checked
             End If
@@ -24,7 +23,7 @@ Partial Public Class 物料資料庫
     End Sub
     Private Sub S8_ch_CheckedChanged(sender As Object, e As EventArgs) Handles S8_ch.CheckedChanged
         For lop = 0 To 物料明細5_dgv.Rows.Count - 1
-            ' Only rows whose eight flags in columns 16-23 are all True are changed; a row with
+            ' Only rows whose other seven flags in columns 16-23 are all True are changed; a row with
             ' any False flag keeps its value.
             If 物料明細5_dgv(16, lop).Value = True And
                物料明細5_dgv(17, lop).Value = True And
@@ -32,8 +31,7 @@ Partial Public Class 物料資料庫
             物料明細5_dgv(19, lop).Value = True And
             物料明細5_dgv(20, lop).Value = True And
             物料明細5_dgv(21, lop).Value = True And
-            物料明細5_dgv(22, lop).Value = True And
-            物料明細5_dgv(23, lop).Value = True Then
+            物料明細5_dgv(22, lop).Value = True Then
                 物料明細5_dgv(23, lop).Value = S8_ch.Checked
             End If
         Next
@@ -275,6 +273,9 @@ Partial Public Class 物料資料庫
                 PA1 = "HP" & "0" & PA1_LAT
             ElseIf PA1_LAT > 99 And PA1_LAT < 1000 Then
                 PA1 = "HP" & PA1_LAT
+            Else
+                MsgBox("群組編號已達上限，無法新增!!")
+                Exit Sub
             End If
             新群組編號_tb.Text = PA1
             '-----------------------------------
