@@ -2,7 +2,8 @@ Partial Public Class 採購單詢價
     Inherits Form
 
     ''' <summary>
-    ''' Two-digit line number of the last row numbered, as text; starts at "00" before the loop.
+    ''' Line number of the last row numbered, as text of at least two digits; starts at "00" before
+    ''' the loop.
     ''' </summary>
     Dim 新項次 As String
     Dim NUM1 As Integer
@@ -115,12 +116,12 @@ Partial Public Class 採購單詢價
         For i As Integer = 0 To 明細_dgv.Rows.Count - 1
             明細_dgv.Rows(i).Cells("Cancel order").Value = (False)
             明細_dgv.Columns("OUP").DefaultCellStyle.Format = "#,0"
-            ' Example: "09" gives 10, so "10"; "03" gives 4, so "04". Only 1 to 99 are assigned,
-            ' so from row 100 on 新項次 keeps its last value.
+            ' Example: "09" gives 10, so "10"; "03" gives 4, so "04". From 100 on the number is
+            ' used as is.
             NUM1 = Double.Parse(新項次) + 1
             If NUM1 < 10 Then
                 新項次 = "0" & NUM1
-            ElseIf NUM1 > 9 And NUM1 < 100 Then
+            ElseIf NUM1 > 9 Then
                 新項次 = NUM1
             End If
             明細_dgv.Rows(i).Cells("No").Value = (新項次)
