@@ -90,12 +90,12 @@ Partial Public Class 採購單驗收
         End If
         新項次 = "00"
         For i As Integer = 0 To 明細_dgv.Rows.Count - 1
-            ' 項次 is numbered from 1 in grid order as two digits: row 0 gets "01" and row 11 gets
-            ' "12".
+            ' 項次 is numbered from 1 in grid order with at least two digits: row 0 gets "01" and
+            ' row 11 gets "12".
             NUM1 = CInt(Double.Parse(新項次) + 1)
             If NUM1 < 10 Then
                 新項次 = "0" & CStr(NUM1)
-            ElseIf NUM1 > 9 And NUM1 < 100 Then
+            Else
                 新項次 = CStr(NUM1)
             End If
             明細_dgv.Rows(i).Cells("項次").Value = 新項次
