@@ -98,7 +98,7 @@ Partial Public Class 採購單驗收
             ImageColumn.ImageLayout = DataGridViewImageCellLayout.Zoom
 
         Else
-            If 未入庫_dgv.Columns.Count = 28 Then
+            If 未入庫_dgv.Columns.Count > 29 Then
                 未入庫_dgv.Columns(29).Visible = False
             End If
 
