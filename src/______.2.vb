@@ -159,10 +159,13 @@ Partial Public Class 物料資料庫
                             Else
                             End If
                         End If
+                        lineColor3.Dispose()
                     End If
                 End If
+                lineColor2.Dispose()
             End If
         End If
+        lineColor1.Dispose()
     End Sub
     Private Sub 規格表頭_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 規格表頭_dgv.RowPostPaint
         Dim lineColor1 As New Pen(Color.Blue, 2)
@@ -192,7 +195,7 @@ Partial Public Class 物料資料庫
 
     End Sub
     Private Sub 控制表_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 物料品名_語轉_dgv.RowPostPaint
-        Dim lineColor1 As New Pen(Color.Blue, 2)
+        Using lineColor1 As New Pen(Color.Blue, 2)
         If e.RowIndex = 物料品名_語轉_dgv.Rows.Count - 1 Then Exit Sub
 
         If 物料品名_語轉_dgv.Item(1, e.RowIndex).Value.ToString <> 物料品名_語轉_dgv.Item(1, e.RowIndex + 1).Value.ToString Then
@@ -202,6 +205,7 @@ Partial Public Class 物料資料庫
             e.Graphics.DrawLine(lineColor1, startX, Y, stopX, Y)
         Else
         End If
+        End Using
     End Sub
     ''' <summary>
     ''' This is wired to Click, so it runs on every click and not only when the selection changes.
@@ -443,7 +447,7 @@ Partial Public Class 物料資料庫
         Next
         '---------------------------------------------------------
         Dim arrFilePath_D As String() = CType(e.Data.GetData(DataFormats.FileDrop), String())
-        檔案路徑_be.Text = arrFilePath_D(arrFilePath_D.Length - 1)
+        If arrFilePath_D IsNot Nothing Then 檔案路徑_be.Text = arrFilePath_D(arrFilePath_D.Length - 1)
 
     End Sub
     ''' <summary>
@@ -489,7 +493,9 @@ Partial Public Class 物料資料庫
         ' The comparison is exact, so only all-lower or all-upper extensions match. A name like
         ' "a.Png" does not load a preview.
         If fff1 = "PNG" Or fff1 = "png" Or fff1 = "GIF" Or fff1 = "gif" Or fff1 = "BMP" Or fff1 = "bmp" Or fff1 = "JPG" Or fff1 = "jpg" Or fff1 = "JPEG" Or fff1 = "jpeg" Then
+            Dim 舊圖 As Image = 群組圖_pb.Image
             群組圖_pb.Image = Image.FromFile(檔案名稱1_tb.Text)
+            If 舊圖 IsNot Nothing Then 舊圖.Dispose()
 
         End If
 
@@ -517,7 +523,7 @@ Partial Public Class 物料資料庫
             ' This runs on every pass, so 檔案路徑_be always ends holding the full path of the last
             ' dropped file.
             Dim arrFilePath_D As String() = CType(e.Data.GetData(DataFormats.FileDrop), String())
-            檔案路徑_be.Text = arrFilePath_D(arrFilePath_D.Length - 1)
+            If arrFilePath_D IsNot Nothing Then 檔案路徑_be.Text = arrFilePath_D(arrFilePath_D.Length - 1)
         Next
     End Sub
     Private Sub 檔案名稱1_tb_DragDrop(sender As Object, e As DragEventArgs) Handles 檔案名稱1_tb.DragDrop
@@ -534,8 +540,11 @@ Partial Public Class 物料資料庫
     Private Sub SET_新增按鈕程式共用3()
         cmd.Connection = conn
         cmd.CommandText = SQL1
-        cmd.ExecuteNonQuery()
-        conn.Close()
-        dr.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            conn.Close()
+            dr.Close()
+        End Try
     End Sub
 End Class
