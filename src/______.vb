@@ -51,12 +51,11 @@ Partial Public Class 採購單詢價
         ' gets a number.
         For myCounter = 0 To 明細1_dgv.Rows.Count - 1
             ' "00" + 1 gives 1, which becomes "01". "09" + 1 gives 10, which is stored unpadded.
-            ' From the 100th row on, neither branch runs, 新項次 stays 99, and every later row is
-            ' numbered 99.
+            ' From the 100th row on, the number is also stored unpadded.
             NUM1 = 新項次 + 1
             If NUM1 < 10 Then
                 新項次 = "0" & NUM1
-            ElseIf NUM1 > 9 And NUM1 < 100 Then
+            ElseIf NUM1 > 9 Then
                 新項次 = NUM1
             End If
             明細1_dgv.Rows(myCounter).Cells("項次").Value = 新項次
@@ -67,8 +66,7 @@ Partial Public Class 採購單詢價
                 PA3 = 明細1_dgv.Rows(myCounter).Cells("規格庫抬頭指定").Value
                 PA20 = 系統語言_cb.Text
                 SQL_請採購系統管理.SQL_規格庫抬頭讀取_列印用()
-                ' If the lookup returns no row, AAA1 to AAA8 keep the labels from the previous
-                ' lookup, or from an earlier call.
+                ' If the lookup returns no row, AAA1 to AAA8 are cleared.
                 If dr.Read Then
                     ' A1 labels the 規格 column, and A2 to A8 label the grid columns of the same
                     ' names, so this order must match the order used to build the text below.
@@ -80,6 +78,8 @@ Partial Public Class 採購單詢價
                     AAA6 = dr("A6")
                     AAA7 = dr("A7")
                     AAA8 = dr("A8")
+                Else
+                    AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                 End If
                 conn.Close()
             Else
@@ -98,6 +98,8 @@ Partial Public Class 採購單詢價
                         AAA6 = dr("A6")
                         AAA7 = dr("A7")
                         AAA8 = dr("A8")
+                    Else
+                        AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                     End If
                     conn.Close()
                 End If
@@ -247,8 +249,9 @@ Partial Public Class 採購單詢價
             End If
             ' This chain runs after the detail choice above, so for these catalogues the labels
             ' appear whether or not detail is checked. The parts are joined with " - " instead of
-            ' "、". When 規格 is not empty, the text built above is replaced.
+            ' "、". For these catalogues, the text built above is replaced.
             If 明細1_dgv.Rows(myCounter).Cells("規格庫編號").Value = "SQLB03" Then
+                物料規格 = ""
                 ' SQLB03 uses only 規格, A2 and A3. The other fields stay out of the text even when
                 ' they are filled. For example, labels L1, L2 and L3 with values 10, 20 and 30
                 ' give "L1=10 - L2=20 - L3=30".
@@ -273,6 +276,7 @@ Partial Public Class 採購單詢價
                     End If
                 End If
             ElseIf 明細1_dgv.Rows(myCounter).Cells("規格庫編號").Value = "SQLB04" Then
+                物料規格 = ""
                 ' SQLB04 uses 規格 and A2 to A4. Each catalogue below uses one more field than the
                 ' one before it, up to A8 for SQLB08.
                 If 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString <> "" Then
@@ -304,6 +308,7 @@ Partial Public Class 採購單詢價
                     End If
                 End If
             ElseIf 明細1_dgv.Rows(myCounter).Cells("規格庫編號").Value = "SQLB05" Then
+                物料規格 = ""
                 If 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString <> "" Then
                     Str1 = AAA1 & "=" & 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString
                     物料規格 = Str1
@@ -341,6 +346,7 @@ Partial Public Class 採購單詢價
                     End If
                 End If
             ElseIf 明細1_dgv.Rows(myCounter).Cells("規格庫編號").Value = "SQLB06" Then
+                物料規格 = ""
                 If 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString <> "" Then
                     Str1 = AAA1 & "=" & 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString
                     物料規格 = Str1
@@ -386,6 +392,7 @@ Partial Public Class 採購單詢價
                     End If
                 End If
             ElseIf 明細1_dgv.Rows(myCounter).Cells("規格庫編號").Value = "SQLB07" Then
+                物料規格 = ""
                 If 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString <> "" Then
                     Str1 = AAA1 & "=" & 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString
                     物料規格 = Str1
@@ -439,6 +446,7 @@ Partial Public Class 採購單詢價
                     End If
                 End If
             ElseIf 明細1_dgv.Rows(myCounter).Cells("規格庫編號").Value = "SQLB08" Then
+                物料規格 = ""
                 If 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString <> "" Then
                     Str1 = AAA1 & "=" & 明細1_dgv.Rows(myCounter).Cells("規格").Value.ToString
                     物料規格 = Str1
