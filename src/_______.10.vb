@@ -224,7 +224,7 @@ Partial Public Class 系統使用者管理
     End Sub
 
     Private Sub 清單1_dgv_RowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles 清單1_dgv.RowPostPaint
-        Dim p As Pen = New Pen(Color.Blue, 2)
+        Using p As Pen = New Pen(Color.Blue, 2)
         If e.RowIndex = Me.清單1_dgv.Rows.Count - 1 Then
             Return
         End If
@@ -254,6 +254,7 @@ Partial Public Class 系統使用者管理
             Next
 
         End If
+        End Using
 
         Exit Sub
 
@@ -428,7 +429,7 @@ Partial Public Class 系統使用者管理
     End Sub
     Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
 
-        If 姓名_tb.Text = "" And 帳號_tb.Text = "" And 密碼_tb.Text = "" Then
+        If 姓名_tb.Text = "" Or 帳號_tb.Text = "" Or 密碼_tb.Text = "" Then
             MsgBox("基本資料有誤，請重新確認!!")
             Exit Sub
         End If
