@@ -96,12 +96,20 @@ Partial Public Class 採購單歷史檔案
             ' Numbers below 10 are padded to two digits so items read 01 to 09.
             If NUM1 < 10 Then '判別NUM1數字須加入1個0 例如01,02,03~09
                 新項次 = "0" & NUM1
-            ElseIf NUM1 > 9 And NUM1 < 100 Then
+            ElseIf NUM1 > 9 Then
                 新項次 = NUM1
             End If
             明細_dgv.Rows.Item(i).Cells("No").Value = 新項次
             '-----------位置--------------------規格庫
             If i = 0 Then
+                AAA1 = ""
+                AAA2 = ""
+                AAA3 = ""
+                AAA4 = ""
+                AAA5 = ""
+                AAA6 = ""
+                AAA7 = ""
+                AAA8 = ""
                 ' PA3 takes this row's header key before the header lookup runs.
                 PA3 = 明細_dgv.Rows.Item(i).Cells("規格庫抬頭指定").Value
                 '----------規格庫挪內容--------
