@@ -32,12 +32,12 @@ Partial Public Class 採購單歷史檔案
 
         新項次 = "00"
         For x As Integer = 0 To 明細1_dgv.Rows.Count - 1
-            ' The row number is kept as two-digit text. Row 1 becomes "01", row 9 becomes "09" and
-            ' row 10 becomes "10".
+            ' The row number is kept as text of at least two digits. Row 1 becomes "01", row 9 becomes
+            ' "09" and row 10 becomes "10".
             NUM1 = CDbl(新項次) + 1
             If NUM1 < 10 Then
                 新項次 = "0" & NUM1
-            ElseIf NUM1 > 9 And NUM1 < 100 Then
+            Else
                 新項次 = NUM1
             End If
             明細1_dgv.Rows(x).Cells("No").Value = 新項次
