@@ -59,7 +59,7 @@ Public Class 供應商類別管理
 
     End Sub
     Private Sub 類別清單_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 類別清單_dgv.RowPostPaint
-        Dim p As New Pen(Color.Blue, 2) '設定畫筆
+        Using p As New Pen(Color.Blue, 2) '設定畫筆
         '底線到最後一行
         If e.RowIndex = 類別清單_dgv.Rows.Count - 1 Then Exit Sub
         ' A line is drawn only where the code changes. Rows of one category stay grouped only
@@ -75,6 +75,7 @@ Public Class 供應商類別管理
 
         Else
         End If
+        End Using
     End Sub
     Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
         Dim J, I As Integer
@@ -87,10 +88,10 @@ Public Class 供應商類別管理
         ' The code has already been copied out of the reader, so the connection can close before
         ' the number is worked out.
         conn.Close()
-        ' The next code is the last code's final four digits plus one, zero-padded. For example,
+        ' The next code is the last code's digits after the N plus one, zero-padded. For example,
         ' N0042 gives J = 43 and then "N0043", and an empty table starts from N0000 to give N0001.
         ' Past 9999 the code grows to five digits, as in N10000.
-        J = Double.Parse(Microsoft.VisualBasic.Right(類別編號_tb.Text, 4)) + 1
+        J = Double.Parse(Microsoft.VisualBasic.Mid(類別編號_tb.Text, 2)) + 1
         If J < 10 Then
             類別編號_tb.Text = "N000" & J
         ElseIf J > 9 And J < 100 Then
