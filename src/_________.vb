@@ -371,7 +371,7 @@ Partial Public Class 請購單申請
 #End Region
 #Region "副程式 設定物料屬性語言轉換下拉表單"
     ''' <summary>
-    ''' Index 0 gives an empty main-item filter, 1 to 6 take 物料主項(0) to 物料主項(5), and any other index
+    ''' Index 0 gives an empty main-item filter, 1 to 10 take 物料主項(0) to 物料主項(9), and any other index
     ''' falls to "%%". The result goes into PA49 before the query runs.
     ''' </summary>
     Private Sub 群組碼_cb_語轉_下拉表單資料載入()
@@ -390,13 +390,13 @@ Partial Public Class 請購單申請
             PA49 = 物料主項(4)
         ElseIf 主項目_cb.SelectedIndex = 6 Then
             PA49 = 物料主項(5)
-        ElseIf 主項目_cb.SelectedIndex = 6 Then
+        ElseIf 主項目_cb.SelectedIndex = 7 Then
             PA49 = 物料主項(6)
-        ElseIf 主項目_cb.SelectedIndex = 6 Then
+        ElseIf 主項目_cb.SelectedIndex = 8 Then
             PA49 = 物料主項(7)
-        ElseIf 主項目_cb.SelectedIndex = 6 Then
+        ElseIf 主項目_cb.SelectedIndex = 9 Then
             PA49 = 物料主項(8)
-        ElseIf 主項目_cb.SelectedIndex = 6 Then
+        ElseIf 主項目_cb.SelectedIndex = 10 Then
             PA49 = 物料主項(9)
         Else
             PA49 = "%%"
