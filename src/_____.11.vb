@@ -8,9 +8,9 @@ Partial Public Class 採購單驗收
         End If
         全域變數.PA1 = 明細_dgv.Rows(e.RowIndex).Cells("群組碼").Value
         全域變數.PA2 = 明細_dgv.Rows(e.RowIndex).Cells("料號原則").Value
+        物料圖檔_pb.Image = Nothing
         SQL_物料圖庫_圖檔讀取()
-        ' If several images match, the last one read is shown. If none match, the previous image
-        ' stays, because the picture box is not cleared here.
+        ' If several images match, the last one read is shown. If none match, the box stays empty.
         While dr.Read()
             Dim barr(-1) As Byte
             barr = CType(dr("圖檔"), Byte())
@@ -39,6 +39,7 @@ Partial Public Class 採購單驗收
         採購單號1_tb.Text = 未入庫_dgv.Rows(e.RowIndex).Cells("採購單號").Value.ToString()
         全域變數.PA1 = 未入庫_dgv.Rows(e.RowIndex).Cells("群組碼").Value
         全域變數.PA2 = 未入庫_dgv.Rows(e.RowIndex).Cells("料號原則").Value
+        物料圖檔1_pb.Image = Nothing
         SQL_物料圖庫_圖檔讀取()
         While dr.Read()
             Dim barr(-1) As Byte
@@ -64,6 +65,7 @@ Partial Public Class 採購單驗收
         End If
         全域變數.PA1 = 入庫明細_dgv.Rows(e.RowIndex).Cells("群組碼").Value
         全域變數.PA2 = 入庫明細_dgv.Rows(e.RowIndex).Cells("料號原則").Value
+        物料圖檔1_pb.Image = Nothing
         SQL_物料圖庫_圖檔讀取()
         While dr.Read()
             Dim barr(-1) As Byte
@@ -75,7 +77,7 @@ Partial Public Class 採購單驗收
         物料圖檔1_pb.SizeMode = PictureBoxSizeMode.Zoom
     End Sub
     Private Sub 未入庫_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 未入庫_dgv.RowPostPaint
-        Dim pen As New Pen(Color.Blue, 2)
+        Using pen As New Pen(Color.Blue, 2)
         ' The last row has no next row to compare with, so it is skipped to keep e.RowIndex + 1 in
         ' range.
         If e.RowIndex = 未入庫_dgv.Rows.Count - 1 Then Exit Sub
@@ -89,6 +91,7 @@ Partial Public Class 採購單驗收
         Else
             Return
         End If
+        End Using
     End Sub
     Private Sub 無料明細_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 無料明細_dgv.CellClick
         If e.RowIndex = -1 Then

@@ -97,9 +97,10 @@ Partial Public Class 物料資料庫
         ' These values are set before the picture query, which takes no arguments.
         PA1 = 新群組_物料_dgv.Rows(e.RowIndex).Cells("群組碼").Value
         PA2 = 新群組_物料_dgv.Rows(e.RowIndex).Cells("料號原則").Value
+        物料圖2_pb.Image = Nothing
         SQL_倉儲系統管理.SQL_物料圖庫_圖檔讀取()
-        ' If several rows come back, the last picture is shown. If none come back, the previous
-        ' picture stays in the box.
+        ' If several rows come back, the last picture is shown. If none come back, the box stays
+        ' empty.
         While dr.Read = True
             Dim ret As Byte() = New Byte(-1) {}
             ret = dr("圖檔")

@@ -112,7 +112,9 @@ Partial Public Class 採購單詢價
         If dgv("請購單號", e.RowIndex).Value.ToString <> dgv("請購單號", e.RowIndex + 1).Value.ToString Then
             Dim intX As Integer = IIf(dgv.RowHeadersVisible, dgv.RowHeadersWidth, 0)
             Dim intY As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
-            e.Graphics.DrawLine(New Pen(Color.Blue, 2), intX, intY, intX + dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - dgv.HorizontalScrollingOffset, intY)
+            Using p As New Pen(Color.Blue, 2)
+                e.Graphics.DrawLine(p, intX, intY, intX + dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - dgv.HorizontalScrollingOffset, intY)
+            End Using
         End If
     End Sub
 

@@ -180,6 +180,7 @@ Partial Public Class 物料資料庫
             Else
             End If
         End If
+        lineColor1.Dispose()
     End Sub
     Private Sub 未指定表頭_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 未指定表頭_dgv.CellClick
         If e.RowIndex = -1 Then Exit Sub
