@@ -96,6 +96,8 @@ Partial Public Class 請購單核准
                         AAA6 = dr("A6")
                         AAA7 = dr("A7")
                         AAA8 = dr("A8")
+                    Else
+                        AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                     End If
                     conn.Close()
                 End If

@@ -161,7 +161,7 @@ Partial Public Class 採購單詢價
 
             ' Header labels AAA1..AAA8 are reloaded only for the first row and whenever 規格庫抬頭指定
             ' differs from the previous row. Rows grouped by that value therefore share one
-            ' lookup. If dr.Read finds nothing, the labels from the previous lookup stay in use.
+            ' lookup. If dr.Read finds nothing, the labels are cleared.
             If I = 0 Then
                 PA3 = 請購_dgv.Rows(I).Cells("規格庫抬頭指定").Value
                 SQL_倉儲系統管理.SQL_規格庫抬頭讀取()
@@ -174,6 +174,8 @@ Partial Public Class 採購單詢價
                     AAA6 = dr("A6")
                     AAA7 = dr("A7")
                     AAA8 = dr("A8")
+                Else
+                    AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                 End If
                 conn.Close()
             Else
@@ -191,6 +193,8 @@ Partial Public Class 採購單詢價
                         AAA6 = dr("A6")
                         AAA7 = dr("A7")
                         AAA8 = dr("A8")
+                    Else
+                        AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                     End If
                     conn.Close()
                 End If

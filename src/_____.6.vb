@@ -127,7 +127,7 @@ Partial Public Class 採購單詢價
             明細_dgv.Rows(i).Cells("No").Value = (新項次)
             ' Headers are read for the first row and again only when 規格庫抬頭指定 differs from the row
             ' above. Consecutive rows with the same header set reuse AAA1–AAA8, and a failed read
-            ' leaves the previous values in place.
+            ' clears them.
             If i = 0 Then
                 PA3 = 明細_dgv.Rows(i).Cells("規格庫抬頭指定").Value
                 SQL_規格庫抬頭讀取()
@@ -141,6 +141,8 @@ Partial Public Class 採購單詢價
                     AAA7 = dr("A7")
                     AAA8 = dr("A8")
 
+                Else
+                    AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                 End If
                 ' Closed after every header lookup, so the next lookup can open it again.
                 conn.Close()
@@ -163,6 +165,8 @@ Partial Public Class 採購單詢價
                         AAA7 = dr("A7")
                         AAA8 = dr("A8")
 
+                    Else
+                        AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                     End If
                     conn.Close()
                 End If

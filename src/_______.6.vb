@@ -68,8 +68,7 @@ Public Class 物料採購統計表
                     PA3 = 品名_dgv.Rows(B).Cells("規格庫抬頭指定").Value
 
                     SQL_倉儲系統管理.SQL_規格庫抬頭讀取()
-                    ' If no header row is read, AAA1 to AAA8 keep the values from the previous
-                    ' item.
+                    ' If no header row is read, AAA1 to AAA8 are cleared.
                     If dr.Read Then
                         AAA1 = dr("A1")
                         AAA2 = dr("A2")
@@ -79,6 +78,8 @@ Public Class 物料採購統計表
                         AAA6 = dr("A6")
                         AAA7 = dr("A7")
                         AAA8 = dr("A8")
+                    Else
+                        AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                     End If
                     conn.Close()
 

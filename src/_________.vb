@@ -88,7 +88,7 @@ Partial Public Class 請購單申請
         For i = 0 To 請購明細_dgv.Rows.Count - 1
             If i = 0 Then
                 ' The first row always reads its labels, so no row uses labels left over from an
-                ' earlier call that had a different header.
+                ' earlier call; a header with no match gives empty labels.
                 PA3 = 請購明細_dgv.Rows(i).Cells("規格庫抬頭指定").Value
                 '查詢開單資料
                 SQL_倉儲系統管理.SQL_規格庫抬頭讀取()
@@ -101,12 +101,14 @@ Partial Public Class 請購單申請
                     AAA6 = dr.Item("A6")
                     AAA7 = dr.Item("A7")
                     AAA8 = dr.Item("A8")
+                Else
+                    AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                 End If
                 conn.Close()
             Else
                 ' Labels are read again only when 規格庫抬頭指定 changes from the row above. Rows that
                 ' share a header therefore reuse the last labels read, and a header with no match
-                ' in the lookup keeps the previous labels.
+                ' in the lookup gives empty labels.
                 If 請購明細_dgv.Rows(i).Cells("規格庫抬頭指定").Value.ToString <> 請購明細_dgv.Rows(i - 1).Cells("規格庫抬頭指定").Value.ToString Then
                     PA3 = 請購明細_dgv.Rows(i).Cells("規格庫抬頭指定").Value
                     '查詢開單資料
@@ -120,6 +122,8 @@ Partial Public Class 請購單申請
                         AAA6 = dr.Item("A6")
                         AAA7 = dr.Item("A7")
                         AAA8 = dr.Item("A8")
+                    Else
+                        AAA1 = "" : AAA2 = "" : AAA3 = "" : AAA4 = "" : AAA5 = "" : AAA6 = "" : AAA7 = "" : AAA8 = ""
                     End If
                     conn.Close()
                 End If
