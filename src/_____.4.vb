@@ -129,9 +129,9 @@ Partial Public Class 採購單詢價
                 FE = Math.Abs((明細_dgv.Rows(i).Cells("單價").Value - 明細_dgv.Rows(i).Cells("OUP").Value) / 明細_dgv.Rows(i).Cells("單價").Value * 100)
                 If FE < 比例1 Then
                     明細_dgv.Rows(i).DefaultCellStyle.BackColor = Color.White
-                ElseIf FE > 比例1 And FE < 比例2 Then
+                ElseIf FE >= 比例1 And FE < 比例2 Then
                     明細_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightGreen
-                ElseIf FE > 比例2 And FE < 比例3 Then
+                ElseIf FE >= 比例2 And FE < 比例3 Then
                     明細_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue
                 ElseIf FE >= 比例3 Then
                     明細_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightPink

@@ -272,7 +272,7 @@ Partial Public Class 採購單編輯
 
         ' Tax is charged on the amount after discount. Example: SYME 10000, discount 5% gives 500,
         ' tax 5% gives (9500 * 5) / 100 = 475, total 10000 - 500 + 475 = 8975.
-        If 稅金計算_ch.Checked = True Then
+        If 稅金計算_ch.Checked = True AndAlso 稅金比_tb.Text <> "" Then
             If 折扣比_tb.Text = "0" Then
                 稅金金額_tb.Text = (SYME * CLng(稅金比_tb.Text)) / 100
             Else
