@@ -136,14 +136,14 @@ Partial Public Class 採購單編輯
         End If
 
         新項次 = "00"
-        ' Row numbers are two digits, e.g. 1 to "01" and 12 to "12". From the 100th row on, 新項次
-        ' stays "99", so every later row is also numbered 99.
+        ' Row numbers have at least two digits, e.g. 1 to "01" and 12 to "12"; from 100 on the
+        ' number is used as is.
         For i1 As Integer = 0 To 明細_dgv.Rows.Count - 1 '項次自動
             明細_dgv.Columns("OUP").DefaultCellStyle.Format = "#,0"
             NUM1 = CInt(Double.Parse(新項次) + 1)
             If NUM1 < 10 Then
                 新項次 = "0" & NUM1
-            ElseIf NUM1 > 9 And NUM1 < 100 Then
+            ElseIf NUM1 > 9 Then
                 新項次 = NUM1
             End If
             明細_dgv.Rows(i1).Cells("No").Value = 新項次
