@@ -391,7 +391,11 @@ Public Class 市構件分類
     ''' </summary>
     Private Sub SET_新增按鈕程式共用3()
         cmd.Connection = conn : cmd.CommandText = SQL1
-        cmd.ExecuteNonQuery() : conn.Close() : dr.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            conn.Close() : dr.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Syncs a new level-2 group into the material database as "code-name", e.g. code "3D" with

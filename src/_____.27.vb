@@ -9,10 +9,13 @@ Partial Public Class 物料資料庫
 
         cmd.Connection = conn '使用conn為連接資料
         cmd.CommandText = SQL1
-        cmd.ExecuteNonQuery()  '執行
-        MsgBox("存檔完成!!")
-        conn.Close() '關閉
-        dr.Close()  '關閉
+        Try
+            cmd.ExecuteNonQuery()  '執行
+            MsgBox("存檔完成!!")
+        Finally
+            conn.Close() '關閉
+            dr.Close()  '關閉
+        End Try
 
     End Sub
     ''' <summary>
