@@ -383,6 +383,12 @@ Public Class BomTests
                    B().存檔_bt.PerformClick()
                End Sub)
         Assert.Equal({"B00", "5"}, {CStr(Lines(s).Rows(0)("排序")), Lines(s).Rows(0)("項1").ToString()})
+        ' another BOM picked: the line clicked before is not the one replaced
+        SelectedNewBom()
+        PickMaterial("BT01-002")
+        Ui.Run(Sub() B().修改明細表上的材料指定_bt.PerformClick())
+        Assert.Equal("請先選擇要修改的資料是哪一筆!!", Ui.LastMessage())
+        Assert.Equal("BT01-001-0001", Db.QueryIn(PROJ, "SELECT 料號 FROM 工程項目BOM表明細 WHERE 明細流水 = @p0", first).Rows(0)(0))
     End Sub
 
     ''' <summary>Job 114: 專案項目BOM表_群組設定 adds (BNnnnn), renames and deletes (typed YES only) groups; an empty name is refused.</summary>
@@ -407,7 +413,7 @@ Public Class BomTests
                     Ui.ClickCell(g.清單_dgv, g.清單_dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = name).Index, 1)
                     g.中文名稱_tb.Text = renamed
                     g.存檔_bt.PerformClick()
-                    seen.Add(CStr(groups().Rows(0)(1)))
+                    seen.Add(CStr(groups().Rows(0)(1)) & " " & CStr(groups().Rows(0)(2)))
                     Ui.ClickCell(g.清單_dgv, row(g), 1)
                     Ui.Inputs.Enqueue("yes")
                     g.刪除_bt.PerformClick()
@@ -420,7 +426,7 @@ Public Class BomTests
                 End Try
             End Sub)
         Ui.Run(Sub() B().群組設定_bt.PerformClick())
-        Assert.Equal({"沒有選擇資料!! " & before, "新增完成!! 6BN " & name, renamed, "1", "刪除完成!! 0"}, seen.ToArray())
+        Assert.Equal({"沒有選擇資料!! " & before, "新增完成!! 6BN " & name, renamed & " " & name, "1", "刪除完成!! 0"}, seen.ToArray())
         Assert.Equal(before, total())
     End Sub
 

@@ -592,7 +592,16 @@ Public Class MaterialTests
         Said("存檔完成!!")
         Assert.Equal({"TR50B-0001"}, Parts("TR50B"))
         Assert.Equal(1, N("物料規格表", "料號 = 'TR50B-0001' AND 群組碼 = 'TG50' AND A1 = '4' AND A3 = '6'"))
-        ' Job 52
+        ' Job 52, for levels 0 and 1 only
+        Ui.Inputs.Enqueue("YES")
+        Ui.Run(Sub()
+                   全域變數.登入人級別 = "02"
+                   Tick(F.物料明細3_dgv, "TR50B-0001")
+                   F.批量刪除_bt.PerformClick()
+                   全域變數.登入人級別 = "00"
+               End Sub)
+        Ui.Inputs.Clear()
+        Assert.Equal({"TR50B-0001"}, Parts("TR50B"))
         Ui.Inputs.Enqueue("YES")
         Ui.Run(Sub()
                    Tick(F.物料明細3_dgv, "TR50B-0001")
@@ -710,6 +719,7 @@ Public Class MaterialTests
                    F.Reset_bt.PerformClick()
                End Sub)
         Assert.Contains("TR56B", Listed(Function() F.比對2_dgv, 1))
+        Assert.Contains("TR56B", Listed(Function() F.比對3_dgv, 1))
         Assert.DoesNotContain("TR56A", Listed(Function() F.比對2_dgv, 1))
         Assert.Contains("LOST56-CT", Listed(Function() F.比對4_dgv, 1))
         Assert.Contains("LOST56-RQ", Listed(Function() F.比對6_dgv, 0))
@@ -779,6 +789,13 @@ Public Class MaterialTests
         ' 存檔2 pressed 市購新增: the main item D、市購件 lists the renamed group
         Assert.Equal("D、市購件", Ui.Run(Function() F.主項目1_cb.Text))
         Assert.Contains(c2 & "-測試二階改", Listed(Function() F.物料群組_dgv, 0))
+        Ui.Run(Sub()
+                   ClickRow(Picker.群組2_dgv, "編碼", c2)
+                   Picker.A2_tb.Text = ""
+                   Picker.存檔2_bt.PerformClick()
+               End Sub)
+        Said("沒有輸入修改內容!!")
+        Assert.Equal(1, N("物料舊分類", "編碼 = @p0 AND 項目 = N'測試二階改'", c2))
         Ui.Run(Sub() Picker.Close())
         ' Job 37
         Ui.Run(Sub() F.物料原則_tb.Text = c4)

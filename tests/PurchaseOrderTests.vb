@@ -252,6 +252,8 @@ Public Class PurchaseOrderTests
         Ui.Run(Sub() f.折扣比_tb.Text = "5")
         ' 10 x 100 + 20 x 50 = 2000; 5 % off = 100; 10 % tax on 1900 = 190; 2000 - 100 + 190 = 2090.
         Assert.Equal({"100", "190", "2,090"}, Ui.Run(Function() {f.折扣金額_tb.Text, f.稅金金額_tb.Text, f.總金額_tb.Text}))
+        Ui.Run(Sub() f.稅金比_tb.Text = "")
+        Assert.Equal({"0", "1,900"}, Ui.Run(Function() {f.稅金金額_tb.Text, f.總金額_tb.Text}))
         Ui.Run(Sub() f.稅金計算_ch.Checked = False)
         Assert.Equal({"0", "1,900"}, Ui.Run(Function() {f.稅金金額_tb.Text, f.總金額_tb.Text}))
         Ui.Run(Sub()

@@ -338,6 +338,9 @@ Public Class ReceivingTests
         Assert.Equal("", Rows("SELECT 倉名 FROM 倉儲分區控制表 WHERE 倉名編號 = 'R7Z1'"))
         Assert.Equal({"新增完成!!", "存檔完成!!", "刪除完成!!"}, Ui.Messages)
         Assert.Equal(-1, Ui.Run(Function() RowOf(Z().倉儲分區_dgv, "倉名編號", "R7Z1")))
+        Zone("7", "R7Z4", "R7's倉")
+        Click(Function() Z().新增_bt)
+        Assert.Equal("7/R7Z4/R7's倉/False", Rows("SELECT 倉級, 倉名編號, 倉名, CXL FROM 倉儲分區控制表 WHERE 倉名編號 = 'R7Z4'"))
     End Sub
 
     <Fact>

@@ -126,6 +126,8 @@ Public Class RequisitionTests
                    ' another main item lists only its own groups and clears the material grid
                    f.主項目_cb.SelectedIndex = 2
                    Assert.DoesNotContain(群組名, f.新群組1_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
+                   f.主項目_cb.SelectedIndex = 8
+                   Assert.DoesNotContain(群組名, f.新群組1_cb.Items.Cast(Of Object).Select(Function(x) x.ToString))
                    Assert.Null(f.物料清單1_dgv.DataSource)
                End Sub)
     End Sub
@@ -275,7 +277,7 @@ Public Class RequisitionTests
     Private Shared Sub 加LINE使用者()
         If LINE已加 Then Return
         Db.QueryIn("TORRIDOR-SCADA", "INSERT INTO LINE_權限一覽表 (權限代號, 權限名稱) VALUES ('CC208', N'WS-請購單送出通知')")
-        Db.QueryIn("TORRIDOR-SCADA", "INSERT INTO LINE_通知內容設定表 (權限代號, 通知格式, 變數位置, 通知內容1, 通知內容2, 通知內容3) VALUES ('CC208', 'T', 'A+X+B+Y', N'請購單 ', N' 已送出，請於', '')")
+        Db.QueryIn("TORRIDOR-SCADA", "INSERT INTO LINE_通知內容設定表 (權限代號, 通知格式, 變數位置, 通知內容1, 通知內容2, 通知內容3) VALUES ('CC208', 'T', 'A+X+B+Y', N'請購單 ', N' 已送出，請於', NULL)")
         Session.OpenMenu("LINE_使用者管理表")
         Ui.Run(Sub()
                    Dim l = Ui.Forms.LINE_使用者管理表
