@@ -291,7 +291,7 @@ Public Class ReceivingTests
         ApprovedPo("R7-PO99")
         ApprovedPo("R7-PO99B", signature:="R7NOSIG")
         Session.LoginAsAdmin()
-        ' LoginForm1's 連線字串 leaves PA = "公司"; the supplier list filters 供應商簡稱 by PA (SQL________.vb:590).
+        ' LoginForm1's 連線字串 leaves PA = "公司"; the supplier list filters 供應商簡稱 by PA (SQL_請採購系統管理.SQL_供應商資料表_公司名_下拉用).
         Ui.Run(Sub() 全域變數.PA = "公司")
         Session.OpenMenu("採購單驗收")
         Pick(Function() F().倉名_cb, "R7主倉")
