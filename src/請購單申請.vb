@@ -31,7 +31,7 @@ Partial Public Class 請購單申請
         SQL_請採購系統管理.SQL_建築物料請購單申請_請購單清單()
         da.Fill(ds)
         請購明細_dgv.DataSource = ds.Tables(0)
-        請購明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+        請購明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
 
         請購明細_dgv.Columns(0).Visible = False

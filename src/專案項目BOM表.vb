@@ -16,7 +16,7 @@ Partial Public Class 專案項目BOM表
         SQL_BOM表明細()
         da.Fill(ds)
         BOM表明細_dgv.DataSource = ds.Tables(0)
-        BOM表明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+        BOM表明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
 
         Dim resultA As Integer = 10

@@ -150,7 +150,7 @@ Partial Public Class 請購單申請
             da.Fill(dts)
 
             物料規格1_dgv.DataSource = dts.Tables(0)
-            物料規格1_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+            物料規格1_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
             conn.Close()
 
             料號1_tb.Text = ""

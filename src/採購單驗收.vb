@@ -33,7 +33,7 @@ Partial Public Class 採購單驗收
 
         da.Fill(ds4)
         入庫明細_dgv.DataSource = ds4.Tables(0)
-        入庫明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+        入庫明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
 
         入庫明細_dgv.Columns(0).Visible = False
