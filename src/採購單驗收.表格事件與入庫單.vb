@@ -157,7 +157,7 @@ Partial Public Class 採購單驗收
         End If
         da.Fill(da1)
         物料規格_dgv.DataSource = da1.Tables(0)
-        物料規格_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+        物料規格_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
         料號_tb.Text = ""
         物料規格_dgv.Columns(0).Visible = False

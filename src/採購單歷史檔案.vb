@@ -303,7 +303,7 @@ Partial Public Class 採購單歷史檔案
 
         da.Fill(ds)
         已核准_dgv.DataSource = ds.Tables(0)
-        已核准_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+        已核准_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
         已核准_dgv.Columns("轉財務").FillWeight = 40
         已核准_dgv.Columns("已支付").FillWeight = 40

@@ -56,7 +56,7 @@ Partial Public Class 採購單編輯
 
         da.Fill(ds)
         明細_dgv.DataSource = ds.Tables(0)
-        明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+        明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
 
         明細_dgv.Columns(0).Visible = False

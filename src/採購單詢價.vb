@@ -118,7 +118,7 @@ Partial Public Class 採購單詢價
         End If
     End Sub
 
-    ' 價格 of 採購單編輯 (_____.2.vb:207) colours each line by its price change against OUP with the 比例1..3
+    ' 價格 of 採購單編輯 (採購單編輯.vb:207) colours each line by its price change against OUP with the 比例1..3
     ' bands; this form's line query has no SP% column, so only the colours are set here.
     Private Sub 價格()
         Dim FE As Double

@@ -33,7 +33,7 @@ Partial Public Class 請購單核准
         ' The call above prepares da and conn, and the connection is closed once the fill is done.
         da.Fill(ds2)
         請購明細_dgv.DataSource = ds2.Tables(0)
-        請購明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+        請購明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
         請購明細1_dgv.DataSource = ds2.Tables(0)
         conn.Close()
         請購明細_dgv.Columns(0).Visible = False

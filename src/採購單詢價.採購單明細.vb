@@ -38,7 +38,7 @@ Partial Public Class 採購單詢價
         SQL_採購單詢價_明細()
         da.Fill(ds)
         明細_dgv.DataSource = ds.Tables(0)
-        明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (_____.22.vb)
+        明細_dgv.CancelEdit() ' Mono's stray editor on rebinding, see 物料資料庫.Set_清單1 (物料資料庫.群組與比對清單.vb)
         ' The grid was bound to the filled table, so the connection can close before the columns
         ' are styled.
         conn.Close()
