@@ -174,7 +174,7 @@ Partial Public Class 物料資料庫
         SQL_倉儲系統管理.SQL_物料規格表_物料清單()
         da.Fill(ds)
         物料明細2_dgv.DataSource = ds.Tables(0)
-        物料明細2_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (_____.22.vb)
+        物料明細2_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
         ' Insert(24) needs at least 24 bound columns after Fill. The hidden indices 16–23 refer to
         ' bound columns, not this one.

@@ -422,7 +422,7 @@ Partial Public Class 物料資料庫
         ' Every column index below, up to 23, assumes the query returns at least 24 columns. With
         ' fewer, Columns(n) throws.
         da.Fill(dtSet)
-        ' Bound out of EditOnEnter (set again below): Mono's stray editor (see Set_清單1, _____.22.vb) would
+        ' Bound out of EditOnEnter (set again below): Mono's stray editor (see Set_清單1, 物料資料庫.群組與比對清單.vb) would
         ' take the focus, and so the edit, from the 物料編碼_dgv cell just clicked.
         物料明細1_dgv.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
         物料明細1_dgv.DataSource = dtSet.Tables(0)

@@ -23,7 +23,7 @@ Partial Public Class 物料資料庫
         Call SQL_倉儲系統管理.SQL_物料規格表_物料清單()
         da.Fill(ds)
         物料明細3_dgv.DataSource = ds.Tables(0)
-        物料明細3_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (_____.22.vb)
+        物料明細3_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
         ' The checkbox column is rebuilt on every load, and the old one was removed above.
         Button3.FillWeight = 50
@@ -168,7 +168,7 @@ Partial Public Class 物料資料庫
         Call SQL_倉儲系統管理.SQL_物料規格表_物料清單()                '產生一個da物件，並拉取全部資料，不加where
         da.Fill(ds)
         物料明細4_dgv.DataSource = ds.Tables(0)
-        物料明細4_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (_____.22.vb)
+        物料明細4_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (物料資料庫.群組與比對清單.vb)
         conn.Close()
         Dim i As Integer
         物料明細4_dgv.Columns(0).Visible = False
@@ -299,7 +299,7 @@ Partial Public Class 物料資料庫
         Call SQL_倉儲系統管理.SQL_物料規格表_物料清單()                '產生一個da物件，並拉取全部資料，不加where
         da.Fill(ds)
         物料明細5_dgv.DataSource = ds.Tables(0)
-        物料明細5_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (_____.22.vb)
+        物料明細5_dgv.CancelEdit() ' Mono's stray editor on rebinding, see Set_清單1 (物料資料庫.群組與比對清單.vb)
         ' The spec columns use the same KKK2 rule and the same total fill weight of 640 as
         ' 讀取料號規格_03.
         conn.Close()

@@ -1,4 +1,0 @@
-Partial Class 物料資料庫
-    Inherits System.Windows.Forms.Form
-
-End Class
