@@ -1,9 +1,9 @@
 Imports System.IO
 
 ''' <summary>
-''' 請購單核准 (jobs 76-79): the pending, approved and voided lists, a requisition's lines with headings and the
+''' 請購單核准: the pending, approved and voided lists, a requisition's lines with headings and the
 ''' applicant, approve, void with a note, save, expedite, delete a line, print, picture zoom. The requisitions
-''' themselves (請購單申請's job) are written with SQL the way 請購單申請 writes them.
+''' themselves are written with SQL the way 請購單申請 writes them.
 ''' </summary>
 Public Class ApprovalTests
 
@@ -94,10 +94,10 @@ Public Class ApprovalTests
         Return Db.Query("SELECT 項次, 數量, 備註, 用途, 加急 FROM 請購單明細表 WHERE 請購單號 = @p0 ORDER BY 項次", no)
     End Function
 
-    ' ---- one test a job ------------------------------------------------------------------------------------
+    ' ---- the form's functions ------------------------------------------------------------------------------
 
     <Fact>
-    Public Sub Job76_lists_pending_approved_and_voided_and_the_radio_buttons_switch_them()
+    Public Sub Lists_pending_approved_and_voided_and_the_radio_buttons_switch_them()
         NewRequisition("P5R7601", "P5申請人甲")
         NewRequisition("P5R7602", "P5申請人甲", "系統管理員")
         NewRequisition("P5R7603", "P5申請人甲", "作廢-系統管理員")
@@ -115,7 +115,7 @@ Public Class ApprovalTests
     End Sub
 
     <Fact>
-    Public Sub Job77_a_requisition_shows_its_lines_with_headings_the_applicant_and_the_warehouse()
+    Public Sub A_requisition_shows_its_lines_with_headings_the_applicant_and_the_warehouse()
         NewRequisition("P5R7701", "P5申請人甲")
         Login()
         Open()
@@ -135,7 +135,7 @@ Public Class ApprovalTests
     End Sub
 
     <Fact>
-    Public Sub Job78_approve_signs_the_requisition_and_moves_it_to_the_approved_list()
+    Public Sub Approve_signs_the_requisition_and_moves_it_to_the_approved_list()
         NewRequisition("P5R7801", "P5申請人甲")
         Login()
         Open()
@@ -150,7 +150,7 @@ Public Class ApprovalTests
     End Sub
 
     <Fact>
-    Public Sub Job78_save_writes_the_lines_the_chosen_warehouse_and_the_need_date()
+    Public Sub Save_writes_the_lines_the_chosen_warehouse_and_the_need_date()
         NewRequisition("P5R7802", "P5申請人甲")
         Login()
         Open()
@@ -172,7 +172,7 @@ Public Class ApprovalTests
     End Sub
 
     <Fact>
-    Public Sub Job78_expedite_flags_the_requisition_and_its_lines()
+    Public Sub Expedite_flags_the_requisition_and_its_lines()
         NewRequisition("P5R7803", "P5申請人甲")
         Login()
         Open()
@@ -183,7 +183,7 @@ Public Class ApprovalTests
     End Sub
 
     <Fact>
-    Public Sub Job78_delete_removes_the_clicked_line_after_yes()
+    Public Sub Delete_removes_the_clicked_line_after_yes()
         NewRequisition("P5R7804", "P5申請人甲")
         Login()
         Open()
@@ -200,7 +200,7 @@ Public Class ApprovalTests
     End Sub
 
     <Fact>
-    Public Sub Job78_print_writes_the_header_and_lines_through_excel()
+    Public Sub Print_writes_the_header_and_lines_through_excel()
         NewRequisition("P5R7805", "P5申請人甲", "系統管理員")
         Dim folder = Path.Combine(Path.GetTempPath(), "p5print-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
@@ -223,7 +223,7 @@ Public Class ApprovalTests
     End Sub
 
     <Fact>
-    Public Sub Job79_a_lines_picture_opens_enlarged()
+    Public Sub A_lines_picture_opens_enlarged()
         NewRequisition("P5R7901", "P5申請人甲")
         Login()
         Open()
@@ -241,7 +241,7 @@ Public Class ApprovalTests
         Assert.Same(Ui.Run(Function() Form().物料圖_pb.Image), shown)
     End Sub
 
-    ' ---- the rules the jobs rest on ------------------------------------------------------------------------
+    ' ---- the rules the functions rest on -------------------------------------------------------------------
 
     ''' <summary>
     ''' A user sees only the requisitions of applicants whose job title 系統跨部門權限表 grants him; the approved

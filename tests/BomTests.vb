@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' 專案項目BOM表 and its dialogs (jobs 107-117), opened from the main menu and driven through their own
+''' 專案項目BOM表 and its dialogs, opened from the main menu and driven through their own
 ''' buttons against the stand-in. The materials the BOM lines point to belong to 物料資料庫 and are
 ''' written straight into [ERP]; BOM groups, headers and lines are made through the forms.
 ''' </summary>
@@ -114,7 +114,7 @@ Public Class BomTests
         Return s
     End Function
 
-    ''' <summary>Job 107.</summary>
+    ''' <summary>The BOM list, all and by group, and a BOM's lines with the ERP catalog's material specs.</summary>
     <Fact>
     Public Sub Lists_boms_and_shows_lines_with_the_material_specs_of_the_erp_catalog()
         Dim other = "組" & Tag()
@@ -142,7 +142,7 @@ Public Class BomTests
         Assert.Equal({s}, listed())
     End Sub
 
-    ''' <summary>Jobs 108 and 117.</summary>
+    ''' <summary>新建_bt adds a header in the group picked in the dialog; a repeated name or no group is refused.</summary>
     <Fact>
     Public Sub Creates_a_header_by_hand_in_the_group_picked_in_the_group_dialog()
         Dim g = "組" & Tag(), name = "BOM" & Tag()
@@ -164,7 +164,7 @@ Public Class BomTests
         Assert.Equal(1, CInt(Db.QueryIn(PROJ, "SELECT COUNT(*) FROM 工程項目BOM表控制 WHERE 群組碼 = @p0", code).Rows(0)(0)))
     End Sub
 
-    ''' <summary>Job 117 in the other language: the dialog lists the Indonesian names and still returns the code.</summary>
+    ''' <summary>In the other language the group dialog lists the Indonesian names and still returns the code.</summary>
     <Fact>
     Public Sub The_group_dialog_picks_by_the_indonesian_name_outside_chinese()
         Dim g = "組" & Tag()
@@ -178,7 +178,7 @@ Public Class BomTests
         End Try
     End Sub
 
-    ''' <summary>Job 109: 檔案導入 → 新建_bt shows the import panel; 選路徑1_bt's file makes the BOM named in 項目名稱
+    ''' <summary>檔案導入 → 新建_bt shows the import panel; 選路徑1_bt's file makes the BOM named in 項目名稱
     ''' (its group picked as for 新建), one line per level code; with 不存入系統 the lines are only listed.</summary>
     <Fact>
     Public Sub Imports_a_bom_file_as_a_new_bom_one_line_per_level_code()
@@ -238,7 +238,7 @@ Public Class BomTests
         Assert.Equal(",,,,,", parse(""))
     End Sub
 
-    ''' <summary>Job 110: 存檔_bt saves the header's name and group; 刪除專案_bt deletes header and lines only after Yes and a typed YES.</summary>
+    ''' <summary>存檔_bt saves the header's name and group; 刪除專案_bt deletes header and lines only after Yes and a typed YES.</summary>
     <Fact>
     Public Sub Saves_the_header_and_deletes_a_bom_only_when_confirmed_with_YES()
         Dim s = SelectedNewBom()
@@ -277,7 +277,7 @@ Public Class BomTests
         Assert.Equal("請先選擇要刪除的專案!!", Ui.LastMessage())
     End Sub
 
-    ''' <summary>Job 111: keyword search (搜尋_bt, 關鍵字_bt repeats it), the group list, a material's specs and picking a spec row.</summary>
+    ''' <summary>Keyword search (搜尋_bt, 關鍵字_bt repeats it), the group list, a material's specs and picking a spec row.</summary>
     <Fact>
     Public Sub Searches_materials_by_keyword_and_by_group_and_picks_a_spec_row()
         Dim rules = Function() Ui.Run(Function() String.Join(",", B().物料清單_dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("料號原則").Value)).OrderBy(Function(x) x)))
@@ -308,7 +308,7 @@ Public Class BomTests
         Assert.Equal("BT01-001", rules())
     End Sub
 
-    ''' <summary>Job 112: the picked material as a line, N blank lines, and ticked lines copied from another BOM.</summary>
+    ''' <summary>The picked material as a line, N blank lines, and ticked lines copied from another BOM.</summary>
     <Fact>
     Public Sub Adds_material_lines_blank_lines_and_lines_copied_from_another_bom()
         Dim source = SelectedNewBom()
@@ -342,7 +342,7 @@ Public Class BomTests
         Assert.Equal({"B00", "B01", "B02"}, t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("排序"))).ToArray())
     End Sub
 
-    ''' <summary>Job 113: replace a line's material, edit and save the lines, show the sort column, delete a line after Yes.</summary>
+    ''' <summary>Replace a line's material, edit and save the lines, show the sort column, delete a line after Yes.</summary>
     <Fact>
     Public Sub Replaces_saves_sorts_and_deletes_lines()
         Dim s = SelectedNewBom()
@@ -391,7 +391,7 @@ Public Class BomTests
         Assert.Equal("BT01-001-0001", Db.QueryIn(PROJ, "SELECT 料號 FROM 工程項目BOM表明細 WHERE 明細流水 = @p0", first).Rows(0)(0))
     End Sub
 
-    ''' <summary>Job 114: 專案項目BOM表_群組設定 adds (BNnnnn), renames and deletes (typed YES only) groups; an empty name is refused.</summary>
+    ''' <summary>專案項目BOM表_群組設定 adds (BNnnnn), renames and deletes (typed YES only) groups; an empty name is refused.</summary>
     <Fact>
     Public Sub Manages_bom_groups_in_the_group_dialog()
         Dim name = "組" & Tag(), renamed = "改" & Tag()
@@ -430,7 +430,7 @@ Public Class BomTests
         Assert.Equal(before, total())
     End Sub
 
-    ''' <summary>Job 115: a line's picture comes from [ERP] 物料圖庫 by its 料號原則; a line without a material shows none.</summary>
+    ''' <summary>A line's picture comes from [ERP] 物料圖庫 by its 料號原則; a line without a material shows none.</summary>
     <Fact>
     Public Sub Shows_the_picture_of_the_clicked_line()
         SelectedNewBom()
@@ -448,7 +448,7 @@ Public Class BomTests
         Assert.Null(Ui.Run(Function() B().物料圖1_pb.Image))
     End Sub
 
-    ''' <summary>Job 116: BOM表請購數量, as 請購單申請 opens it, hands the multiplier back in NU5.</summary>
+    ''' <summary>BOM表請購數量, as 請購單申請 opens it, hands the multiplier back in NU5.</summary>
     <Fact>
     Public Sub The_bom_multiplier_dialog_returns_the_number_in_NU5()
         Ui.WhenShown(Of BOM表請購數量)(Sub(d)

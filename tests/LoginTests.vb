@@ -3,7 +3,7 @@ Imports System.Net
 Imports System.Reflection.Emit
 
 ''' <summary>
-''' Jobs 1-11 (LoginForm1, 個人帳號管理, 系統綁定電腦資訊) and the main form FH_ERP_SYS, driven through
+''' LoginForm1, 個人帳號管理, 系統綁定電腦資訊 and the main form FH_ERP_SYS, driven through
 ''' the program's own start, buttons and dialogs against the SQL Server stand-in.
 ''' </summary>
 Public Class LoginTests
@@ -142,10 +142,10 @@ Public Class LoginTests
     End Function
 #End Region
 
-#Region "LoginForm1 jobs 1-7"
-    ''' <summary>Job 1: account and password through OK; the code's messages for empty account, unknown account, wrong password.</summary>
+#Region "LoginForm1"
+    ''' <summary>Account and password through OK; the code's messages for empty account, unknown account, wrong password.</summary>
     <Fact>
-    Public Sub Job01_login_with_account_and_password()
+    Public Sub Login_with_account_and_password()
         Dim f = 啟動()
         登入(f, "", "admin")
         Assert.Equal("沒有輸入帳號!!", Ui.LastMessage())
@@ -163,9 +163,9 @@ Public Class LoginTests
         Assert.True(Ui.Run(Function() 全域變數.CC(45) AndAlso Not 全域變數.CC(63)))
     End Sub
 
-    ''' <summary>Job 2: a 10-digit card number in the account box fills account and password; 9 digits do nothing, an unknown card clears both.</summary>
+    ''' <summary>A 10-digit card number in the account box fills account and password; 9 digits do nothing, an unknown card clears both.</summary>
     <Fact>
-    Public Sub Job02_card_login_10_digits_not_9()
+    Public Sub Card_login_10_digits_not_9()
         新使用者("p1card", "pw-card", "9100000002", Today, False)
         Dim f = 啟動()
         Ui.Run(Sub() f.帳號_rtb.Text = "910000000")
@@ -181,9 +181,9 @@ Public Class LoginTests
         Assert.Equal("p1card", Ui.Run(Function() 全域變數.gUser帳號))
     End Sub
 
-    ''' <summary>Job 3: the hidden staff list behind the label and the logo opens only for the admin code; a row click logs in as that user.</summary>
+    ''' <summary>The hidden staff list behind the label and the logo opens only for the admin code; a row click logs in as that user.</summary>
     <Fact>
-    Public Sub Job03_admin_staff_list_and_login_by_row()
+    Public Sub Admin_staff_list_and_login_by_row()
         新使用者("p1row", "pw-row", "9100000003", Today, False)
         Dim f = 啟動()
         回答密碼("not-the-code")
@@ -202,11 +202,11 @@ Public Class LoginTests
     End Sub
 
     ''' <summary>
-    ''' Job 4: 執行更新 downloads SYS-UPDATE.exe from the configured update URL, starts it and closes; a database
+    ''' 執行更新 downloads SYS-UPDATE.exe from the configured update URL, starts it and closes; a database
     ''' version other than the exe's forces the same at start; the next start deletes the downloaded file.
     ''' </summary>
     <Fact>
-    Public Sub Job04_update_download_and_start()
+    Public Sub Update_download_and_start()
         Dim marker = Path.Combine(Path.GetTempPath(), "p1-update-ran-" & Guid.NewGuid().ToString("N"))
         Dim server As HttpListener = Nothing
         Dim url = 更新伺服器(更新程式(marker), server)
@@ -239,9 +239,9 @@ Public Class LoginTests
         End Try
     End Sub
 
-    ''' <summary>Job 5: the low-bandwidth box writes GASTYLE.txt ("W"/"B") and the next start reads it back.</summary>
+    ''' <summary>The low-bandwidth box writes GASTYLE.txt ("W"/"B") and the next start reads it back.</summary>
     <Fact>
-    Public Sub Job05_low_bandwidth_written_and_read_at_next_start()
+    Public Sub Low_bandwidth_written_and_read_at_next_start()
         Dim file1 = Path.Combine(Application.StartupPath, "GASTYLE.txt")
         Try
             Dim f = 啟動()
@@ -261,11 +261,11 @@ Public Class LoginTests
     End Sub
 
     ''' <summary>
-    ''' Jobs 6, 10, 11: an unregistered computer asks for the admin code; a wrong code ends the program, the
+    ''' An unregistered computer asks for the admin code; a wrong code ends the program, the
     ''' admin code opens 系統綁定電腦資訊, which reads this machine and registers it; the next start passes.
     ''' </summary>
     <Fact>
-    Public Sub Job06_register_this_computer_through_the_admin_code()
+    Public Sub Register_this_computer_through_the_admin_code()
         Dim saved = Db.Query("SELECT MAC碼, 硬碟ID, 硬碟序列, 磁盘型態 FROM 系統綁定電腦資訊")
         Try
             Db.Query("DELETE FROM 系統綁定電腦資訊")
@@ -335,11 +335,11 @@ Public Class LoginTests
     End Sub
 
     ''' <summary>
-    ''' Job 7: with CC45, a password as old as 密碼重設天數 has expired: the login stops with the code's message
+    ''' With CC45, a password as old as 密碼重設天數 has expired: the login stops with the code's message
     ''' and 個人帳號管理 opens; the new password saved there (dated today) then logs in.
     ''' </summary>
     <Fact>
-    Public Sub Job07_expired_password_forces_a_new_one()
+    Public Sub Expired_password_forces_a_new_one()
         新使用者("p1exp", "pw-old", "", Today.AddDays(-密碼時限()), True)
         Dim f = 啟動()
         Dim seen As String() = Nothing
@@ -374,10 +374,10 @@ Public Class LoginTests
     End Sub
 #End Region
 
-#Region "個人帳號管理 jobs 8-9"
-    ''' <summary>Job 8: 個人帳號管理 from the menu shows the account and the days left (NA without CC45).</summary>
+#Region "個人帳號管理"
+    ''' <summary>個人帳號管理 from the menu shows the account and the days left (NA without CC45).</summary>
     <Fact>
-    Public Sub Job08_account_and_remaining_days()
+    Public Sub Account_and_remaining_days()
         新使用者("p1view", "pw-view", "", Today.AddDays(-10), True)
         新使用者("p1na", "pw-na", "", Today.AddDays(-10), False)
         Dim seen As New List(Of String)
@@ -394,9 +394,9 @@ Public Class LoginTests
         Assert.Equal({"測試p1view", "p1view", day, CStr(密碼時限() - 10), "測試p1na", "p1na", day, "NA"}, seen.ToArray())
     End Sub
 
-    ''' <summary>Job 9: saving refuses missing data and the previous password, then saves the new one dated today.</summary>
+    ''' <summary>Saving refuses missing data and the previous password, then saves the new one dated today.</summary>
     <Fact>
-    Public Sub Job09_change_password_previous_refused()
+    Public Sub Change_password_previous_refused()
         新使用者("p1pw", "pw-1", "", Today.AddDays(-30), True)
         Dim f = 啟動()
         登入(f, "p1pw", "pw-1")

@@ -1,6 +1,6 @@
 Imports System.Windows.Forms
 
-''' <summary>物料資料庫 (jobs 25-58) and 市構件分類 (jobs 59-61), driven through their own controls.</summary>
+''' <summary>物料資料庫 and 市構件分類, driven through their own controls.</summary>
 Public Class MaterialTests
     Private Const Code10 As String = "0003065795"
     Private Const Codes As String = "123456789ABCDEFGHIJKLMNOPQRSTUVWXYZ"
@@ -66,7 +66,7 @@ Public Class MaterialTests
         grid.CurrentCell.Value = True
     End Sub
 
-    Private Shared Sub AddGroup(code As String, name As String) ' job 29
+    Private Shared Sub AddGroup(code As String, name As String)
         Ui.Run(Sub()
                    If Not F.物料群組1_P.Visible Then F.修改群組_bt.PerformClick()
                    If Not F.新增群組_ts.Checked Then Ui.Raise(F.新增群組_ts, "OnClick", EventArgs.Empty)
@@ -77,7 +77,7 @@ Public Class MaterialTests
                End Sub)
     End Sub
 
-    ''' <summary>Picks the main item, then the group in the group list of the first tab (job 25).</summary>
+    ''' <summary>Picks the main item, then the group in the group list of the first tab.</summary>
     Private Shared Sub PickGroup(code As String, Optional mainItem As Integer = 1)
         Ui.Run(Sub()
                    F.主項目1_cb.SelectedIndex = mainItem
@@ -89,7 +89,7 @@ Public Class MaterialTests
         Ui.Run(Sub() ClickRow(F.物料編碼_dgv, "料號原則", rule))
     End Sub
 
-    Private Shared Sub AddRule(group As String, rule As String, name As String, Optional mainItem As Integer = 1) ' job 34
+    Private Shared Sub AddRule(group As String, rule As String, name As String, Optional mainItem As Integer = 1)
         PickGroup(group, mainItem)
         Ui.Run(Sub()
                    If Not F.改料號原則_ts.Checked Then Ui.Raise(F.改料號原則_ts, "OnClick", EventArgs.Empty)
@@ -103,7 +103,7 @@ Public Class MaterialTests
         If Not F.規格表頭_P.Visible Then F.規格表頭設定_bt.PerformClick()
     End Sub
 
-    Private Shared Sub AddHeader(code As String, ParamArray names As String()) ' job 44
+    Private Shared Sub AddHeader(code As String, ParamArray names As String())
         Ui.Run(Sub()
                    SpecPanel()
                    F.規格庫抬頭指定_tb.Text = code
@@ -113,7 +113,7 @@ Public Class MaterialTests
                End Sub)
     End Sub
 
-    Private Shared Sub AddInfo(rule As String, header As String) ' job 45
+    Private Shared Sub AddInfo(rule As String, header As String)
         Ui.Run(Sub()
                    SpecPanel()
                    ClickRow(F.未指定表頭_dgv, 1, rule)
@@ -129,7 +129,7 @@ Public Class MaterialTests
         AddInfo(rule, header)
     End Sub
 
-    Private Shared Sub AddPart(rule As String, ParamArray specs As String()) ' job 46
+    Private Shared Sub AddPart(rule As String, ParamArray specs As String())
         PickRule(rule)
         Ui.Run(Sub()
                    Dim boxes = {F.AA1_tb, F.AA2_tb, F.AA3_tb}
@@ -176,7 +176,7 @@ Public Class MaterialTests
         Return path
     End Function
 
-    ''' <summary>Opens 市構件分類 from the form (job 57) and leaves it open for the test to drive.</summary>
+    ''' <summary>Opens 市構件分類 from the form and leaves it open for the test to drive.</summary>
     Private Shared Sub OpenPicker()
         Ui.WhenShown(Of 市構件分類)(Sub(d) Return)
         Ui.Run(Sub() F.BeginInvoke(New MethodInvoker(Sub() F.市構件_bt.PerformClick())))
@@ -236,7 +236,7 @@ Public Class MaterialTests
         AddRule("TG34", "TR34B", "")
         Said("資料有缺或有誤，請重新檢查!!")
         Assert.Equal(1, N("物料編碼庫", "料號原則 LIKE 'TR34%'"))
-        ' Job 36
+        ' the rule deleted, only with the admin code
         PickGroup("TG34")
         PickRule("TR34A")
         Admin("1234")
@@ -302,7 +302,7 @@ Public Class MaterialTests
         Assert.Equal(0, N("物料編碼庫", "料號原則 = 'TR35A'"))
     End Sub
 
-    ''' <summary>Job 30 and its rule: a group recode reaches every table that holds the code.</summary>
+    ''' <summary>A group given a new code: the recode reaches every table that holds the code.</summary>
     <Fact>
     Public Sub Group_recode_cascades_across_its_tables()
         Open()
@@ -367,7 +367,7 @@ Public Class MaterialTests
         Said("新增程式執行完畢，共新增 [0] 筆群組資料!!")
     End Sub
 
-    ''' <summary>Jobs 38, 39, 41, 42 and 28 on one material.</summary>
+    ''' <summary>One material's picture replaced, downloaded, deleted and uploaded.</summary>
     <Fact>
     Public Sub Material_pictures_replace_download_delete_and_upload()
         Open()
@@ -395,7 +395,7 @@ Public Class MaterialTests
         Upload(redFile, Function() F.圖片修改_bt)
         Said("存檔完成!!")
         Assert.Equal(red, CType(Db.Scalar("SELECT 圖檔 FROM 物料圖庫 WHERE 料號原則 = 'TR38A' AND 版本 = 'V02'"), Byte()))
-        ' Job 42
+        ' download
         Dim saved = ""
         PickRule("TR38A")
         Ui.Run(Sub()
@@ -404,14 +404,15 @@ Public Class MaterialTests
                End Sub)
         Said("下載完成!!")
         Assert.Equal(red, IO.File.ReadAllBytes(saved))
-        ' Job 41
+        ' delete, only with the admin code
         PickRule("TR38A")
         Admin("1234")
         Ui.Run(Sub() F.刪除圖檔_bt.PerformClick())
         Said("你沒有權限刪除圖片!!")
         DeletePicture()
         Assert.Equal(0, N("物料圖庫", "料號原則 = 'TR38A'"))
-        ' Job 28, then job 38 for one rule, and as the default of every listed rule without one
+        ' the rules without a picture, then an upload for one rule, and as the default of every listed
+        ' rule without one
         Ui.Run(Sub() F.讀取無圖片資料_bt.PerformClick())
         Assert.Equal("", Ui.Run(Function() Row(F.物料編碼_dgv, "料號原則", "TR38A").Cells("Image No").Value.ToString()))
         PickRule("TR38A")
@@ -426,7 +427,7 @@ Public Class MaterialTests
         Assert.Equal(green, CType(Db.Scalar("SELECT 圖檔 FROM 物料圖庫 WHERE 料號原則 = 'TR38A'"), Byte()))
     End Sub
 
-    ''' <summary>Jobs 40 and 42 for a group picture.</summary>
+    ''' <summary>A group picture uploaded and downloaded.</summary>
     <Fact>
     Public Sub Group_picture_upload_and_download()
         Open()
@@ -505,7 +506,7 @@ Public Class MaterialTests
         Assert.Equal(0, N("物料資訊控制表", "料號原則 = 'TR45A'"))
     End Sub
 
-    ''' <summary>Jobs 46-49 and 58, and the suffix rule: a rule of 5+ characters numbers its parts -00, -01…,
+    ''' <summary>Part numbers, and the suffix rule: a rule of 5+ characters numbers its parts -00, -01…,
     ''' a shorter one 0001, 0002…, counting on from the highest suffix stored.</summary>
     <Fact>
     Public Sub Part_numbers_add_edit_delete_renumber_and_stock_default()
@@ -523,7 +524,7 @@ Public Class MaterialTests
         Assert.Equal({"TR46A-00", "TR46A-01"}, Parts("TR46A"))
         Assert.Equal({"T46B0001", "T46B0002"}, Parts("T46B"))
         Assert.Equal(1, N("物料規格表", "料號 = 'T46B0002' AND 群組碼 = 'TG46' AND A1 = '4' AND A3 = '6' AND S1 = 1 AND S8 = 1 AND 最高庫存量 = 0"))
-        ' Job 47
+        ' a part's specs and stock limits edited and saved
         Ui.Run(Sub()
                    Dim r = Row(F.物料明細1_dgv, "料號", "T46B0001")
                    r.Cells(4).Value = "7" : r.Cells("最低庫存量").Value = 5 : r.Cells("最高庫存量").Value = 50
@@ -531,7 +532,7 @@ Public Class MaterialTests
                End Sub)
         Said("存檔完成!!")
         Assert.Equal(1, N("物料規格表", "料號 = 'T46B0001' AND A1 = '7' AND 最低庫存量 = 5 AND 最高庫存量 = 50 AND 排序 = '1'"))
-        ' Job 48: a part on a requisition stays, an unused one goes.
+        ' Deleting: a part on a requisition stays, an unused one goes.
         Db.Query("INSERT INTO 請購單明細表 (請購單號, 群組碼, 群組原則, 料號) VALUES ('RQ46', 'TG46', 'T46B', 'T46B0001')")
         Ui.Run(Sub()
                    F.TabControl1.SelectedTab = F.SYSTEM_tp
@@ -547,7 +548,7 @@ Public Class MaterialTests
                End Sub)
         Said("刪除完成!!")
         Assert.Equal({"T46B0001"}, Parts("T46B"))
-        ' Job 49: renumbered from 97, and carried into the lines that use the part.
+        ' Renumbered from 97, and carried into the lines that use the part.
         Ui.Run(Sub()
                    F.編碼_tb.Text = "97"
                    F.料號修改_bt.PerformClick()
@@ -558,7 +559,7 @@ Public Class MaterialTests
         Assert.Equal("T46B-0098", Db.Scalar("SELECT 料號 FROM 請購單明細表 WHERE 請購單號 = 'RQ46'"))
         AddPart("T46B", "8", "9", "0")
         Assert.Equal({"T46B-0098", "T46B0099"}, Parts("T46B"))
-        ' Job 58
+        ' closing the form sets a maximum stock of 0 to 999
         Ui.Run(Sub() F.Close())
         Assert.Equal(1, N("物料規格表", "料號 = 'TR46A-00' AND 最高庫存量 = 999"))
         Assert.Equal(1, N("物料規格表", "料號 = 'T46B-0098' AND 最高庫存量 = 50"))
@@ -575,7 +576,7 @@ Public Class MaterialTests
         AddRule("TG50", "TR50B", "目標品名")
         AddInfo("TR50B", "HE03-T50")
         PickGroup("TG50")
-        ' Job 50: only the ticked part of TR50A is copied to TR50B.
+        ' Only the ticked part of TR50A is copied to TR50B.
         Ui.Run(Sub()
                    F.TabControl1.SelectedTab = F.物料規格批量複製_tp
                    ClickRow(F.物料群組_語言2_dgv, 0, "TG50", 1)
@@ -592,7 +593,7 @@ Public Class MaterialTests
         Said("存檔完成!!")
         Assert.Equal({"TR50B-0001"}, Parts("TR50B"))
         Assert.Equal(1, N("物料規格表", "料號 = 'TR50B-0001' AND 群組碼 = 'TG50' AND A1 = '4' AND A3 = '6'"))
-        ' Job 52, for levels 0 and 1 only
+        ' batch delete of the ticked parts, for levels 0 and 1 only
         Ui.Inputs.Enqueue("YES")
         Ui.Run(Sub()
                    全域變數.登入人級別 = "02"
@@ -609,7 +610,7 @@ Public Class MaterialTests
                End Sub)
         Assert.Contains("刪除完成!!", Ui.Messages)
         Assert.Empty(Parts("TR50B"))
-        ' Job 51: TR50A cloned as TR50C with its picture, spec library and parts.
+        ' TR50A cloned as TR50C with its picture, spec library and parts.
         Ui.Run(Sub()
                    F.TabControl1.SelectedTab = F.物料檔案快速拷貝_tp
                    ClickRow(F.物料群組_語言4_dgv, 0, "TG50", 1)
@@ -633,7 +634,7 @@ Public Class MaterialTests
         AddHeader("HE03-T53", "長", "寬", "高")
         Material("TG53", "TR53A", "HE03-T53")
         Dim before = CInt(Db.Scalar("SELECT COUNT(DISTINCT 編號) FROM 物料新群組"))
-        ' Job 53: blank levels are NA.
+        ' A new group: blank levels are NA.
         Ui.Run(Sub()
                    F.TabControl1.SelectedTab = F.物料新群組_tp
                    F.刷新_bt.PerformClick()
@@ -653,7 +654,7 @@ Public Class MaterialTests
                End Sub)
         Said("修改完成!!")
         Assert.Equal(1, N("物料新群組", "編號 = @p0 AND 第二層 = N'測試二層' AND 語言 = N'繁體中文'", code))
-        ' Job 54: in edit mode a click stamps the group on a rule; saving stores it.
+        ' In edit mode a click stamps the group on a rule; saving stores it.
         Ui.Run(Sub()
                    Ui.Raise(F.編輯模式_cb, "OnClick", EventArgs.Empty)
                    F.編輯狀態_ch.Checked = True
@@ -739,11 +740,11 @@ Public Class MaterialTests
         AddPart("TR26A", "螺絲T26")
         AddPart("TR26A", "螺帽T26")
         AddPart("TR26A", "螺絲T26長")
-        ' Job 26: the keyword finds the rule through its parts' specs.
+        ' The keyword finds the rule through its parts' specs.
         Ui.Inputs.Enqueue("螺絲T26")
         Ui.Run(Sub() F.關鍵字查詢_bt.PerformClick())
         Assert.Equal({"TR26A"}, Listed(Function() F.物料編碼_dgv, "料號原則"))
-        ' Job 27: picking the rule selects the first part with the text, 查詢 the next, then the end.
+        ' Picking the rule selects the first part with the text, 查詢 the next, then the end.
         Dim selected = Function() Ui.Run(Function() CStr(F.物料明細1_dgv.SelectedRows.Cast(Of DataGridViewRow).Single().Cells("料號").Value))
         Ui.Run(Sub() F.查詢_tb.Text = "螺絲T26")
         PickRule("TR26A")
@@ -760,7 +761,7 @@ Public Class MaterialTests
         Assert.Equal("HE03-T26", Ui.Run(Function() CStr(F.規格表頭_dgv.SelectedRows(0).Cells(0).Value)))
     End Sub
 
-    ''' <summary>Jobs 57, 59-61 and 37: classes added at each level, level 2 kept as a material group that
+    ''' <summary>Classes added at each level, level 2 kept as a material group that
     ''' is renamed everywhere with it, and a picked class pushed to the material search.</summary>
     <Fact>
     Public Sub Class_picker_adds_renames_and_pushes_its_code()
@@ -775,7 +776,7 @@ Public Class MaterialTests
         Assert.Equal(1, N("物料舊分類", "編碼 = @p0 AND 層級 = '4' AND 項目 = N'測試四階'", c4))
         Assert.Equal(3, N("物料群組轉語言", "群組碼 = @p0 AND 群組 = 群組碼 AND 主項 = N'D、市購件'", c2 & "-測試二階"))
         Assert.Equal(1, N("物料群組", "群組碼 = @p0 AND 版本 = 'V00'", c2 & "-測試二階"))
-        ' Job 61
+        ' a level-2 class renamed, and its material group with it
         Ui.Answers.Enqueue("Yes")
         Ui.Run(Sub()
                    ClickRow(Picker.群組2_dgv, "編碼", c2)
@@ -797,10 +798,10 @@ Public Class MaterialTests
         Said("沒有輸入修改內容!!")
         Assert.Equal(1, N("物料舊分類", "編碼 = @p0 AND 項目 = N'測試二階改'", c2))
         Ui.Run(Sub() Picker.Close())
-        ' Job 37
+        ' a class code typed as the rule shows the names of its levels
         Ui.Run(Sub() F.物料原則_tb.Text = c4)
         Assert.Equal({"測試一階", "測試二階改", "測試三階", "測試四階"}, Ui.Run(Function() {F.B1_tb.Text, F.B2_tb.Text, F.B3_tb.Text, F.B4_tb.Text}))
-        ' Job 59
+        ' a picked class pushed to the material search
         AddRule(c2 & "-測試二階改", c4, "市構件品名", 5)
         OpenPicker()
         Ui.Run(Sub()
@@ -814,7 +815,7 @@ Public Class MaterialTests
         Ui.Run(Sub() Picker.Close())
     End Sub
 
-    ''' <summary>Job 60's rule: a level takes the codes 1-9 then A-Z; when full it adds nothing.</summary>
+    ''' <summary>A level takes the codes 1-9 then A-Z; when full it adds nothing.</summary>
     <Fact>
     Public Sub Class_codes_run_from_1_to_Z_then_the_level_is_full()
         Open()

@@ -2,7 +2,7 @@ Imports System.IO
 
 ''' <summary>
 ''' PO approval chain (採購單初級審核 → 採購單一級核准 → 採購單二級核准) and PO history 採購單歷史檔案 with its
-''' print (jobs 100-103). The POs themselves come from 採購單編輯 (another issue), so they are written
+''' print. The POs themselves come from 採購單編輯, so they are written
 ''' here as SQL_採購單控制表_新增 / SQL_採購單明細表_新增 write them.
 ''' </summary>
 Public Class PoApprovalTests
@@ -11,7 +11,7 @@ Public Class PoApprovalTests
     Private Const 簽名 As String = "P8SIG01"
     Private Shared 序號 As Integer
 
-    ''' <summary>Suppliers, one material with its spec headings, and the admin's signature (other issues' data).</summary>
+    ''' <summary>Suppliers, one material with its spec headings, and the admin's signature (other forms' data).</summary>
     Private Shared Sub 基本資料()
         If CInt(Db.Scalar("SELECT COUNT(*) FROM 供應商資料表 WHERE 供應商編碼 = @p0", 甲)) > 0 Then Return
         For Each s In {({甲, 甲名, "泗水路1號"}), ({乙, 乙名, "雅加達路2號"})}
@@ -114,7 +114,7 @@ Public Class PoApprovalTests
 
     Private Shared ReadOnly 今天 As String = Format(Today, "yyyy/MM/dd")
 
-    ' ---- 採購單歷史檔案 (jobs 100-103) ----
+    ' ---- 採購單歷史檔案 ----
 
     <Fact>
     Public Sub 歷史檔案_開啟時把空的轉財務金額歸零()

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' Price inquiry 採購單詢價 (jobs 80-82) and PO editing 採購單編輯 (jobs 83-90), opened from the main menu
+''' Price inquiry 採購單詢價 and PO editing 採購單編輯, opened from the main menu
 ''' against the stand-in. Materials, an approved requisition, suppliers and older POs (the price
 ''' history) are set up as 物料資料庫, 請購單申請/請購單核准, 供應商管理 and earlier POs write them.
 ''' </summary>
@@ -91,7 +91,7 @@ Public Class PurchaseOrderTests
 
     ' ------------------------------------------------------------------ 採購單詢價
 
-    ''' <summary>Job 80: the approved requisition's lines awaiting purchase, spec text joined.</summary>
+    ''' <summary>The approved requisition's lines awaiting purchase, spec text joined.</summary>
     <Fact>
     Public Sub Inquiry_lists_requisition_lines_awaiting_purchase()
         Dim t = Seed()
@@ -105,7 +105,7 @@ Public Class PurchaseOrderTests
         Assert.DoesNotContain("Q" & t, Cells(f.請購_dgv, "請購單號"))
     End Sub
 
-    ''' <summary>Jobs 81-82: an open PO's lines; a line's price history as weighted average, then latest.</summary>
+    ''' <summary>An open PO's lines; a line's price history as weighted average, then latest.</summary>
     <Fact>
     Public Sub Inquiry_shows_PO_lines_and_their_price_history()
         Dim t = Seed()
@@ -126,7 +126,7 @@ Public Class PurchaseOrderTests
 
     ' ------------------------------------------------------------------ 採購單編輯
 
-    ''' <summary>Job 84: a picked requisition's lines with spec text and price history (OUP); the
+    ''' <summary>A picked requisition's lines with spec text and price history (OUP); the
     ''' supplier's latest prices.</summary>
     <Fact>
     Public Sub Edit_lists_requisition_lines_with_history_prices()
@@ -146,7 +146,7 @@ Public Class PurchaseOrderTests
         Assert.StartsWith("尺寸=10mm", Cells(f.明細_dgv, "規格")(0))
     End Sub
 
-    ''' <summary>Job 85: the price analysis panel lists a part's earlier orders and draws them;
+    ''' <summary>The price analysis panel lists a part's earlier orders and draws them;
     ''' 日期_rb switches OUP from the weighted average to the latest price.</summary>
     <Fact>
     Public Sub Edit_compares_prices_of_a_part()
@@ -165,7 +165,7 @@ Public Class PurchaseOrderTests
         Assert.Equal(120D, Ui.Run(Function() CDec(f.明細_dgv.Rows(0).Cells("OUP").Value)))
     End Sub
 
-    ''' <summary>Job 86: a category narrows the suppliers; a supplier fills its contact data.</summary>
+    ''' <summary>A category narrows the suppliers; a supplier fills its contact data.</summary>
     <Fact>
     Public Sub Edit_chooses_supplier_by_category()
         Dim t = Seed()
@@ -178,7 +178,7 @@ Public Class PurchaseOrderTests
                      Ui.Run(Function() {f.供應商編碼_tb.Text, f.地址_tb.Text, f.電話_tb.Text, f.傳真_tb.Text, f.郵件_tb.Text, f.付款條件_tb.Text}))
     End Sub
 
-    ''' <summary>Job 87: clearing the supplier of a picked PO; without a PO nothing is cleared.</summary>
+    ''' <summary>Clearing the supplier of a picked PO; without a PO nothing is cleared.</summary>
     <Fact>
     Public Sub Edit_clears_the_supplier_of_a_PO()
         Dim t = Seed()
@@ -194,7 +194,7 @@ Public Class PurchaseOrderTests
         Assert.Equal("", Db.Scalar("SELECT 供應商編號 FROM 採購單控制表 WHERE 採購單號 = @p0", po))
     End Sub
 
-    ''' <summary>Jobs 88 and 83 (create): a new PO number for the company, the header, the ticked line
+    ''' <summary>A new PO number for the company, the header, the ticked line
     ''' only, and the requisition marked as bought into it.</summary>
     <Fact>
     Public Sub Edit_creates_a_PO_from_the_ticked_lines()
@@ -220,7 +220,7 @@ Public Class PurchaseOrderTests
         Assert.Contains(po, Cells(f.採購單_dgv, "採購單號"))
     End Sub
 
-    ''' <summary>Job 83 (modify): a picked PO keeps its edited price, place, discount and manual number.</summary>
+    ''' <summary>A picked PO keeps its edited price, place, discount and manual number.</summary>
     <Fact>
     Public Sub Edit_saves_the_changes_of_a_PO()
         Dim t = Seed()
@@ -241,7 +241,7 @@ Public Class PurchaseOrderTests
         Assert.Equal({"50", "7"}, Db.Query("SELECT 單價 FROM 採購單明細表 WHERE 採購單號 = @p0 ORDER BY 項次", po).Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0")).ToArray())
     End Sub
 
-    ''' <summary>Job 89: line amounts, discount on the sum, tax on the discounted sum, the total; the
+    ''' <summary>Line amounts, discount on the sum, tax on the discounted sum, the total; the
     ''' selected amounts summed into the main form's 合計_TSSL.</summary>
     <Fact>
     Public Sub Edit_totals_with_discount_and_tax()
@@ -265,7 +265,7 @@ Public Class PurchaseOrderTests
         Assert.Equal("Total : 2,000", Ui.Run(Function() Ui.Forms.FH_ERP_SYS.合計_TSSL.Text))
     End Sub
 
-    ''' <summary>Job 90: the picked PO as an inquiry sheet through Excel: header block, column titles
+    ''' <summary>The picked PO as an inquiry sheet through Excel: header block, column titles
     ''' in row 11, the lines from row 12, the logo at A1.</summary>
     <Fact>
     Public Sub Edit_prints_the_inquiry_sheet()

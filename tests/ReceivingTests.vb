@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports System.IO
 
 ''' <summary>
-''' 採購單驗收 (jobs 91-99: receiving approved POs and the designated put-away slips) and the warehouse
+''' 採購單驗收 (receiving approved POs and the designated put-away slips) and the warehouse
 ''' zones form 倉儲分區控制表, driven from the main menu against the SQL Server stand-in. Approved POs and
 ''' their requisitions are set up with SQL as the purchasing forms and the PO approval chain leave them.
 ''' </summary>
@@ -119,7 +119,7 @@ Public Class ReceivingTests
     End Sub
 #End Region
 
-#Region "jobs 91-99"
+#Region "receiving and put-away"
     <Fact>
     Public Sub Opening_sets_missing_receive_and_putaway_flags_to_zero()
         ApprovedPo("R7-PO91", "NULL, NULL")

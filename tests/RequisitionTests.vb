@@ -2,9 +2,9 @@ Imports System.Drawing
 Imports System.IO
 
 ''' <summary>
-''' 請購單申請 (jobs 62-75, 116) and its CC208 notification through SQL_LINE / LINE_使用者管理表.
+''' 請購單申請 and its CC208 notification through SQL_LINE / LINE_使用者管理表.
 ''' Materials, warehouse zones, BOMs, users and the CC208 content template are set up with Db
-''' (other issues' jobs; nothing in the program edits LINE_通知內容設定表); each job goes through the form.
+''' (data that other forms make; nothing in the program edits LINE_通知內容設定表); the rest goes through the form.
 ''' </summary>
 Public Class RequisitionTests
     Private Const 群組 As String = "T7G1"
@@ -76,7 +76,7 @@ Public Class RequisitionTests
         Return f
     End Function
 
-    ''' <summary>Browses to the material (jobs 62-64) and picks its first spec row T7R1-001.</summary>
+    ''' <summary>Browses to the material and picks its first spec row T7R1-001.</summary>
     Private Shared Sub 選物料(f As 請購單申請)
         Ui.Run(Sub() 選(f.新群組1_cb.Items.Count, 群組名))
         Ui.Run(Sub() Ui.Raise(f.新群組1_cb, "OnClick", EventArgs.Empty))
@@ -111,7 +111,7 @@ Public Class RequisitionTests
     End Function
 
     <Fact>
-    Public Sub Job62_browse_by_main_item_and_group()
+    Public Sub Browse_by_main_item_and_group()
         Dim f = 開啟()
         ' the form opens on the first group, filtered by its code
         Ui.Run(Sub() Assert.Equal(Db.Scalar("SELECT 群組碼 FROM 物料群組轉語言 WHERE 群組 = @p0", f.新群組1_cb.Items(0)), f.群組碼_tb.Text))
@@ -133,7 +133,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job63_keyword_search()
+    Public Sub Keyword_search()
         Dim f = 開啟()
         Ui.Inputs.Enqueue("D16")
         Ui.Run(Sub() f.搜尋1_bt.PerformClick())
@@ -146,7 +146,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job64_pick_material_shows_specs_picture_and_stock()
+    Public Sub Pick_material_shows_specs_picture_and_stock()
         Dim f = 開啟()
         選物料(f)
         Ui.Run(Sub()
@@ -159,7 +159,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job65_warehouse_and_need_date()
+    Public Sub Warehouse_and_need_date()
         Dim f = 開啟()
         Ui.Run(Sub()
                    Assert.Equal({倉名, "T7W01", "1"}, {f.指定倉庫_cb.Text, f.倉庫編號_tb.Text, f.倉庫級別_tb.Text})
@@ -176,7 +176,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job66_open_requisition_takes_the_first_free_number()
+    Public Sub Open_requisition_takes_the_first_free_number()
         Dim f = 開啟()
         Dim 前綴 = "CR-" & Format(Today, "yyyyMMdd") & "-"
         Dim n = 1
@@ -197,7 +197,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job67_add_the_picked_material_as_a_line_and_its_mistakes()
+    Public Sub Add_the_picked_material_as_a_line_and_its_mistakes()
         Dim f = 開啟()
         選需求日期(f)
         Ui.Run(Sub() f.新增1_bt.PerformClick())
@@ -227,7 +227,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job68_116_add_the_ticked_BOM_lines_times_the_multiplier()
+    Public Sub Add_the_ticked_BOM_lines_times_the_multiplier()
         Dim f = 開啟()
         選需求日期(f)
         Ui.Run(Sub()
@@ -256,7 +256,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job69_save_line_edits_and_the_need_date()
+    Public Sub Save_line_edits_and_the_need_date()
         Dim f = 開啟()
         Dim 單號 = 新請購單(f)
         Ui.Run(Sub()
@@ -297,7 +297,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job70_submit_auto_approves_level_5_and_below_and_queues_CC208()
+    Public Sub Submit_auto_approves_level_5_and_below_and_queues_CC208()
         Dim f = 開啟()
         加LINE使用者()
         Dim 單號 = 新請購單(f)
@@ -330,7 +330,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job71_delete_a_requisition_only_with_YES()
+    Public Sub Delete_a_requisition_only_with_YES()
         Dim f = 開啟()
         Dim 單號 = 新請購單(f)
         Ui.Inputs.Enqueue("yes")
@@ -345,7 +345,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job72_delete_the_clicked_line_and_renumber()
+    Public Sub Delete_the_clicked_line_and_renumber()
         Dim f = 開啟()
         Dim 單號 = 新請購單(f)
         Ui.Run(Sub()
@@ -365,7 +365,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job73_lists_by_state_with_their_lines()
+    Public Sub Lists_by_state_with_their_lines()
         Dim f = 開啟()
         Db.Query("INSERT INTO 請購單控制表 (請購單號, 申請人, 申請日期, 核准人, 核准日期, 需求日期, 合約號, 備註, 退單, 退單備註) VALUES ('T7-VOID', N'T7員工', '2024/08/01', N'作廢-T7', '', '', 'NA', '', 1, N'T7退回原因')")
         Db.Query("INSERT INTO 請購單明細表 (請購單號, 項次, 群組碼, 群組原則, 料號, 品名, 規格, 單位, 數量, 用途, 備註) VALUES ('T7-VOID', '01', @p0, @p1, @p2, 'x', 'x', N'支', 4, 'T7W01', '')", 群組, 原則, 料號)
@@ -390,7 +390,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job74_copy_a_requisition_into_a_new_one()
+    Public Sub Copy_a_requisition_into_a_new_one()
         Dim f = 開啟()
         Dim 單號 = 新請購單(f)
         Ui.Run(Sub() f.送出_bt.PerformClick())
@@ -412,7 +412,7 @@ Public Class RequisitionTests
     End Sub
 
     <Fact>
-    Public Sub Job75_picture_zoom_class_picker_and_layout_toggles()
+    Public Sub Picture_zoom_class_picker_and_layout_toggles()
         Dim f = 開啟()
         新請購單(f)
         Dim 放大 As Image = Nothing

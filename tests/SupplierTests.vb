@@ -1,7 +1,7 @@
 Imports System.Drawing
 
 ''' <summary>
-''' Suppliers (jobs 118-122 and the supplier master 供應商管理): categories in 供應商類別管理, suppliers and their
+''' Suppliers: categories in 供應商類別管理, suppliers and their
 ''' product prices in 供應商管理, bank changes reviewed in 供應商管理銀行修改審核 with their CC212 notifications.
 ''' Suppliers and categories are made through these forms. A supplier T9S0000 and a category N0000 are written
 ''' with Db once, so the codes the forms number from the last one are T9S0001.. and N0001.. whatever codes other
@@ -105,7 +105,7 @@ Public Class SupplierTests
     End Function
 
     <Fact>
-    Public Sub Job118_lists_each_category_once_and_a_click_loads_it()
+    Public Sub Lists_each_category_once_and_a_click_loads_it()
         Session.LoginAsAdmin()
         Dim 名 = 標記()
         Dim code = 新類別(名)
@@ -122,7 +122,7 @@ Public Class SupplierTests
     ''' <summary>The next code is the last one's number plus one in four digits; adding until the number ends in 0
     ''' carries the padding over (N0009 -> N0010). Each add writes the name in all three languages.</summary>
     <Fact>
-    Public Sub Job119_add_gives_the_next_code_in_three_languages()
+    Public Sub Add_gives_the_next_code_in_three_languages()
         Session.LoginAsAdmin()
         Dim code As String, 名 As String
         Do
@@ -135,7 +135,7 @@ Public Class SupplierTests
     End Sub
 
     <Fact>
-    Public Sub Job119_modify_renames_every_language_and_delete_removes_them()
+    Public Sub Modify_renames_every_language_and_delete_removes_them()
         Session.LoginAsAdmin()
         Dim code = 新類別(標記())
         Dim 新名 = 標記()
@@ -322,7 +322,7 @@ Public Class SupplierTests
     End Function
 
     <Fact>
-    Public Sub Job120_lists_pending_bank_changes_and_marks_the_changed_fields()
+    Public Sub Lists_pending_bank_changes_and_marks_the_changed_fields()
         Dim 名 = 標記()
         Dim code = 待審核(名)
         Dim 未改 = 新供應商(Ui.Run(Function() Ui.Forms.供應商管理), 標記(), "T9-111")
@@ -338,7 +338,7 @@ Public Class SupplierTests
     End Sub
 
     <Fact>
-    Public Sub Job121_approve_takes_the_new_bank_details_and_queues_CC212()
+    Public Sub Approve_takes_the_new_bank_details_and_queues_CC212()
         Session.LoginAsAdmin()
         加LINE使用者()
         Dim 名 = 標記()
@@ -354,7 +354,7 @@ Public Class SupplierTests
     End Sub
 
     <Fact>
-    Public Sub Job122_reject_keeps_the_old_bank_details_and_queues_CC212()
+    Public Sub Reject_keeps_the_old_bank_details_and_queues_CC212()
         Session.LoginAsAdmin()
         加LINE使用者()
         Dim 名 = 標記()

@@ -3,9 +3,9 @@ Imports System.IO
 Imports System.Windows.Forms.DataVisualization.Charting
 
 ''' <summary>
-''' 系統使用者管理 (jobs 14-22), 系統執行檔版本管理 (12-13), 公司組織結構 (23-24) and 物料採購統計表 (104-106) from the
+''' 系統使用者管理, 系統執行檔版本管理, 公司組織結構 and 物料採購統計表 from the
 ''' main menu against the stand-in; users are added through 系統使用者管理. HX部門清單/HX職稱清單, 系統權限預設表 and
-''' 系統跨部門權限表 have no editor in the program and are set up with SQL, as are other issues' classes, materials
+''' 系統跨部門權限表 have no editor in the program and are set up with SQL, as are other forms' classes, materials
 ''' and POs (numbered as 採購單編輯 numbers them: prefix-C-yyyyMMdd-NNN).
 ''' </summary>
 Public Class UsersTests
@@ -80,7 +80,7 @@ Public Class UsersTests
         Return Ui.Run(Function() CType(F().Controls.Find("CheckBox" & n, True)(0), CheckBox).Checked)
     End Function
 
-    ''' <summary>Job 16: a new user gets the title's org and level, the password, the generated card and a
+    ''' <summary>A new user gets the title's org and level, the password, the generated card and a
     ''' password date two months ahead.</summary>
     <Fact>
     Public Sub Adding_a_user_saves_the_titles_org_level_and_card()
@@ -94,7 +94,7 @@ Public Class UsersTests
         Assert.True(RowOf(a) >= 0)
     End Sub
 
-    ''' <summary>Job 14 and the list switches of job 22: 查詢 lists the users matching the typed text with their
+    ''' <summary>The search and the list switches: 查詢 lists the users matching the typed text with their
     ''' passwords masked; 工人 keeps only workers; 中間距 widens the rows.</summary>
     <Fact>
     Public Sub Search_lists_matching_users_and_the_worker_filter_keeps_workers()
@@ -114,7 +114,7 @@ Public Class UsersTests
         Assert.Equal(45, Ui.Run(Function() F().清單1_dgv.Rows(0).Height))
     End Sub
 
-    ''' <summary>Job 15: a click on a user shows their data, org, level and permission boxes.</summary>
+    ''' <summary>A click on a user shows their data, org, level and permission boxes.</summary>
     <Fact>
     Public Sub Clicking_a_user_shows_their_data_and_permissions()
         Open()
@@ -127,7 +127,7 @@ Public Class UsersTests
         Assert.Equal({True, True, False, False}, {Box(1), Box(2), Box(3), Box(63)})
     End Sub
 
-    ''' <summary>Job 17: 指定預設權限 sets the boxes to the title's defaults, except CC63 (resigned); without
+    ''' <summary>指定預設權限 sets the boxes to the title's defaults, except CC63 (resigned); without
     ''' name, account and password it refuses and changes nothing.</summary>
     <Fact>
     Public Sub Default_permissions_follow_the_title_but_never_resign()
@@ -146,7 +146,7 @@ Public Class UsersTests
         Assert.Equal({True, True, False, False}, {Box(1), Box(2), Box(5), Box(63)})
     End Sub
 
-    ''' <summary>Job 18: 修改 then 修改存檔 saves the NAS account and the ticked boxes; a masked password stays.</summary>
+    ''' <summary>修改 then 修改存檔 saves the NAS account and the ticked boxes; a masked password stays.</summary>
     <Fact>
     Public Sub Modify_saves_NAS_account_and_permissions_but_keeps_a_masked_password()
         Open()
@@ -166,7 +166,7 @@ Public Class UsersTests
         Assert.False(Ui.Run(Function() F().修改_bt.Enabled))
     End Sub
 
-    ''' <summary>Job 19 as level 00: Yes marks the user resigned (CC63), No deletes the row.</summary>
+    ''' <summary>Deleting as level 00: Yes marks the user resigned (CC63), No deletes the row.</summary>
     <Fact>
     Public Sub Delete_marks_a_user_resigned_or_deletes_them()
         Open()
@@ -183,7 +183,7 @@ Public Class UsersTests
         Assert.Null(User(a))
     End Sub
 
-    ''' <summary>Job 20: the list masks passwords; 顯示密碼 reads the real one, also for users clicked while
+    ''' <summary>The list masks passwords; 顯示密碼 reads the real one, also for users clicked while
     ''' shown; 隱藏密碼 masks it again.</summary>
     <Fact>
     Public Sub Show_and_hide_password()
@@ -206,7 +206,7 @@ Public Class UsersTests
         Return "B" & yy(0) & L(bb \ 10) & m(0) & L(bb Mod 10) & yy(1) & "J" & m(1)
     End Function
 
-    ''' <summary>Job 21: 自動生成 makes a card number of the scheme (century, year, month, a random number 10-98, some
+    ''' <summary>自動生成 makes a card number of the scheme (century, year, month, a random number 10-98, some
     ''' digits as letters 1→A .. 0→J, then 1-99) and a 10-digit password, keeping a typed one.</summary>
     <Fact>
     Public Sub Generate_makes_a_card_number_and_a_ten_digit_password()
@@ -223,7 +223,7 @@ Public Class UsersTests
         Assert.Equal("mine", Ui.Run(Function() F().密碼_tb.Text))
     End Sub
 
-    ''' <summary>Job 22: department → its divisions and titles, division → its sections and titles, section → its
+    ''' <summary>Department → its divisions and titles, division → its sections and titles, section → its
     ''' groups; a title brings its section, group and level; the short lists follow.</summary>
     <Fact>
     Public Sub Org_pickers_cascade()
@@ -298,7 +298,7 @@ Public Class UsersTests
 #End Region
 
 #Region "version"
-    ''' <summary>Jobs 12-13: the form shows the version and notes of 版本號管理 and saves what is typed.</summary>
+    ''' <summary>The form shows the version and notes of 版本號管理 and saves what is typed.</summary>
     <Fact>
     Public Sub Version_form_reads_and_saves_the_notes()
         Session.LoginAsAdmin()
@@ -317,7 +317,7 @@ Public Class UsersTests
         Assert.Equal({全域變數.版本, "小" & Tag, "中" & Tag}, r.ItemArray.Select(Function(x) CStr(x)))
     End Sub
 
-    ''' <summary>Job 13: a version saved that differs from the exe's is what the next start of the login compares
+    ''' <summary>A version saved that differs from the exe's is what the next start of the login compares
     ''' against (the update itself is stopped by the program's own NOTAUTO.txt switch).</summary>
     <Fact>
     Public Sub A_changed_version_makes_the_login_see_a_mismatch()
@@ -375,7 +375,7 @@ Public Class UsersTests
         Return tv.Nodes(0).Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = text)
     End Function
 
-    ''' <summary>Job 23: each tree lists its units under the company, and under each unit the staff whose lower
+    ''' <summary>Each tree lists its units under the company, and under each unit the staff whose lower
     ''' levels are NA (department heads under 部門, division heads under 處 ..), in red.</summary>
     <Fact>
     Public Sub Org_chart_puts_staff_under_their_units()
@@ -391,7 +391,7 @@ Public Class UsersTests
         Assert.Equal(Color.Red, Ui.Run(Function() Node(o.組織圖3_tv, 組).Nodes(0).ForeColor))
     End Sub
 
-    ''' <summary>Job 24: selecting a person shows their level and the supervisors granted their title (higher level,
+    ''' <summary>Selecting a person shows their level and the supervisors granted their title (higher level,
     ''' not 00), names and titles shortened and upper-cased; selecting a unit clears the list.</summary>
     <Fact>
     Public Sub Selecting_a_person_shows_level_and_supervisors()
@@ -483,7 +483,7 @@ Public Class UsersTests
         Return 月.Reverse().Select(Function(m) CDec(series.Points.Single(Function(p) p.AxisLabel = m).YValue)).ToArray()
     End Function
 
-    ''' <summary>Job 104: a keyword lists the parts whose name holds it, highlighted, the first one selected; an empty
+    ''' <summary>A keyword lists the parts whose name holds it, highlighted, the first one selected; an empty
     ''' keyword is refused; a level-2 class picked in 市構件分類 (回首頁) lists its group's parts and charts the first.</summary>
     <Fact>
     Public Sub Keyword_or_class_lists_the_materials_bought()
@@ -504,7 +504,7 @@ Public Class UsersTests
         Assert.Equal({"True", "U9黑鐵管 3吋"}, Ui.Run(Function() {S().Chart1.Visible.ToString(), S().Chart1.Series.Single().Name}))
     End Sub
 
-    ''' <summary>Job 105: a click on a part charts it by month as bars, and as lines too when 折線圖 is ticked;
+    ''' <summary>A click on a part charts it by month as bars, and as lines too when 折線圖 is ticked;
     ''' 採購數量 charts quantities, 採購平均單價 average prices; a part already charted is not added twice.</summary>
     <Fact>
     Public Sub Clicking_a_part_charts_it_by_month()
@@ -529,7 +529,7 @@ Public Class UsersTests
         Assert.Equal({100D, 80D, 120D}, Points(Ui.Run(Function() S().Chart1.Series.Single())))
     End Sub
 
-    ''' <summary>Job 106: 下一筆/上一筆 step through the highlighted parts with the code's messages at either end;
+    ''' <summary>下一筆/上一筆 step through the highlighted parts with the code's messages at either end;
     ''' 清除圖表 empties the chart; 清除查詢 lists every part bought, unhighlighted, with an empty keyword.</summary>
     <Fact>
     Public Sub Next_previous_and_clear()
