@@ -134,8 +134,7 @@ Partial Public Class 物料資料庫
             PA7 = 物料明細1_dgv.Item(10, i).Value.ToString
             PA8 = 物料明細1_dgv.Item(11, i).Value.ToString
             ' Columns 4–11 are read by position, and the stock levels, part number and No by
-            ' column name. An empty cell in columns 4–11 holds Nothing, and ToString on it raises
-            ' an exception partway through the loop.
+            ' column name. An empty cell in columns 4–11 holds DBNull, which ToString reads as "".
             PA9 = 物料明細1_dgv.Rows(i).Cells("最低庫存量").Value
             PA10 = 物料明細1_dgv.Rows(i).Cells("最高庫存量").Value
             PA11 = 物料明細1_dgv.Rows(i).Cells("料號").Value
