@@ -10,6 +10,7 @@ Module SQL_連線狀態模組1
     ''' varTimeout seconds, waiting for the worker to set bConnect.
     ''' </summary>
     Public Function ConnectTest1(ByVal varServerIP As String, Optional ByVal varTimeout As Decimal = 1.5) As Boolean
+        RemoveHandler BgWorker1.DoWork, AddressOf BgWorker1_DoWork
         AddHandler BgWorker1.DoWork, AddressOf BgWorker1_DoWork
         If BgWorker1.CancellationPending Then
             BgWorker1.CancelAsync()
@@ -55,17 +56,16 @@ Module SQL_連線狀態模組1
     Private Function ConnectMSSQLServer() As Boolean
         Dim ScnStr As String = ""
         Dim ScnConn As New SqlConnection
-        ' Connection Timeout=0 lets Open wait with no limit. Only the polling loop in ConnectTest1
-        ' bounds how long the caller waits.
+        ' Connection Timeout=1 ends Open within the polling loop of ConnectTest1, so the worker is
+        ' free for the next test.
         ScnStr = "Data Source=" & ServerIP & ";Initial Catalog=FENRADEX-ERP-SYS;Persist Security Info=True;" &
-                 "User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=0"
+                 "User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=1"
         ScnConn.ConnectionString = ScnStr
         Try
             ScnConn.Open()
             ScnConn.Close()
-        Catch ex As Exception
-        Finally
             bConnect = True
+        Catch ex As Exception
         End Try
     End Function
 
@@ -80,6 +80,7 @@ Module SQL_連線狀態模組2
     Private ServerIP As String
     Private bConnect As Boolean
     Public Function ConnectTest2(ByVal varServerIP As String, Optional ByVal varTimeout As Decimal = 1) As Boolean
+        RemoveHandler BgWorker2.DoWork, AddressOf BgWorker2_DoWork
         AddHandler BgWorker2.DoWork, AddressOf BgWorker2_DoWork
         If BgWorker2.CancellationPending Then
             BgWorker2.CancelAsync()
@@ -120,14 +121,13 @@ Module SQL_連線狀態模組2
         Dim ScnStr As String = ""
         Dim ScnConn As New SqlConnection
         ScnStr = "Data Source=" & ServerIP & ";Initial Catalog=FENRADEX-ERP-SYS;Persist Security Info=True;" &
-                 "User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=0"
+                 "User ID=<db-user>;Password=<db-password>;Max pool size = 200;Connection Timeout=1"
         ScnConn.ConnectionString = ScnStr
         Try
             ScnConn.Open()
             ScnConn.Close()
-        Catch ex As Exception
-        Finally
             bConnect = True
+        Catch ex As Exception
         End Try
     End Function
 

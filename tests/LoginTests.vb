@@ -161,6 +161,25 @@ Public Class LoginTests
         Assert.Equal("系統管理員", Ui.Run(Function() 全域變數.gUserName))
         Assert.Equal("00", Ui.Run(Function() 全域變數.登入人級別))
         Assert.True(Ui.Run(Function() 全域變數.CC(45) AndAlso Not 全域變數.CC(63)))
+        ' The start's server tests: a server that refuses the connection and one that takes it and never
+        ' answers are not reachable, and the tests that follow still run, with no message.
+        Dim closed As New Sockets.TcpListener(IPAddress.Loopback, 0), silent As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        closed.Start()
+        closed.Stop()
+        silent.Start()
+        Try
+            Ui.Reset()
+            For Each server In {closed, silent}
+                Dim address = "127.0.0.1," & CType(server.LocalEndpoint, IPEndPoint).Port
+                Assert.False(Ui.Run(Function() ConnectTest1(address, 1.5D)))
+                Assert.False(Ui.Run(Function() ConnectTest2(address, 1D)))
+            Next
+            Threading.Thread.Sleep(500)
+            Assert.True(Ui.Run(Function() ConnectTest1("127.0.0.1," & Db.Port, 1.5D) AndAlso ConnectTest2("127.0.0.1," & Db.Port, 1D)))
+            Assert.Empty(Ui.Messages)
+        Finally
+            silent.Stop()
+        End Try
     End Sub
 
     ''' <summary>A 10-digit card number in the account box fills account and password; 9 digits do nothing, an unknown card clears both.</summary>
