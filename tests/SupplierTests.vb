@@ -34,11 +34,11 @@ Public Class SupplierTests
         Return Ui.Run(Function() Ui.Forms.供應商管理)
     End Function
 
-    ''' <summary>Adds a supplier through 新增 with the name, an address and bank details; returns its code.</summary>
+    ''' <summary>Adds a supplier through 新增 with the name, an address with an apostrophe and bank details; returns its code.</summary>
     Private Shared Function 新供應商(f As 供應商管理, 名 As String, 帳號 As String) As String
         Ui.Run(Sub()
                    f.公司名_tb.Text = 名
-                   f.地址_tb.Text = "T9路1號"
+                   f.地址_tb.Text = "T9路1'號"
                    f.支付對象_tb.Text = 名
                    f.銀行名稱_tb.Text = "T9銀行"
                    f.銀行帳號_tb.Text = 帳號
@@ -195,7 +195,7 @@ Public Class SupplierTests
         Dim code = 新供應商(f, 名, "T9-111")
         Assert.Equal("T9S" & Format(CInt(Mid(前, 4)) + 1, "0000"), code)
         Dim r = Db.Query("SELECT 供應商簡稱, 公司地址, 支付對象, 銀行名稱, 銀行帳號, 銀行支行, 銀行修改, 新銀行帳號 FROM 供應商資料表 WHERE 供應商編碼 = @p0", code).Rows(0)
-        Assert.Equal({類碼, "T9路1號", 名, "T9銀行", "T9-111", "T9分行", "False", ""}, r.ItemArray.Select(Function(x) x.ToString()).ToArray())
+        Assert.Equal({類碼, "T9路1'號", 名, "T9銀行", "T9-111", "T9分行", "False", ""}, r.ItemArray.Select(Function(x) x.ToString()).ToArray())
         Ui.Run(Sub()
                    Assert.Equal(code, f.供應商編號_tb.Text)
                    Dim 行 = f.供應商清單_dgv.Rows.Cast(Of DataGridViewRow).Single(Function(x) CStr(x.Cells(0).Value) = code)
@@ -213,6 +213,9 @@ Public Class SupplierTests
                    f.關鍵字_tb.Text = 甲
                    f.查詢_bt.PerformClick()
                    Assert.Equal({甲碼}, 列(f.供應商清單_dgv, 0))
+                   f.關鍵字_tb.Text = 甲 & "'"
+                   f.查詢_bt.PerformClick()
+                   Assert.Empty(列(f.供應商清單_dgv, 0))
                    f.關鍵字_tb.Text = ""
                    f.查詢_bt.PerformClick()
                    Assert.Contains(甲碼, 列(f.供應商清單_dgv, 0))
@@ -227,12 +230,12 @@ Public Class SupplierTests
         Dim code = 新供應商(f, 名, "T9-111")
         Ui.Run(Sub()
                    點(f.供應商清單_dgv, 0, code)
-                   f.地址_tb.Text = "T9新路2號"
+                   f.地址_tb.Text = "T9新路2'號"
                    f.修改_bt.PerformClick()
                End Sub)
         Assert.Equal("存檔完成!!", Ui.LastMessage())
         Dim r = Db.Query("SELECT 公司地址, 銀行帳號, 銀行修改, 新銀行帳號 FROM 供應商資料表 WHERE 供應商編碼 = @p0", code).Rows(0)
-        Assert.Equal({"T9新路2號", "T9-111", "False", ""}, r.ItemArray.Select(Function(x) x.ToString()).ToArray())
+        Assert.Equal({"T9新路2'號", "T9-111", "False", ""}, r.ItemArray.Select(Function(x) x.ToString()).ToArray())
     End Sub
 
     ''' <summary>Makes a supplier through 供應商管理 and changes its account number there, which goes to review.</summary>
@@ -241,7 +244,7 @@ Public Class SupplierTests
         Dim code = 新供應商(f, 名, "T9-111")
         Ui.Run(Sub()
                    點(f.供應商清單_dgv, 0, code)
-                   f.地址_tb.Text = "T9新路3號"
+                   f.地址_tb.Text = "T9新路3'號"
                    f.銀行帳號_tb.Text = "T9-999"
                    f.修改_bt.PerformClick()
                End Sub)
@@ -254,7 +257,7 @@ Public Class SupplierTests
         Dim 名 = 標記()
         Dim code = 待審核(名)
         Dim r = Db.Query("SELECT 公司地址, 支付對象, 銀行名稱, 銀行帳號, 銀行支行, 新支付對象, 新銀行名稱, 新銀行帳號, 新銀行支行, 銀行修改 FROM 供應商資料表 WHERE 供應商編碼 = @p0", code).Rows(0)
-        Assert.Equal({"T9新路3號", 名, "T9銀行", "T9-111", "T9分行", 名, "T9銀行", "T9-999", "T9分行", "True"}, r.ItemArray.Select(Function(x) x.ToString()).ToArray())
+        Assert.Equal({"T9新路3'號", 名, "T9銀行", "T9-111", "T9分行", 名, "T9銀行", "T9-999", "T9分行", "True"}, r.ItemArray.Select(Function(x) x.ToString()).ToArray())
     End Sub
 
     <Fact>
