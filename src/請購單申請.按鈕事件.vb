@@ -40,6 +40,7 @@ Partial Public Class 請購單申請
         ' PA47 is the parameter for the level lookup, so it must hold the applicant before the
         ' query runs.
         PA47 = 申請人_tb.Text
+        PA46 = ""
 
         SQL_系統組織結_級別讀取()
 
@@ -53,9 +54,9 @@ Partial Public Class 請購單申請
         存檔()
 
 
-        ' Levels 5 and below are approved at once. If no level row was read, PA46 keeps its
-        ' earlier value, and Val of "" is 0, which takes this branch.
-        If Val(PA46) <= 5 Then
+        ' Levels 5 and below are approved at once. An applicant without a level row waits for
+        ' review.
+        If PA46 <> "" And Val(PA46) <= 5 Then
 
             PA = 請購單號_tb.Text
             PA1 = gUserName
@@ -69,7 +70,7 @@ Partial Public Class 請購單申請
             MsgBox("您的權限大於5級，所以單據 [" & 請購單號_tb.Text & "] 已自動核准完成。")
 
 
-        ElseIf Val(PA46) > 5 Then
+        Else
 
             MsgBox("申請完成，請通知主管審核!!")
 

@@ -315,18 +315,22 @@ Public Class RequisitionTests
     <Fact>
     Public Sub Submit_by_an_applicant_above_level_5_waits_for_review()
         Dim f = 開啟()
-        Db.Query("INSERT INTO 請購單控制表 (請購單號, 申請人, 申請日期, 核准人, 核准日期, 需求日期, 合約號, 備註, 退單) VALUES ('T7-LV7', N'T7員工', '2024/08/01', '', '', '', 'NA', '', 0)")
-        Db.Query("INSERT INTO 請購單明細表 (請購單號, 項次, 群組碼, 群組原則, 料號, 品名, 規格, 單位, 數量, 用途, 備註) VALUES ('T7-LV7', '01', @p0, @p1, @p2, 'x', 'x', N'支', 4, 'T7W01', '')", 群組, 原則, 料號)
-        Ui.Run(Sub()
-                   f.重新整理_bt.PerformClick()
-                   Dim r = f.未核准1_dgv.Rows.Cast(Of DataGridViewRow)().First(Function(x) x.Cells(0).Value.ToString = "T7-LV7").Index
-                   Ui.ClickCell(f.未核准1_dgv, r)
-                   Assert.Equal("T7員工", f.申請人_tb.Text)
-               End Sub)
-        選需求日期(f)
-        Ui.Run(Sub() f.送出_bt.PerformClick())
-        Assert.Equal("申請完成，請通知主管審核!!", Ui.LastMessage())
-        Assert.Equal("", Db.Scalar("SELECT 核准人 FROM 請購單控制表 WHERE 請購單號 = 'T7-LV7'"))
+        ' T7員工 is level 07; T7無級別 has the same title and no level, which waits for review as well.
+        Db.Query("INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 職稱, 級別, CC63) VALUES (N'T7無級別', 't7lv', 't7lv', N'T7職員', '', 0)")
+        For Each 申請 In {({"T7-LV7", "T7員工"}), ({"T7-LV0", "T7無級別"})}
+            Db.Query("INSERT INTO 請購單控制表 (請購單號, 申請人, 申請日期, 核准人, 核准日期, 需求日期, 合約號, 備註, 退單) VALUES (@p0, @p1, '2024/08/01', '', '', '', 'NA', '', 0)", 申請(0), 申請(1))
+            Db.Query("INSERT INTO 請購單明細表 (請購單號, 項次, 群組碼, 群組原則, 料號, 品名, 規格, 單位, 數量, 用途, 備註) VALUES (@p3, '01', @p0, @p1, @p2, 'x', 'x', N'支', 4, 'T7W01', '')", 群組, 原則, 料號, 申請(0))
+            Ui.Run(Sub()
+                       f.重新整理_bt.PerformClick()
+                       Dim r = f.未核准1_dgv.Rows.Cast(Of DataGridViewRow)().First(Function(x) x.Cells(0).Value.ToString = 申請(0)).Index
+                       Ui.ClickCell(f.未核准1_dgv, r)
+                       Assert.Equal(申請(1), f.申請人_tb.Text)
+                   End Sub)
+            選需求日期(f)
+            Ui.Run(Sub() f.送出_bt.PerformClick())
+            Assert.Equal("申請完成，請通知主管審核!!", Ui.LastMessage())
+            Assert.Equal("", Db.Scalar("SELECT 核准人 FROM 請購單控制表 WHERE 請購單號 = @p0", 申請(0)))
+        Next
     End Sub
 
     <Fact>
