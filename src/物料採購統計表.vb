@@ -461,7 +461,7 @@ Public Class 物料採購統計表
     End Sub
 
     Private Sub 查詢入圖_bt_Click(sender As Object, e As EventArgs) Handles 查詢入圖_bt.Click
-        Chart1.Series.Clear()
+        清除圖表_bt_Click(sender, e)
         For A = 0 To 關鍵字數量
             ' 關鍵字位置 is indexed by grid row, so the list must not be re-sorted between the search
             ' and this loop. 關鍵字數量 is the last matched row index, so this loop reaches every flag.
@@ -643,7 +643,7 @@ Public Class 物料採購統計表
         Set_品名清單()
         Chart1.Visible = True
         Set_清單()
-        NA1 = 0
+        清除圖表_bt_Click(sender, e)
         載入時繪圖()
     End Sub
 
@@ -668,7 +668,7 @@ Public Class 物料採購統計表
 
         ' Row A fills PB_(A+1) and TB_(A+1), so 群組碼 is 1-based to match those control numbers and
         ' 群組碼(0) is never set.
-        For A = 0 To 群組分類_dgv.Rows.Count - 1    '控件賦值
+        For A = 0 To A1 - 1    '控件賦值
             Dim p As PictureBox = CType(Me.Controls.Find("PB_" & A + 1, True)(0), PictureBox)
             If IsDBNull(Me.群組分類_dgv.Rows(A).Cells(2).Value) Then
                 GB = False

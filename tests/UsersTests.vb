@@ -494,14 +494,17 @@ Public Class UsersTests
         Assert.Equal(0, Ui.Run(Function() S().物料清單_dgv.CurrentCell.RowIndex))
         Search("")
         Assert.Equal("關鍵字不可空白!!", Ui.LastMessage())
-        Ui.WhenShown(Of 市構件分類)(Sub(d)
-                                   Ui.ClickCell(d.群組1_dgv, d.群組1_dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("編碼").Value) = 類).Index, "項目")
-                                   Ui.ClickCell(d.群組2_dgv, d.群組2_dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("編碼").Value) = 類 & "1").Index, "項目")
-                                   d.Close()
-                               End Sub)
-        Ui.Run(Sub() S().回首頁_bt.PerformClick())
-        Assert.Equal({"U9P-002-0001", "U9P-001-0002", "U9P-001-0001"}, Parts())
-        Assert.Equal({"True", "U9黑鐵管 3吋"}, Ui.Run(Function() {S().Chart1.Visible.ToString(), S().Chart1.Series.Single().Name}))
+        ' the same class twice: the second read charts the same first part again
+        For Each time In {1, 2}
+            Ui.WhenShown(Of 市構件分類)(Sub(d)
+                                       Ui.ClickCell(d.群組1_dgv, d.群組1_dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("編碼").Value) = 類).Index, "項目")
+                                       Ui.ClickCell(d.群組2_dgv, d.群組2_dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("編碼").Value) = 類 & "1").Index, "項目")
+                                       d.Close()
+                                   End Sub)
+            Ui.Run(Sub() S().回首頁_bt.PerformClick())
+            Assert.Equal({"U9P-002-0001", "U9P-001-0002", "U9P-001-0001"}, Parts())
+            Assert.Equal({"True", "U9黑鐵管 3吋"}, Ui.Run(Function() {S().Chart1.Visible.ToString(), S().Chart1.Series.Single().Name}))
+        Next
     End Sub
 
     ''' <summary>A click on a part charts it by month as bars, and as lines too when 折線圖 is ticked;
@@ -527,6 +530,9 @@ Public Class UsersTests
         Assert.Empty(Ui.Run(Function() S().Chart1.Series.ToList()))
         Click("U9P-001-0001")
         Assert.Equal({100D, 80D, 120D}, Points(Ui.Run(Function() S().Chart1.Series.Single())))
+        ' 查詢入圖 charts every highlighted part, the one charted before among them
+        Ui.Run(Sub() S().查詢入圖_bt.PerformClick())
+        Assert.Equal({"U9鍍鋅管 U9P-001-0001", "U9鍍鋅管 U9P-001-0002"}, Ui.Run(Function() S().Chart1.Series.Select(Function(x) x.Name).OrderBy(Function(n) n).ToArray()))
     End Sub
 
     ''' <summary>下一筆/上一筆 step through the highlighted parts with the code's messages at either end;
