@@ -24,7 +24,7 @@ Partial Public Class 物料資料庫
                 Else
                     輸入密碼.ShowDialog()
 
-                    If PA = "0003065795" Then
+                    If PA = My.Settings.管理密碼 Then
                         conn.Close()
                         dr.Close()
 
@@ -136,7 +136,7 @@ Partial Public Class 物料資料庫
 
     Private Sub 物料原則刪除_tb_Click(sender As Object, e As EventArgs) Handles 物料原則刪除_tb.Click
         輸入密碼.ShowDialog()
-        If PA = "0003065795" Then
+        If PA = My.Settings.管理密碼 Then
             訊息回應 = InputBox("確定要刪除該筆資料?、請輸入大寫 [YES] 來繼續後續動作!!")
             If 訊息回應 = "YES" Then
                 PA1 = 群組碼1_tb.Text
@@ -420,7 +420,7 @@ Partial Public Class 物料資料庫
     End Sub
     Private Sub 刪除圖檔_bt_Click(sender As Object, e As EventArgs) Handles 刪除圖檔_bt.Click
         輸入密碼.ShowDialog()
-        If PA = "0003065795" Then
+        If PA = My.Settings.管理密碼 Then
             訊息回應 = InputBox("確定要刪除該筆資料?、請輸入大寫 [YES] 來繼續後續動作!!")
             If 訊息回應 = "YES" Then
                 SQL_物料資料庫_物料圖庫()

@@ -79,6 +79,15 @@ Namespace My
                 Return CType(Me("更新網址"), String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0003065795")> _
+        Public ReadOnly Property 管理密碼() As String
+            Get
+                Return CType(Me("管理密碼"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
