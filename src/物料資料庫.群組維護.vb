@@ -304,7 +304,7 @@ Partial Public Class 物料資料庫
     Private Sub 群組刪除_bt_Click(sender As Object, e As EventArgs) Handles 群組刪除_bt.Click
 
         輸入密碼.ShowDialog()
-        If PA = "0003065795" Then
+        If PA = My.Settings.管理密碼 Then
             ' The base group is deleted before its translated rows. Each delete asks for its own
             ' confirmation, so declining the first still shows the second prompt.
             SQL_物料資料庫_群組碼刪除()
@@ -330,7 +330,7 @@ Partial Public Class 物料資料庫
             ' The default file name is the product name, a dash, then today's date in yyyyMMdd
             ' form.
             SaveFileDialog1.FileName = 品名2_tb.Text & "-" & Format(Today(), "yyyyMMdd") & ".jpg"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             檔案路徑_tb.Text = SaveFileDialog1.FileName
             ds = New DataSet
             ds.Clear()
@@ -363,7 +363,7 @@ Partial Public Class 物料資料庫
             Me.SaveFileDialog1.Filter = "所有文件(*.jpg)|*.jpg"
             ' The default name uses the second category name instead of a product name.
             SaveFileDialog1.FileName = 類別2_tb.Text & "-" & Format(Today(), "yyyyMMdd") & ".jpg"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             檔案路徑_tb.Text = SaveFileDialog1.FileName
             ds = New DataSet
             ds.Clear()

@@ -214,9 +214,18 @@ Public Class MaterialTests
         Ui.Run(Sub() F.群組刪除_bt.PerformClick())
         Said("你沒有權限刪除群組!!")
         Assert.Equal(1, N("物料群組", "群組碼 = 'TG25'"))
-        Admin(Code10)
-        Ui.Inputs.Enqueue("YES") : Ui.Inputs.Enqueue("YES")
-        Ui.Run(Sub() F.群組刪除_bt.PerformClick())
+        ' the admin code is the 管理密碼 setting
+        Ui.Run(Sub() Global.FH_ERP_SYS.My.MySettings.Default("管理密碼") = "T25-code")
+        Try
+            Admin(Code10)
+            Ui.Run(Sub() F.群組刪除_bt.PerformClick())
+            Said("你沒有權限刪除群組!!")
+            Admin("T25-code")
+            Ui.Inputs.Enqueue("YES") : Ui.Inputs.Enqueue("YES")
+            Ui.Run(Sub() F.群組刪除_bt.PerformClick())
+        Finally
+            Ui.Run(Sub() Global.FH_ERP_SYS.My.MySettings.Default("管理密碼") = Code10)
+        End Try
         Assert.Equal(0, N("物料群組", "群組碼 = 'TG25'"))
         Assert.Equal(0, N("物料群組轉語言", "群組碼 = 'TG25'"))
     End Sub
@@ -449,6 +458,14 @@ Public Class MaterialTests
                End Sub)
         Said("下載完成!!")
         Assert.Equal(red, IO.File.ReadAllBytes(saved))
+        ' the save dialog cancelled: nothing is written and nothing is said
+        Dim before = Ui.Messages.Count
+        Ui.WhenShown(Of Form)(Sub(d) d.Close())
+        Ui.Run(Sub()
+                   F.SaveFileDialog1.InitialDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+                   F.下載圖片1_bt.PerformClick()
+               End Sub)
+        Assert.Equal(before, Ui.Messages.Count)
     End Sub
 
     <Fact>
