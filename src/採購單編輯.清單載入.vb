@@ -288,7 +288,7 @@ Partial Public Class 採購單編輯
         稅金金額_tb.Text = Format(CLng(稅金金額_tb.Text), "#,##0")
         總金額_tb.Text = Format(CLng(總金額_tb.Text), "#,##0")
 
-        ' A latest price fills 金額 only where 金額 is still zero. The first matching 料號 wins. Which
+        ' A latest price times 數量 fills 金額 only where 金額 is still zero. The first matching 料號 wins. Which
         ' prices are used depends on the supplier Set_清單3 last loaded into 最新單價_dgv.
         For i3 As Integer = 0 To 明細_dgv.Rows.Count - 1
             If 明細_dgv.Rows(i3).Cells("選擇").Value = True Then 明細_dgv.Rows(i3).Cells("選擇").Value = False
@@ -297,7 +297,7 @@ Partial Public Class 採購單編輯
                 ' CLng needs 金額 to hold a number. The totals loops above write it for modes A and
                 ' B.
                 If 明細_dgv.Rows(i3).Cells("料號").Value.ToString = 最新單價_dgv.Rows(i2).Cells("料號").Value.ToString And CLng(明細_dgv.Rows(i3).Cells("金額").Value.ToString) = 0 Then
-                    明細_dgv.Rows(i3).Cells("金額").Value = 最新單價_dgv.Rows(i2).Cells("單價").Value.ToString
+                    明細_dgv.Rows(i3).Cells("金額").Value = 最新單價_dgv.Rows(i2).Cells("單價").Value * 明細_dgv.Rows(i3).Cells("數量").Value
                     Exit For
                 End If
             Next i2
@@ -399,7 +399,7 @@ Partial Public Class 採購單編輯
 
             For i2 As Integer = 0 To 最新單價_dgv.Rows.Count - 1
                 If 明細_dgv.Rows(i3).Cells("料號").Value.ToString = 最新單價_dgv.Rows(i2).Cells("料號").Value.ToString And CLng(明細_dgv.Rows(i3).Cells("金額").Value.ToString) = 0 Then
-                    明細_dgv.Rows(i3).Cells("金額").Value = 最新單價_dgv.Rows(i2).Cells("單價").Value.ToString
+                    明細_dgv.Rows(i3).Cells("金額").Value = 最新單價_dgv.Rows(i2).Cells("單價").Value * 明細_dgv.Rows(i3).Cells("數量").Value
                     Exit For
                 End If
             Next i2

@@ -138,8 +138,11 @@ Public Class PurchaseOrderTests
         Assert.Equal({"C" & t, "C" & t}, Cells(f.明細_dgv, "合約號"))
         Assert.Equal({"100", "0"}, Cells(f.明細_dgv, "OUP").Select(Function(v) CDec(v).ToString("0")).ToArray())
         PickSupplier(f, t)
-        ' the supplier's latest price fills the amount of the line that has none (Set_清單3)
-        Assert.Equal({"0", "99"}, Cells(f.明細_dgv, "金額").Select(Function(v) CDec(v).ToString("0")).ToArray())
+        ' the supplier's latest price times the quantity fills the amount of the line that has none
+        ' (Set_清單3), and again when the lines are reloaded (Set_明細清單)
+        Assert.Equal({"0", "1980"}, Cells(f.明細_dgv, "金額").Select(Function(v) CDec(v).ToString("0")).ToArray())
+        Ui.Run(Sub() f.日期_rb.Checked = True)
+        Assert.Equal({"0", "1980"}, Cells(f.明細_dgv, "金額").Select(Function(v) CDec(v).ToString("0")).ToArray())
         Assert.Equal("", String.Join(" | ", Ui.Messages))
         ' 詳細資料 names each value by its spec header
         Ui.Run(Sub() Ui.Raise(f.詳細資料2_ch, "OnClick", EventArgs.Empty))
