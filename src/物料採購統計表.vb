@@ -526,7 +526,9 @@ Public Class 物料採購統計表
         Set_清單()
 
         關鍵字數量 = 0
-        ' Clears every slot of 關鍵字位置, which has 1001 entries.
+        ' 關鍵字位置 gets a slot for every listed row, never fewer than the 1001 that the loops here and
+        ' in 清除查詢 clear.
+        ReDim 關鍵字位置(Math.Max(1000, 物料清單_dgv.Rows.Count - 1))
         For A = 0 To 1000
             關鍵字位置(A) = 0
         Next

@@ -494,6 +494,15 @@ Public Class UsersTests
         Assert.Equal(0, Ui.Run(Function() S().物料清單_dgv.CurrentCell.RowIndex))
         Search("")
         Assert.Equal("關鍵字不可空白!!", Ui.LastMessage())
+        ' more than 1001 parts found: the last one is highlighted too
+        Db.Query("INSERT INTO 物料編碼庫轉語言 (群組碼, 料號原則, 語言, 品名) VALUES (N'U8G', N'U8P', N'繁體中文', N'U8螺帽')")
+        For i = 1 To 1002
+            Db.Query("INSERT INTO 採購單明細表 (採購單號, 請購單號, 項次, 群組碼, 料號原則, 料號, 單位, 數量, 單價) VALUES (@p0, N'U8Q', N'01', N'U8G', N'U8P', @p1, N'PCS', 1, 1)",
+                     "VELVANOR-C-" & 月(0) & "01-801", "U8P-" & i.ToString("0000"))
+        Next
+        Search("U8螺帽")
+        Assert.Equal({1002, 1002}, {Parts().Length, Colours().Count(Function(c) c = Color.LightPink)})
+        Db.Query("DELETE FROM 採購單明細表 WHERE 料號原則 = N'U8P'")
         ' the same class twice: the second read charts the same first part again
         For Each time In {1, 2}
             Ui.WhenShown(Of 市構件分類)(Sub(d)
