@@ -414,7 +414,10 @@ Module SQL_請採購系統管理
     End Sub
     Friend Sub SQL_請購單明細表_刪除一筆資料()
         ConnOpen()
-        SQL1 = "DELETE FROM 請購單明細表 WHERE (料號 LIKE N'" & PA & "')"
+        ' PA is the part number, PA1 the requisition whose line it is.
+        SQL1 = "DELETE FROM 請購單明細表 WHERE (料號 LIKE N'" & PA & "' AND 請購單號 = @PA1)"
+        cmd.Parameters.Clear()
+        cmd.Parameters.AddWithValue("@PA1", PA1 & "")
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_採購單控制表_新增()
